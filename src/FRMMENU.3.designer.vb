@@ -1,0 +1,61 @@
+Partial Class FRMMENU
+    Inherits SytaVan.FRM__CHIL
+
+    Public WithEvents tlbAmmiSelezImg As SytaVan.NTSBarButtonItem
+    Public WithEvents wbBanner5 As SytaVan.NTSWebBrowser
+    Public WithEvents wbBanner1 As SytaVan.NTSWebBrowser
+    Public WithEvents wbBanner2 As SytaVan.NTSWebBrowser
+    Public WithEvents wbBanner3 As SytaVan.NTSWebBrowser
+    Public WithEvents wbBanner4 As SytaVan.NTSWebBrowser
+    Public WithEvents pnMessaggiFill As SytaVan.NTSPanel
+    Public WithEvents pnMessaggiTop As SytaVan.NTSPanel
+    Public WithEvents lbMsgInfo As SytaVan.NTSLabel
+    Public WithEvents cmdMsgNuovo As SytaVan.NTSButton
+    Public WithEvents cmdRicercaArticoli As SytaVan.NTSButton
+    Public WithEvents cmdRicercaClienti As SytaVan.NTSButton
+    Public WithEvents cmdRicercaProgrammi As SytaVan.NTSButton
+    Public WithEvents fmRicercaProgrammi As SytaVan.NTSGroupBox
+    Public WithEvents fmRicercaClienti As SytaVan.NTSGroupBox
+    Public WithEvents fmRicercaArticoli As SytaVan.NTSGroupBox
+    Public WithEvents pnMessaggiBottom As SytaVan.NTSPanel
+    Public WithEvents lbMessaggiPagina As SytaVan.NTSLabel
+    Public WithEvents cmdMessaggiNext As SytaVan.NTSButton
+    Public WithEvents cmdMessaggiPrev As SytaVan.NTSButton
+    Public WithEvents lbWhite6 As SytaVan.NTSLabel
+    Public WithEvents lbWhite1 As SytaVan.NTSLabel
+    Public WithEvents lbWhite4 As SytaVan.NTSLabel
+    Public WithEvents lbWhite5 As SytaVan.NTSLabel
+    Public WithEvents lbWhite3 As SytaVan.NTSLabel
+    Public WithEvents pnTop As SytaVan.NTSPanel
+    Public WithEvents lbSocialERP As SytaVan.NTSLabel
+    Public WithEvents lbDataOggi As SytaVan.NTSLabel
+    Public WithEvents lbWhite7 As SytaVan.NTSLabel
+    Public WithEvents ceEvent3 As SytaVan.NTSXXAGEN
+    Public WithEvents ceEvent2 As SytaVan.NTSXXAGEN
+    Public WithEvents ceEvent1 As SytaVan.NTSXXAGEN
+    Public WithEvents pbBarra As SytaVan.NTSPictureBox
+    Public WithEvents pbBarra1 As SytaVan.NTSPictureBox
+    Public WithEvents pbBarra2 As SytaVan.NTSPictureBox
+    Public WithEvents lbGray1 As SytaVan.NTSLabel
+    Public WithEvents pnMenuTopRecenti As SytaVan.NTSPanel
+    Public WithEvents cmdMenuEspandi As SytaVan.NTSButton
+    Public WithEvents pnMenuTopPassaA As SytaVan.NTSPanel
+    Public WithEvents lbGray5 As SytaVan.NTSLabel
+    Public WithEvents lbGrayRecenti As SytaVan.NTSLabel
+    Public WithEvents lbGray3 As SytaVan.NTSLabel
+    Public WithEvents lbGrayPassaA As SytaVan.NTSLabel
+    Public WithEvents lbGrayMenuTop As SytaVan.NTSLabel
+    Public WithEvents NtsLabel3 As SytaVan.NTSLabel
+    Public WithEvents lbMenuPassaA As SytaVan.NTSLabel
+    Public WithEvents lbBackRelaz1 As SytaVan.NTSLabel
+    Public WithEvents lbGrayRelaz1 As SytaVan.NTSLabel
+    Public WithEvents lbBackRelaz3 As SytaVan.NTSLabel
+    Public WithEvents lbBackRelaz2 As SytaVan.NTSLabel
+    Public WithEvents lbGrayRelaz2 As SytaVan.NTSLabel
+    Public WithEvents lbBackMessaggi As SytaVan.NTSLabel
+    Public WithEvents cmdSocialRiduci As SytaVan.NTSButton
+    Public WithEvents cmdSocialMassimizza As SytaVan.NTSButton
+    Public WithEvents cmdSocialChiudi As SytaVan.NTSButton
+    Public WithEvents lbGray2 As SytaVan.NTSLabel
+
+End Class
