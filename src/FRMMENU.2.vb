@@ -9,7 +9,7 @@ Imports DevExpress.XtraGrid.Views.Card
 Imports CrystalDecisions.CrystalReports.Engine
 Imports DevExpress.XtraBars
 
-Imports SOLNONEXFcCrgChi.ModPopUpChi
+Imports NTSFcCrgChi.ModPopUpChi
 Imports CrystalDecisions.Shared
 
 Imports DevExpress.Utils
@@ -19,76 +19,76 @@ Imports DevExpress.XtraGrid
 Partial Public Class FRMMENU
     Inherits FRM__CHIL
 
-    Public WithEvents lbMenuBack As SOLNONEXLabel
-    Public WithEvents lbGray4 As SOLNONEXLabel
-    Public WithEvents pnMenuBarraSep As SOLNONEXPanel
+    Public WithEvents lbMenuBack As NTSLabel
+    Public WithEvents lbGray4 As NTSLabel
+    Public WithEvents pnMenuBarraSep As NTSPanel
 
-    Public WithEvents lbDarkGray1 As SOLNONEXLabel
-    Public WithEvents lbGray7 As SOLNONEXLabel
-
-
-    Public WithEvents lbAmmiBack As SOLNONEXLabel
-    Public WithEvents lbAmmiBack2 As SOLNONEXLabel
-
-    Public WithEvents lbDatiOperSocial As SOLNONEXLabel
-    Public WithEvents lbOperSocial As SOLNONEXLabel
-    Public WithEvents GridColumn13 As SOLNONEXGridColumn
-    Public WithEvents opnome As SOLNONEXGridColumn
-
-    Public WithEvents lbBackNotizieScroll As SOLNONEXLabel
-    Public WithEvents lbBackNotizie As SOLNONEXLabel
-    Public WithEvents lbBorderMenu1 As SOLNONEXLabel
-    Public WithEvents lbMenuBorder3 As SOLNONEXLabel
-    Public WithEvents lbMenuBorder2 As SOLNONEXLabel
-
-    Public WithEvents lbBackRicerca As SOLNONEXLabel
-    Public WithEvents pnRicercaStart As SOLNONEXPanel
-    Public WithEvents edCerca As SOLNONEXTextBoxStr
-    Public WithEvents lbCerca As SOLNONEXLabel
-    Public WithEvents cmdCerca As SOLNONEXButton
-
-    Public WithEvents lbWhite2 As SOLNONEXLabel
-    Public WithEvents SolnonexPictureBox2 As SOLNONEXPictureBox
-    Public WithEvents pbBusinessVersion As SOLNONEXPictureBox
-
-    Public WithEvents cmdBusMenu As SOLNONEXButton
-    Public WithEvents pnBusMenu As SOLNONEXPanel
-    Public WithEvents pnBusMenuBase As SOLNONEXPanel
-    Public WithEvents pnBusMenuTop As SOLNONEXPanel
-
-    Public WithEvents cmdFiltri As SOLNONEXButton
-    Public WithEvents lbCognome As SOLNONEXLabel
-    Public WithEvents lbNome As SOLNONEXLabel
-    Public WithEvents cmdPassaANext As SOLNONEXButton
-    Public WithEvents cmdPassaAPrev As SOLNONEXButton
-    Public WithEvents lbLockedIcon As SOLNONEXLabel
-
-    Public WithEvents cmdConsole As SOLNONEXButton
-
-    Public WithEvents imgFriendly As SOLNONEXPictureBox
-    Public WithEvents wbLogo As SOLNONEXWebBrowser
-
-    Public WithEvents cmdRun As SOLNONEXButton
-    Public WithEvents edEseguiProg As SOLNONEXTextBoxStr
-    Public WithEvents cbRecentPrg As SOLNONEXComboBox
-
-    Public WithEvents cmdRenameLista As SOLNONEXButton
-
-    Public WithEvents cmdRelazRefresh As SOLNONEXButton
-
-    Public WithEvents cmdApriNotizia As SOLNONEXButton
-    Public WithEvents cmdMsgResp As SOLNONEXButton
-    Public WithEvents SolnonexGridColumn6 As SOLNONEXGridColumn
-
-    Public WithEvents cmdMsgMore As SOLNONEXButton
+    Public WithEvents lbDarkGray1 As NTSLabel
+    Public WithEvents lbGray7 As NTSLabel
 
 
-    Public WithEvents cmdAmmiConfig As SOLNONEXButton
+    Public WithEvents lbAmmiBack As NTSLabel
+    Public WithEvents lbAmmiBack2 As NTSLabel
+
+    Public WithEvents lbDatiOperSocial As NTSLabel
+    Public WithEvents lbOperSocial As NTSLabel
+    Public WithEvents GridColumn13 As NTSGridColumn
+    Public WithEvents opnome As NTSGridColumn
+
+    Public WithEvents lbBackNotizieScroll As NTSLabel
+    Public WithEvents lbBackNotizie As NTSLabel
+    Public WithEvents lbBorderMenu1 As NTSLabel
+    Public WithEvents lbMenuBorder3 As NTSLabel
+    Public WithEvents lbMenuBorder2 As NTSLabel
+
+    Public WithEvents lbBackRicerca As NTSLabel
+    Public WithEvents pnRicercaStart As NTSPanel
+    Public WithEvents edCerca As NTSTextBoxStr
+    Public WithEvents lbCerca As NTSLabel
+    Public WithEvents cmdCerca As NTSButton
+
+    Public WithEvents lbWhite2 As NTSLabel
+    Public WithEvents SolnonexPictureBox2 As NTSPictureBox
+    Public WithEvents pbBusinessVersion As NTSPictureBox
+
+    Public WithEvents cmdBusMenu As NTSButton
+    Public WithEvents pnBusMenu As NTSPanel
+    Public WithEvents pnBusMenuBase As NTSPanel
+    Public WithEvents pnBusMenuTop As NTSPanel
+
+    Public WithEvents cmdFiltri As NTSButton
+    Public WithEvents lbCognome As NTSLabel
+    Public WithEvents lbNome As NTSLabel
+    Public WithEvents cmdPassaANext As NTSButton
+    Public WithEvents cmdPassaAPrev As NTSButton
+    Public WithEvents lbLockedIcon As NTSLabel
+
+    Public WithEvents cmdConsole As NTSButton
+
+    Public WithEvents imgFriendly As NTSPictureBox
+    Public WithEvents wbLogo As NTSWebBrowser
+
+    Public WithEvents cmdRun As NTSButton
+    Public WithEvents edEseguiProg As NTSTextBoxStr
+    Public WithEvents cbRecentPrg As NTSComboBox
+
+    Public WithEvents cmdRenameLista As NTSButton
+
+    Public WithEvents cmdRelazRefresh As NTSButton
+
+    Public WithEvents cmdApriNotizia As NTSButton
+    Public WithEvents cmdMsgResp As NTSButton
+    Public WithEvents SolnonexGridColumn6 As NTSGridColumn
+
+    Public WithEvents cmdMsgMore As NTSButton
+
+
+    Public WithEvents cmdAmmiConfig As NTSButton
 
 
 
 
-    Public Overrides Sub GestisciEventiEntity(ByVal sender As Object, ByRef e As SOLNONEXEventArgs)
+    Public Overrides Sub GestisciEventiEntity(ByVal sender As Object, ByRef e As NTSEventArgs)
         If e.TipoEvento = "RUNCHILDVB6" Then
             ' The window message is posted to the menu button handle, and the method then returns,
             ' so neither VisRam nor the base handler runs for this event.

@@ -10,9 +10,9 @@ Partial Public Class FRMMENU
     Public Overridable Sub InitializeComponentOld()
         Me.components = New System.ComponentModel.Container
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FRMMENU))
-        Me.cmdMenu = New SytaVan.SOLNONEXButton
+        Me.cmdMenu = New SytaVan.NTSButton
         Me.mnuPop = New System.Windows.Forms.ContextMenuStrip(Me.components)
-        Me.lbMenu = New SytaVan.SOLNONEXLabel
+        Me.lbMenu = New SytaVan.NTSLabel
         Me.SuspendLayout()
         '
         'frmPopup
@@ -354,7 +354,7 @@ Partial Public Class FRMMENU
                     For lConta = 0 To mnuPop.Items.Count - 1
                         If mnuPop.Items(lConta).Tag.ToString = arrTemp(0) Then
                             mnuPop.Items(lConta).Select()
-                            If arrTemp.Length > 1 Then SOLNONEXSendKeys.Send(0, "{RIGHT}")
+                            If arrTemp.Length > 1 Then NTSSendKeys.Send(0, "{RIGHT}")
                             MenuChild = mnuPop.Items(lConta)
                             bFlg = True
                             Exit For
@@ -365,11 +365,11 @@ Partial Public Class FRMMENU
                         For lConta = 0 To DirectCast(MenuChild, ToolStripMenuItem).DropDownItems.Count - 1
                             If DirectCast(MenuChild, ToolStripMenuItem).DropDownItems(lConta).Tag.ToString = arrTemp(0) + "-" + arrTemp(1) Then
                                 MenuChild = DirectCast(MenuChild, ToolStripMenuItem).DropDownItems(lConta)
-                                If arrTemp.Length > 2 Then SOLNONEXSendKeys.Send(0, "{RIGHT}")
+                                If arrTemp.Length > 2 Then NTSSendKeys.Send(0, "{RIGHT}")
                                 bFlg = True
                                 Exit For
                             Else
-                                SOLNONEXSendKeys.Send(0, "{DOWN}")
+                                NTSSendKeys.Send(0, "{DOWN}")
                             End If
                         Next
                     End If
@@ -382,7 +382,7 @@ Partial Public Class FRMMENU
                                 bFlg = True
                                 Exit For
                             Else
-                                SOLNONEXSendKeys.Send(0, "{DOWN}")
+                                NTSSendKeys.Send(0, "{DOWN}")
                             End If
                         Next
                     End If

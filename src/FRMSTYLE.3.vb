@@ -4,19 +4,19 @@ Partial Class FRMSTYLE
     ''' WithEvents lets methods with Handles clauses receive these controls' events; assigning
     ''' another instance to a field moves those handlers to the new control.
     ''' </summary>
-    Public WithEvents edDimensioniInterfaccia As SOLNONEXTextBoxNum
-    Public WithEvents lbPerc As SOLNONEXLabel
-    Public WithEvents lbMoltiplicatoreInterfaccia As SOLNONEXLabel
-    Public WithEvents fmLiveUpdate As SOLNONEXGroupBox
-    Public WithEvents lbBusAggLiveSched As SOLNONEXLabel
-    Public WithEvents lbBusAggLive As SOLNONEXLabel
-    Public WithEvents lbBusAggLiveTipo As SOLNONEXLabel
-    Public WithEvents lbBusAggLiveLastCheck As SOLNONEXLabel
-    Public WithEvents edBusAggLiveSched As SOLNONEXTextBoxNum
-    Public WithEvents cbBusAggLiveTipo As SOLNONEXComboBox
-    Public WithEvents cbBusAggLive As SOLNONEXComboBox
-    Public WithEvents lbDataBusAggLiveLastCheck As SOLNONEXLabel
-    Public WithEvents ckBusAggLiveOpz As SOLNONEXCheckBox
-    Public WithEvents lbDataProssimaVerifica As SOLNONEXLabel
-    Public WithEvents lbProssimaVerifica As SOLNONEXLabel
+    Public WithEvents edDimensioniInterfaccia As NTSTextBoxNum
+    Public WithEvents lbPerc As NTSLabel
+    Public WithEvents lbMoltiplicatoreInterfaccia As NTSLabel
+    Public WithEvents fmLiveUpdate As NTSGroupBox
+    Public WithEvents lbBusAggLiveSched As NTSLabel
+    Public WithEvents lbBusAggLive As NTSLabel
+    Public WithEvents lbBusAggLiveTipo As NTSLabel
+    Public WithEvents lbBusAggLiveLastCheck As NTSLabel
+    Public WithEvents edBusAggLiveSched As NTSTextBoxNum
+    Public WithEvents cbBusAggLiveTipo As NTSComboBox
+    Public WithEvents cbBusAggLive As NTSComboBox
+    Public WithEvents lbDataBusAggLiveLastCheck As NTSLabel
+    Public WithEvents ckBusAggLiveOpz As NTSCheckBox
+    Public WithEvents lbDataProssimaVerifica As NTSLabel
+    Public WithEvents lbProssimaVerifica As NTSLabel
 End Class
