@@ -36,11 +36,11 @@ Public Class FRM__MEND
             Me.Close()
             Exit Sub
         End If
-        ' Search starts at index 100, so the text must be at least 100 characters long; with no
-        ' "|" from there, -1 + 1 returns the whole text.
-        Cont = Me.liPrg.Text.IndexOf("|", 100)
+        ' Search starts at index 100 (or the end of a shorter text); with no "|" from there,
+        ' -1 + 1 returns the whole text.
+        Cont = Me.liPrg.Text.IndexOf("|", Math.Min(100, Me.liPrg.Text.Length))
         Me.strProgOut = Me.liPrg.Text.Substring(Cont + 1)
-        If Me.strProgOut.Substring(Me.strProgOut.Length - 1) = "." Then
+        If Me.strProgOut.EndsWith(".") Then
             Me.strProgOut = Me.strProgOut.Substring(0, Me.strProgOut.Length - 1)
         End If
         Me.Close()

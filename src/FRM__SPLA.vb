@@ -24,7 +24,7 @@ Public Class FRM__SPLA
             With Me
                 .BackgroundImageLayout = ImageLayout.Center
                 If CLN__STD.FRIENDLY = True Then
-                    .BackgroundImage = System.Drawing.Bitmap.FromFile(oApp.ChildImageDir + "\splash_net_friend.jpg")
+                    .BackgroundImage = System.Drawing.Bitmap.FromFile(oApp.ChildImageDir + "/splash_net_friend.jpg")
                     ' The friend picture puts the text 70 pixels higher, so lbVersion moves from
                     ' 81 to 11.
                     Me.lbVersion.Top -= 70
@@ -34,18 +34,15 @@ Public Class FRM__SPLA
                     Me.lbProgres.Top -= 70
                 Else
                     If strProductType = "E" Then
-                        .BackgroundImage = System.Drawing.Bitmap.FromFile(oApp.ChildImageDir + "\splash_net_easy.jpg")
+                        .BackgroundImage = System.Drawing.Bitmap.FromFile(oApp.ChildImageDir + "/splash_net_easy.jpg")
                     ElseIf strProductType = "X" Then
-                        .BackgroundImage = System.Drawing.Bitmap.FromFile(oApp.ChildImageDir + "\splash_net_exce.jpg")
+                        .BackgroundImage = System.Drawing.Bitmap.FromFile(oApp.ChildImageDir + "/splash_net_exce.jpg")
                     Else
-                        strProductType = CLN__STD.GetSettingReg("Business", oApp.Profilo + "\ActKey", "ModuliExt", "").ToUpper
-                        ' ModuliExt needs at least 13 characters. A shorter value, including the
-                        ' empty default, throws here, and the outer Catch leaves the form with no
-                        ' picture at its designer size.
+                        strProductType = CLN__STD.GetSettingReg("Business", oApp.Profilo + "\ActKey", "ModuliExt", "").ToUpper.PadRight(13)
                         If strProductType(10) = "S"c Or strProductType(11) = "S"c Or strProductType(12) = "S"c Then
-                            .BackgroundImage = System.Drawing.Bitmap.FromFile(oApp.ChildImageDir + "\splash_net_easy.jpg")
+                            .BackgroundImage = System.Drawing.Bitmap.FromFile(oApp.ChildImageDir + "/splash_net_easy.jpg")
                         Else
-                            .BackgroundImage = System.Drawing.Bitmap.FromFile(oApp.ChildImageDir + "\splash_net_exce.jpg")
+                            .BackgroundImage = System.Drawing.Bitmap.FromFile(oApp.ChildImageDir + "/splash_net_exce.jpg")
                         End If
                     End If
                 End If
