@@ -55,4 +55,26 @@ Public Module CLN__STD
         If bShow Then MsgBox(strMsg, MsgBoxStyle.Critical)
         Return strMsg
     End Function
+
+    Private Function PwdXor(ByVal aByte() As Byte) As Byte()
+        Dim aChiave() As Byte = System.Text.Encoding.ASCII.GetBytes("SytaVan")
+        For i As Integer = 0 To aByte.Length - 1
+            aByte(i) = aByte(i) Xor aChiave(i Mod aChiave.Length)
+        Next
+        Return aByte
+    End Function
+
+    Public Function PwdCript(ByVal strPwd As String, ByRef strOut As String) As Boolean
+        strOut = Convert.ToBase64String(PwdXor(System.Text.Encoding.UTF8.GetBytes(strPwd)))
+        Return True
+    End Function
+
+    Public Function PwdDeCript(ByVal strCript As String, ByRef strOut As String) As Boolean
+        Try
+            strOut = System.Text.Encoding.UTF8.GetString(PwdXor(Convert.FromBase64String(strCript)))
+            Return True
+        Catch
+            Return False
+        End Try
+    End Function
 End Module

@@ -37,6 +37,29 @@ Public Class FRM__CHIL
         End If
     End Sub
 
+    Public NTSLastControlFocussed As Control = Nothing
+    Public IsPalmare As Boolean = False
+    Private bF1Abilitato As Boolean = True
+
+    Public Sub InitControlsBeginEndInit(ByVal ctrl As Control, ByVal bEnd As Boolean)
+        If bEnd Then ctrl.ResumeLayout() Else ctrl.SuspendLayout()
+        For Each ctrlFiglio As Control In ctrl.Controls
+            InitControlsBeginEndInit(ctrlFiglio, bEnd)
+        Next
+    End Sub
+
+    Public Sub NTSKeyUpF1Disable()
+        bF1Abilitato = False
+    End Sub
+
+    Public Function NTSScriptExec(ByVal strEvento As String, ByVal oForm As Object, ByVal oArgs As Object) As Object
+        Return Nothing
+    End Function
+
+    Public Function IsMyThrowRemoteEvent() As Boolean
+        Return False
+    End Function
+
     Public Overridable Sub GestisciEventiEntity(ByVal sender As Object, ByRef e As NTSEventArgs)
     End Sub
 
