@@ -226,6 +226,9 @@ Public Class CLE__MENU
     End Sub
 #End Region
 
+#Region "Social"
+#End Region
+
 #Region "Menu dock"
     Public Function GetNewItemDock(ByVal nMenu As Integer) As Integer
         Return NTSCInt(oApp.DbAp.ExecuteScalar("SELECT COALESCE(MAX(mnoliv2pr), 0) FROM menuoper WHERE mnoopnome = @p0 AND mnolivellopr = 2 AND mnoliv1pr = @p1", oApp.User.Nome, nMenu))
