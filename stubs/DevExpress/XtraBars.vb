@@ -66,6 +66,7 @@ Namespace DevExpress.XtraBars
             t.Image = oGlyph
             t.Tag = Me
             AddHandler t.Click, AddressOf Link_Click
+            AddHandler t.Disposed, Sub(sender, e) lLinks.Remove(CType(sender, ToolStripItem))
             lLinks.Add(t)
             Return t
         End Function
@@ -346,11 +347,12 @@ Namespace DevExpress.XtraBars
         Public Property Manager As BarManager
         Public ReadOnly Property ItemLinks As BarItemLinkCollection
 
-        Protected ReadOnly Property Menu As ContextMenuStrip
-            Get
-                Return oMenu
-            End Get
-        End Property
+        Protected Sub ClearLinks()
+            ItemLinks.Clear()
+            While oMenu.Items.Count > 0
+                oMenu.Items(0).Dispose()
+            End While
+        End Sub
 
         Private Sub AddLink(ByVal item As BarItem)
             oMenu.Items.Add(item.CreateLink())

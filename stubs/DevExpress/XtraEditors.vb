@@ -84,6 +84,29 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
+        Public Property ImageAlignment As DevExpress.Utils.HorzAlignment
+            Get
+                Select Case ImageAlign
+                    Case ContentAlignment.MiddleLeft, ContentAlignment.TopLeft, ContentAlignment.BottomLeft
+                        Return DevExpress.Utils.HorzAlignment.Near
+                    Case ContentAlignment.MiddleRight, ContentAlignment.TopRight, ContentAlignment.BottomRight
+                        Return DevExpress.Utils.HorzAlignment.Far
+                    Case Else
+                        Return DevExpress.Utils.HorzAlignment.Center
+                End Select
+            End Get
+            Set(ByVal value As DevExpress.Utils.HorzAlignment)
+                Select Case value
+                    Case DevExpress.Utils.HorzAlignment.Near
+                        ImageAlign = ContentAlignment.MiddleLeft
+                    Case DevExpress.Utils.HorzAlignment.Far
+                        ImageAlign = ContentAlignment.MiddleRight
+                    Case Else
+                        ImageAlign = ContentAlignment.MiddleCenter
+                End Select
+            End Set
+        End Property
+
         Public Property AllowFocus As Boolean
             Get
                 Return GetStyle(ControlStyles.Selectable)

@@ -1,0 +1,3 @@
+Public Class NTSBar
+    Inherits DevExpress.XtraBars.Bar
+End Class

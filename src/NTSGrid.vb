@@ -1,0 +1,3 @@
+Public Class NTSGrid
+    Inherits DevExpress.XtraGrid.GridControl
+End Class

@@ -1,0 +1,3 @@
+Public Class NTSGroupBox
+    Inherits DevExpress.XtraEditors.GroupControl
+End Class

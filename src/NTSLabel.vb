@@ -1,0 +1,19 @@
+Public Class NTSLabel
+    Inherits Label
+
+    Private oTip As ToolTip
+    Private strTooltip As String = ""
+
+    Public Property NTSDbField As String = ""
+
+    Public Property Tooltip As String
+        Get
+            Return strTooltip
+        End Get
+        Set(ByVal value As String)
+            strTooltip = value
+            If oTip Is Nothing Then oTip = New ToolTip
+            oTip.SetToolTip(Me, value)
+        End Set
+    End Property
+End Class

@@ -1,0 +1,3 @@
+Public Class NTSTabControl
+    Inherits DevExpress.XtraTab.XtraTabControl
+End Class

@@ -1,0 +1,3 @@
+Public Class NTSTreeView
+    Inherits TreeView
+End Class

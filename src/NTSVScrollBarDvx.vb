@@ -1,0 +1,3 @@
+Public Class NTSVScrollBarDvx
+    Inherits VScrollBar
+End Class

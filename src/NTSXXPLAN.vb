@@ -1,0 +1,3 @@
+Public Class NTSXXPLAN
+    Inherits NTSXXPLA2
+End Class
