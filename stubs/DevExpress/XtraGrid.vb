@@ -59,7 +59,7 @@ Namespace DevExpress.XtraGrid
             End If
             AutoGenerateColumns = False
             Columns.Clear()
-            For Each col As DevExpress.XtraGrid.Columns.GridColumn In oView.Columns
+            For Each col As DevExpress.XtraGrid.Columns.GridColumn In oView.Columns.OrderBy(Function(c) If(c.VisibleIndex < 0, Integer.MaxValue, c.VisibleIndex))
                 Dim dgc As New DataGridViewTextBoxColumn
                 dgc.Name = col.Name
                 dgc.DataPropertyName = col.FieldName
@@ -67,11 +67,6 @@ Namespace DevExpress.XtraGrid
                 dgc.Visible = col.Visible AndAlso col.VisibleIndex >= 0
                 If col.Width > 0 Then dgc.Width = col.Width
                 Columns.Add(dgc)
-            Next
-            Dim n As Integer = 0
-            For Each col As DevExpress.XtraGrid.Columns.GridColumn In oView.Columns.OrderBy(Function(c) If(c.VisibleIndex < 0, Integer.MaxValue, c.VisibleIndex))
-                Columns(oView.Columns.IndexOf(col)).DisplayIndex = n
-                n += 1
             Next
             ApplyOptions()
         End Sub
