@@ -37,8 +37,8 @@ Public Class NTSButton
         End Get
         Set(ByVal value As String)
             strToolTip = value
-            If oTip Is Nothing Then oTip = New ToolTip
-            oTip.SetToolTip(Me, value)
+            If oTip Is Nothing AndAlso value <> "" Then oTip = New ToolTip
+            If oTip IsNot Nothing Then oTip.SetToolTip(Me, value)
         End Set
     End Property
 End Class

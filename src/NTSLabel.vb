@@ -12,8 +12,8 @@ Public Class NTSLabel
         End Get
         Set(ByVal value As String)
             strTooltip = value
-            If oTip Is Nothing Then oTip = New ToolTip
-            oTip.SetToolTip(Me, value)
+            If oTip Is Nothing AndAlso value <> "" Then oTip = New ToolTip
+            If oTip IsNot Nothing Then oTip.SetToolTip(Me, value)
         End Set
     End Property
 End Class

@@ -19,8 +19,8 @@ Public Class NTSPictureBox
         End Get
         Set(ByVal value As String)
             strToolTip = value
-            If oTip Is Nothing Then oTip = New ToolTip
-            oTip.SetToolTip(Me, value)
+            If oTip Is Nothing AndAlso value <> "" Then oTip = New ToolTip
+            If oTip IsNot Nothing Then oTip.SetToolTip(Me, value)
         End Set
     End Property
 End Class

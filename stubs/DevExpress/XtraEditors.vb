@@ -222,15 +222,15 @@ Namespace DevExpress.XtraEditors
     Public Class ColorEdit
         Inherits ButtonEdit
 
-        Private cColor As Color = Color.Empty
+        Private cColor As System.Drawing.Color = System.Drawing.Color.Empty
 
-        Public Property Color As Color
+        Public Property Color As System.Drawing.Color
             Get
                 Return cColor
             End Get
-            Set(ByVal value As Color)
+            Set(ByVal value As System.Drawing.Color)
                 cColor = value
-                BackColor = If(value.IsEmpty, SystemColors.Window, Color.FromArgb(255, value))
+                BackColor = If(value.IsEmpty, SystemColors.Window, System.Drawing.Color.FromArgb(255, value))
                 Text = If(value.IsEmpty, "", value.R & "," & value.G & "," & value.B)
             End Set
         End Property
@@ -240,7 +240,7 @@ Namespace DevExpress.XtraEditors
                 Return cColor
             End Get
             Set(ByVal value As Object)
-                If TypeOf value Is Color Then Color = CType(value, Color) Else Color = Color.Empty
+                If TypeOf value Is System.Drawing.Color Then Color = CType(value, System.Drawing.Color) Else Color = System.Drawing.Color.Empty
             End Set
         End Property
 
