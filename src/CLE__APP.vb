@@ -25,10 +25,10 @@ Public Class CLE__APP
 
     Public NomeProcedura As String = "SytaVan"
     Public BUSNET_SERVICERELEASE As String = "1.0"
-    Public Profilo As String = "BUSINESS"
+    Public Profilo As String = "SytaVan"
     Public Ditta As String = ""
     Public Dir As String = ""
-    Public ChildImageDir As String = ""
+    Public Property ChildImageDir As String = ""
     Public AscDir As String = ""
     Public NetDir As String = ""
     Public ServerDir As String = ""
@@ -44,7 +44,7 @@ Public Class CLE__APP
     Public bBigChar As Boolean = False
     Public BigCharResizeFactor As Decimal = 1
     Public InfoError As Integer = 0
-    Public ErrorLogFile As String = ""
+    Public Property ErrorLogFile As String = ""
     Public bSuonoMsgBox As Boolean = False
     Public SO_TYPE As String = "WIN"
     Public dtDSSharedDate As Date = Now

@@ -229,6 +229,225 @@ Public Class CLE__MENU
 #Region "Social"
 #End Region
 
+
+#Region "Programmi figli"
+    Public oCld As New CLE__CLD
+    Public lReportsForm As New List(Of Integer)
+    Public oChildModal As New List(Of FRM__CHIL)
+    Public oChildPreload As New List(Of FRM__CHIL)
+    Public oChildPreloadModal As New List(Of FRM__CHIL)
+    Public strDisdetto As String = "N"
+    Public strFormActiveWhenAppLostFocus As String = ""
+    Public bAvviaAggLiveAutomatico As Boolean = False
+
+    ''' <summary>
+    ''' Starts a child program: the form class strModulo.strClasse of this assembly when it is here,
+    ''' else the class strClasse of strNomeProg.dll in the program folder, else the external program strModulo.
+    ''' </summary>
+    Public Function RunChild(ByVal strModulo As String, ByVal strClasse As String, Optional ByRef strTitolo As String = "", Optional ByVal strDitta As String = "", _
+                             Optional ByVal strX As String = "", Optional ByVal strNomeProg As String = "", Optional ByVal oParam As CLE__CLDP = Nothing, _
+                             Optional ByVal strParam As String = "", Optional ByVal bModale As Boolean = False, Optional ByVal bY As Boolean = False, _
+                             Optional ByRef nProcess As Integer = 0) As Boolean
+        Try
+            strModulo = strModulo.Replace("§", "")
+            If strDitta = "" Then strDitta = oApp.Ditta
+            If strClasse = "" Then
+                Dim oProc As Process = Process.Start(strModulo, strParam)
+                If Not oProc Is Nothing Then nProcess = oProc.Id
+                SalvaRecent(strModulo, strModulo)
+                Return True
+            End If
+
+            Dim tipo As Type = Reflection.Assembly.GetExecutingAssembly.GetType(strModulo & "." & strClasse, False, True)
+            Dim strDll As String = System.IO.Path.Combine(oApp.Dir, strNomeProg & ".dll")
+            If tipo Is Nothing AndAlso strNomeProg <> "" AndAlso System.IO.File.Exists(strDll) Then
+                tipo = Reflection.Assembly.LoadFrom(strDll).GetTypes.FirstOrDefault(Function(t) String.Compare(t.Name, strClasse, True) = 0)
+            End If
+            If tipo Is Nothing Then
+                oApp.MsgBoxErr("Programma non trovato: " & strModulo & "." & strClasse)
+                Return False
+            End If
+
+            Dim frmChild As FRM__CHIL = CType(Activator.CreateInstance(tipo), FRM__CHIL)
+            frmChild.Init(Me, oParam, strDitta, Nothing)
+            If strTitolo <> "" Then frmChild.Text = strTitolo
+            Dim strServer As String = IIf(strNomeProg <> "", strNomeProg, strModulo).ToString
+            Dim nIstanza As Integer = oCld.AddChild(strServer, strClasse, frmChild)
+            SalvaRecent(IIf(strNomeProg <> "" And "FRM" & strNomeProg.Substring(Math.Min(2, strNomeProg.Length)) <> strClasse.ToUpper, strServer & "." & strClasse, strServer).ToString, frmChild.Text)
+            ThrowRemoteEvent(New NTSEventArgs("ADDPASSAA", frmChild.Text & "|" & strServer & "|" & strClasse & "|" & frmChild.Name & "|" & nIstanza.ToString))
+            If bModale Then
+                oChildModal.Add(frmChild)
+                frmChild.ShowDialog()
+                oChildModal.Remove(frmChild)
+                frmChild.Dispose()
+            Else
+                frmChild.Show()
+            End If
+            Return True
+        Catch ex As Exception
+            GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Return False
+        End Try
+    End Function
+
+    Private Sub SalvaRecent(ByVal strProgr As String, ByVal strDescr As String)
+        oApp.DbAp.Execute("INSERT INTO recenti (rcopnome, rcprogr, rcdescr, rcdtuso) VALUES (@p0, @p1, @p2, now()) " & _
+                          "ON CONFLICT (rcopnome, rcprogr) DO UPDATE SET rcdescr = @p2, rcdtuso = now()", oApp.User.Nome, strProgr, strDescr)
+    End Sub
+
+    Public Function GetRecent(ByRef ary As ArrayList, ByVal bTutti As Boolean) As Boolean
+        ary = New ArrayList
+        For Each dr As DataRow In oApp.DbAp.OpenRecordset("SELECT rcdescr, rcprogr FROM recenti WHERE rcopnome = @p0 ORDER BY rcdtuso DESC LIMIT 10", oApp.User.Nome).Rows
+            ary.Add(NTSCStr(dr!rcdescr) & Space(100) & " |" & NTSCStr(dr!rcprogr))
+        Next
+        Return ary.Count > 0
+    End Function
+
+    Public Sub PassaA(ByVal strServer As String, ByVal strClasse As String, ByVal nIstanza As Integer)
+        oCld.PassaA(strServer, strClasse, nIstanza)
+    End Sub
+
+    Public Sub ChildCacheDeleteAll()
+        For Each frm As FRM__CHIL In oChildPreload.Concat(oChildPreloadModal).ToList
+            frm.Dispose()
+        Next
+        oChildPreload.Clear()
+        oChildPreloadModal.Clear()
+    End Sub
+
+    Public Sub ChildCacheDeleteUnused()
+        ChildCacheDeleteAll()
+    End Sub
+#End Region
+
+#Region "Menu"
+    Public Sub InitVociMenu(ByRef dtMenu As DataTable)
+        dtMenu = oApp.DbAp.OpenRecordset("SELECT mnprogr AS ""MnProgr"", mndescr AS ""MnDescr"", mnparam AS ""MnParam"", mnlivello::text AS ""MnLivello"", " & _
+                                         "mnliv1 AS ""MnLiv1"", mnliv2 AS ""MnLiv2"", mnliv3 AS ""MnLiv3"", mncodstringa, mncaption AS ""MnCaption"" " & _
+                                         "FROM menu ORDER BY mnlivello, mnliv1, mnliv2, mnliv3")
+    End Sub
+
+    Public Function GetMnuOperatCustom(ByVal strUser As String, ByRef dtt As DataTable) As Boolean
+        dtt = oApp.DbAp.OpenRecordset("SELECT mnodescr AS mndescr, mnoprogr AS mnprogr FROM menuoper WHERE mnoopnome = @p0 AND mnolivellopr = 1 ORDER BY mnoliv1pr", strUser)
+        Return True
+    End Function
+
+    Public Function SetMnuOperatCustom(ByVal strUser As String, ByVal tb As DataTable) As Boolean
+        oApp.DbAp.Execute("DELETE FROM menuoper WHERE mnoopnome = @p0 AND mnolivellopr = 1", strUser)
+        For Each dr As DataRow In tb.Rows
+            oApp.DbAp.Execute("INSERT INTO menuoper (mnoopnome, mnolivellopr, mnoliv1pr, mnoliv2pr, mnodescr, mnoprogr, mnolivello, mnoliv1, mnoliv2, mnoliv3) " & _
+                              "VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9)", strUser, NTSCInt(dr!livellopr), NTSCInt(dr!liv1pr), NTSCInt(dr!liv2pr), _
+                              NTSCStr(dr!descr), NTSCStr(dr!progr), NTSCInt(dr!livello), NTSCInt(dr!liv1), NTSCInt(dr!liv2), NTSCInt(dr!liv3))
+        Next
+        Return True
+    End Function
+#End Region
+
+#Region "Aziende e ditte"
+    Public Function ScegliDaElenco(ByVal strTitolo As String, ByVal dtt As DataTable, ByVal strCodice As String, ByVal strDescr As String, ByVal strAttuale As String) As String
+        Using frm As New Form With {.Text = strTitolo, .Size = New Size(320, 300), .StartPosition = FormStartPosition.CenterScreen, .FormBorderStyle = FormBorderStyle.FixedDialog, .MinimizeBox = False, .MaximizeBox = False}
+            Dim liElenco As New ListBox With {.Dock = DockStyle.Fill, .DataSource = dtt, .DisplayMember = strDescr, .ValueMember = strCodice}
+            Dim cmdOk As New Button With {.Text = "OK", .Dock = DockStyle.Bottom, .DialogResult = DialogResult.OK}
+            frm.Controls.Add(liElenco)
+            frm.Controls.Add(cmdOk)
+            frm.AcceptButton = cmdOk
+            AddHandler liElenco.DoubleClick, Sub() frm.DialogResult = DialogResult.OK
+            AddHandler frm.Shown, Sub() liElenco.SelectedValue = strAttuale
+            If frm.ShowDialog() <> DialogResult.OK OrElse liElenco.SelectedValue Is Nothing Then Return ""
+            Return NTSCStr(liElenco.SelectedValue)
+        End Using
+    End Function
+
+    Public Function CambioDitta(ByVal oPar As Object, ByVal strDittaCorrente As String, ByVal strProgramma As String, ByVal strX As String, _
+                                ByVal n1 As Integer, ByVal n2 As Integer, ByVal n3 As Integer, ByVal n4 As Integer, ByVal n5 As Integer, ByVal n6 As Integer, _
+                                ByVal b1 As Boolean, ByVal b2 As Boolean) As String
+        Return ScegliDaElenco("Cambio ditta", oApp.Db.OpenRecordset("SELECT codditt, tb_azrags1 FROM tabanaz ORDER BY codditt"), "codditt", "tb_azrags1", strDittaCorrente)
+    End Function
+
+    Public Function IsDbMultiDitta(ByVal strDb As String) As Boolean
+        Return NTSCInt(New CLA__DBAS(strDb).ExecuteScalar("SELECT COUNT(*) FROM tabanaz")) > 1
+    End Function
+
+    Public Function SetAziendaDitta(ByVal strAzienda As String, ByVal strDitta As String, ByRef strModuliNonAbilitati As String) As Boolean
+        Dim oDb As New CLA__DBAS(strAzienda)
+        If Not oDb.Apri() Then
+            strModuliNonAbilitati = oDb.UltimoErrore
+            Return False
+        End If
+        If strDitta = "" Then strDitta = NTSCStr(oDb.ExecuteScalar("SELECT MIN(codditt) FROM tabanaz"))
+        oApp.Db = oDb
+        oApp.SetDittaCorrente(strDitta)
+        Return True
+    End Function
+
+    Public Sub AddNewDitt(ByVal strServer As String, ByVal strUtente As String, ByVal strPwd As String, ByVal strDb As String, ByVal strDitta As String)
+        If strDitta.ToUpper = "DELETE" Then
+            oApp.DbAp.Execute("DELETE FROM aziende WHERE azcodaz = @p0", strDb)
+        Else
+            oApp.DbAp.Execute("INSERT INTO aziende (azcodaz, azdescr) VALUES (@p0, @p1) ON CONFLICT (azcodaz) DO UPDATE SET azdescr = @p1", strDb, strDitta)
+            oApp.DbAp.Execute("INSERT INTO operazi (oaopnome, oacodaz) VALUES (@p0, @p1) ON CONFLICT DO NOTHING", oApp.User.Nome, strDb)
+        End If
+    End Sub
+#End Region
+
+#Region "Controlli di avvio"
+    Public Function CheckDbFreeSpace(ByVal bDbAp As Boolean, ByRef dFree As Decimal) As String
+        dFree = New System.IO.DriveInfo(System.IO.Path.GetPathRoot(System.IO.Path.GetTempPath())).AvailableFreeSpace
+        If dFree < 100000000D Then Return "Attenzione: lo spazio libero per il database è inferiore a 100 MB"
+        Return ""
+    End Function
+
+    Public Function CheckBackup(ByVal bDbAp As Boolean) As String
+        Return ""
+    End Function
+
+    Public Function CheckVersDbNet2012(ByVal bDbAp As Boolean) As Boolean
+        Return IIf(bDbAp, oApp.DbAp, oApp.Db).Release.ToUpper.IndexOf("2013 BETA") < 0
+    End Function
+
+    Public Sub CheckGPVDisconnesso()
+    End Sub
+
+    Public Function CheckLiveUpdateAbilitato(ByVal bMsg As Boolean) As Boolean
+        Return GetSettingReg("Business", oApp.Profilo & "\Busagg", "BusAggLive", "N") <> "N"
+    End Function
+
+    Public Function Remoting(ByVal strModulo As String, ByRef strServer As String, ByRef strPorta As String) As Boolean
+        Return False
+    End Function
+#End Region
+
+#Region "Proprieta'"
+    Public Function GetLastBackupDate(ByVal strDb As String, ByVal bLog As Boolean, ByVal dtDefault As DateTime) As String
+        Return ""
+    End Function
+
+    Public Sub GetVerArchivi(ByRef strVerAz As String, ByRef strVerProc As String, ByRef strVerModAz As String, ByRef strVerModProc As String)
+        strVerAz = oApp.Db.Release
+        strVerProc = oApp.DbAp.Release
+        strVerModAz = oApp.BUSNET_SERVICERELEASE
+        strVerModProc = oApp.BUSNET_SERVICERELEASE
+    End Sub
+
+    Public ReadOnly Property CheckInstallazionePersonalizzata() As Boolean
+        Get
+            Return CBool(GetSettingBus("OPZIONI", ".", ".", "InstallazionePersonalizzata", "0", " ", "0"))
+        End Get
+    End Property
+
+    Public Sub RitornaDatiNuovoOperatore(ByVal strNome As String, ByRef dtt As DataTable)
+        dtt = oApp.DbAp.OpenRecordset("SELECT opcodling AS ""OpCodling"", opgruppo AS ""OpGruppo"", opruolo AS ""OpRuolo"" FROM operat WHERE lower(opnome) = lower(@p0)", strNome)
+    End Sub
+
+    Public Sub GetDitteAbilitate(ByVal str1 As String, ByVal str2 As String, ByVal strChild As String, ByVal n1 As Integer, ByVal n2 As Integer, ByVal n3 As Integer, _
+                                 ByVal n4 As Integer, ByVal n5 As Integer, ByVal n6 As Integer, ByRef ds As DataSet)
+        If ds.Tables.Contains("DITTE") Then ds.Tables.Remove("DITTE")
+        Dim dtt As DataTable = oApp.Db.OpenRecordset("SELECT codditt AS tb_codice, tb_azrags1 FROM tabanaz ORDER BY codditt")
+        dtt.TableName = "DITTE"
+        ds.Tables.Add(dtt)
+    End Sub
+#End Region
+
 #Region "Menu dock"
     Public Function GetNewItemDock(ByVal nMenu As Integer) As Integer
         Return NTSCInt(oApp.DbAp.ExecuteScalar("SELECT COALESCE(MAX(mnoliv2pr), 0) FROM menuoper WHERE mnoopnome = @p0 AND mnolivellopr = 2 AND mnoliv1pr = @p1", oApp.User.Nome, nMenu))

@@ -6,7 +6,7 @@ Public Module CLN__STD
 
     Public Function GetSettingReg(ByVal strApp As String, ByVal strSection As String, ByVal strKey As String, ByVal strDefault As String) As String
         Try
-            Using oKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\" & strApp & "\" & strSection)
+            Using oKey As Microsoft.Win32.RegistryKey = RegRoot().OpenSubKey("Software\" & strApp & "\" & strSection)
                 If oKey Is Nothing Then Return strDefault
                 Return NTSCStr(oKey.GetValue(strKey, strDefault))
             End Using
@@ -16,7 +16,7 @@ Public Module CLN__STD
     End Function
 
     Public Sub SaveSettingReg(ByVal strApp As String, ByVal strSection As String, ByVal strKey As String, ByVal strValue As String)
-        Using oKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\" & strApp & "\" & strSection)
+        Using oKey As Microsoft.Win32.RegistryKey = RegRoot().CreateSubKey("Software\" & strApp & "\" & strSection)
             oKey.SetValue(strKey, strValue)
         End Using
     End Sub
@@ -76,5 +76,61 @@ Public Module CLN__STD
         Catch
             Return False
         End Try
+    End Function
+
+    ''' <summary>1 = the settings of GetSettingReg/SaveSettingReg are kept per user (HKCU), 0 = per machine (HKLM).</summary>
+    Public Function GetSettingRegPerUser() As Integer
+        Using oKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\Business")
+            If oKey Is Nothing Then Return 1
+            Return NTSCInt(oKey.GetValue("PerUser", "1"))
+        End Using
+    End Function
+
+    Private Function RegRoot() As Microsoft.Win32.RegistryKey
+        Return IIf(GetSettingRegPerUser() = 1, Microsoft.Win32.Registry.CurrentUser, Microsoft.Win32.Registry.LocalMachine)
+    End Function
+
+    Private Sub CopiaChiave(ByVal oDa As Microsoft.Win32.RegistryKey, ByVal oA As Microsoft.Win32.RegistryKey)
+        For Each strNome As String In oDa.GetValueNames
+            oA.SetValue(strNome, oDa.GetValue(strNome))
+        Next
+        For Each strSub As String In oDa.GetSubKeyNames
+            Using oSubDa As Microsoft.Win32.RegistryKey = oDa.OpenSubKey(strSub), oSubA As Microsoft.Win32.RegistryKey = oA.CreateSubKey(strSub)
+                CopiaChiave(oSubDa, oSubA)
+            End Using
+        Next
+    End Sub
+
+    ''' <summary>Moves the settings of the profile to the per-user (bPerUser) or per-machine registry.</summary>
+    Public Function SettingRegChange(ByVal strApp As String, ByVal strProfilo As String, ByVal bPerUser As Boolean) As Boolean
+        Try
+            If (GetSettingRegPerUser() = 1) = bPerUser Then Return True
+            Dim strChiave As String = "Software\" & strApp & "\" & strProfilo
+            Dim oDa As Microsoft.Win32.RegistryKey = RegRoot()
+            Dim oA As Microsoft.Win32.RegistryKey = IIf(bPerUser, Microsoft.Win32.Registry.CurrentUser, Microsoft.Win32.Registry.LocalMachine)
+            Using oKeyDa As Microsoft.Win32.RegistryKey = oDa.OpenSubKey(strChiave)
+                If Not oKeyDa Is Nothing Then
+                    Using oKeyA As Microsoft.Win32.RegistryKey = oA.CreateSubKey(strChiave)
+                        CopiaChiave(oKeyDa, oKeyA)
+                    End Using
+                    oDa.DeleteSubKeyTree(strChiave)
+                End If
+            End Using
+            Using oKey As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.CreateSubKey("Software\Business")
+                oKey.SetValue("PerUser", IIf(bPerUser, "1", "0"))
+            End Using
+            Return True
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Critical)
+            Return False
+        End Try
+    End Function
+
+    Public Function IsWindowsUser() As Boolean
+        Return Not New System.Security.Principal.WindowsPrincipal(System.Security.Principal.WindowsIdentity.GetCurrent()).IsInRole(System.Security.Principal.WindowsBuiltInRole.Administrator)
+    End Function
+
+    Public Function CStrSQL(ByVal strVal As String) As String
+        Return "'" & strVal.Replace("'", "''") & "'"
     End Function
 End Module

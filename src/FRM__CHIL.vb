@@ -56,6 +56,10 @@ Public Class FRM__CHIL
         Return Nothing
     End Function
 
+    Public Sub ValidaLastControl()
+        Me.Validate()
+    End Sub
+
     Public Function IsMyThrowRemoteEvent() As Boolean
         Return False
     End Function

@@ -1,0 +1,48 @@
+Public Class FRM__SCOPTest
+    Private Function Apri(ByRef oApp As AppProva) As FRM__SCOP
+        Dim oMenu As CLE__MENU = ApriMenu("", oApp)
+        Dim fmScop As New FRM__SCOP
+        fmScop.Init(oMenu, Nothing, Nothing, Nothing)
+        fmScop.Show()
+        Application.DoEvents()
+        Return fmScop
+    End Function
+
+    <Fact>
+    Public Sub AccessoConNomeEPasswordGiusti()
+        Ui.Run(Sub()
+                   Dim oApp As AppProva = Nothing
+                   Dim fmScop As FRM__SCOP = Apri(oApp)
+                   fmScop.edNome.Text = "Admin"
+                   fmScop.edPwd.Text = "admin"
+                   fmScop.cmdProcedi.PerformClick()
+                   Assert.Equal(2, fmScop.grvAziende.RowCount)
+                   Assert.Equal("sytavanaz1", fmScop.grvAziende.GetFocusedRowCellValue(fmScop.AzCodaz))
+                   fmScop.cmdProcedi.PerformClick()
+                   Assert.Equal("admin", fmScop.gstrUtente)
+                   Assert.Equal("sytavanaz1", fmScop.gstrAzienda)
+                   Assert.False(fmScop.Visible)
+                   Assert.Empty(oApp.lMessaggi)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub OperatoriRifiutatiConIlMessaggioDelCodice()
+        Ui.Run(Sub()
+                   Dim oApp As AppProva = Nothing
+                   Dim fmScop As FRM__SCOP = Apri(oApp)
+                   For Each aProva As String() In {New String() {"", "", "Indicare il nome operatore"},
+                                                   New String() {"admin", "sbagliata", "inesistente oppure la password non è corretta"},
+                                                   New String() {"nessuno", "x", "inesistente oppure la password non è corretta"},
+                                                   New String() {"rossi", "rossi", "non è abilitato"},
+                                                   New String() {"verdi", "verdi", "password scaduta"}}
+                       oApp.lMessaggi.Clear()
+                       fmScop.edNome.Text = aProva(0)
+                       fmScop.edPwd.Text = aProva(1)
+                       fmScop.cmdProcedi.PerformClick()
+                       Assert.Contains(aProva(2), Assert.Single(oApp.lMessaggi))
+                       Assert.True(fmScop.Visible)
+                   Next
+               End Sub)
+    End Sub
+End Class
