@@ -76,7 +76,7 @@ Public Class CLE__APP
     End Sub
 
     Public Function Tr(ByVal oForm As Object, ByVal nId As Long, ByVal strTesto As String) As String
-        Return strTesto
+        Return strTesto.Replace("|", "")
     End Function
 
     Public Overridable Function MsgBox(ByVal strMsg As String, ByVal nButtons As MessageBoxButtons, ByVal nIcon As MessageBoxIcon, ByVal nDefault As MessageBoxDefaultButton) As DialogResult

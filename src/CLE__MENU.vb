@@ -78,6 +78,10 @@ Public Class CLE__MENU
             oApp.User.Nome = ".." & nCheck.ToString
             Return False
         End If
+        If oApp.Db.Nome = "" Then
+            oApp.Db.Nome = NTSCStr(dttOperat.Rows(0)!opazdefault)
+            If oApp.Db.Nome = "" Then oApp.Db.Nome = NTSCStr(oApp.DbAp.ExecuteScalar("SELECT MIN(oacodaz) FROM operazi WHERE oaopnome = @p0", oApp.User.Nome))
+        End If
         Return True
     End Function
 
@@ -87,8 +91,8 @@ Public Class CLE__MENU
             If Not TestMenuAvviabile("", "", 0) Then Return False
             Dim nCheck As Integer = CheckOperatore(oApp.User.Nome, oApp.User.Pwd, oApp.User.Nome)
             Dim dr As DataRow = dttOperat.Rows(0)
-            oApp.User.NetOnly = NTSCStr(dr!opnetonly) = "S"
-            oApp.User.SocialUser = NTSCStr(dr!opsocialuser)
+            oApp.User.NetOnly = True
+            oApp.User.SocialUser = NTSCStr(dr!opsutipouser)
             oApp.User.CodGruppo = NTSCStr(dr!opgruppo)
             oApp.User.Gruppo = NTSCStr(dr!opgruppo)
 
@@ -98,8 +102,8 @@ Public Class CLE__MENU
                 strErr = "Impossibile aprire il database " & oApp.Db.Nome
                 Return False
             End If
-            Dim dttDitte As DataTable = oApp.Db.OpenRecordset("SELECT tb_coditt FROM tabanaz ORDER BY tb_coditt")
-            If oApp.Ditta = "" And dttDitte.Rows.Count > 0 Then oApp.SetDittaCorrente(NTSCStr(dttDitte.Rows(0)!tb_coditt))
+            Dim dttDitte As DataTable = oApp.Db.OpenRecordset("SELECT codditt FROM tabanaz ORDER BY codditt")
+            If oApp.Ditta = "" And dttDitte.Rows.Count > 0 Then oApp.SetDittaCorrente(NTSCStr(dttDitte.Rows(0)!codditt))
             If nCheck = 2 Then oApp.User.Nome = "..2" & oApp.User.Nome
             Return True
         Catch ex As Exception

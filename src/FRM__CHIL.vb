@@ -31,10 +31,19 @@ Public Class FRM__CHIL
 
     Protected Overrides Sub OnActivated(ByVal e As EventArgs)
         MyBase.OnActivated(e)
-        If Not bActivatedFirst Then
-            bActivatedFirst = True
-            RaiseEvent ActivatedFirst(Me, e)
-        End If
+        OnActivatedFirst(e)
+    End Sub
+
+    ' Where the window system activates no window (no window manager), the first showing counts.
+    Protected Overrides Sub OnShown(ByVal e As EventArgs)
+        MyBase.OnShown(e)
+        OnActivatedFirst(e)
+    End Sub
+
+    Private Sub OnActivatedFirst(ByVal e As EventArgs)
+        If bActivatedFirst Then Return
+        bActivatedFirst = True
+        RaiseEvent ActivatedFirst(Me, e)
     End Sub
 
     Public NTSLastControlFocussed As Control = Nothing

@@ -46,3 +46,52 @@ Public Class FRM__SCOPTest
                End Sub)
     End Sub
 End Class
+
+Public Class FRM__SCOPAziendaTest
+    <Fact>
+    Public Sub LinguaRicordataPerPc()
+        Ui.Run(Sub()
+                   Dim oApp As AppProva = Nothing
+                   Dim oMenu As CLE__MENU = ApriMenu("", oApp)
+                   For Each strLingua As String In {"1", "0"}
+                       Dim fmScop As New FRM__SCOP
+                       fmScop.Init(oMenu, Nothing, Nothing, Nothing)
+                       fmScop.Show()
+                       Application.DoEvents()
+                       Assert.True(fmScop.cbLingua.Visible)
+                       Assert.NotEqual(strLingua, fmScop.cbLingua.SelectedValue)
+                       fmScop.cbLingua.SelectedValue = strLingua
+                       Assert.Equal(CInt(strLingua), oApp.User.Lingua)
+                       fmScop.edNome.Text = "admin"
+                       fmScop.edPwd.Text = "admin"
+                       fmScop.cmdProcedi.PerformClick()
+                       fmScop.cmdProcedi.PerformClick()
+                       fmScop.Dispose()
+                       Assert.Equal(strLingua, oMenu.GetSettingBus("OPZIONI", ".", ".", "ScopLanguage_" & oMenu.CpuGetPcName, "0", " ", "0"))
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CambioAziendaConNomeBloccato()
+        Ui.Run(Sub()
+                   Dim oApp As AppProva = Nothing
+                   Dim oMenu As CLE__MENU = Entra("admin", oApp)
+                   Dim fmScop As New FRM__SCOP
+                   fmScop.Init(oMenu, Nothing, Nothing, Nothing)
+                   fmScop.edNome.Text = oApp.User.Nome
+                   fmScop.edPwd.Text = oApp.User.Pwd
+                   fmScop.fmUser.Enabled = False
+                   fmScop.cbCaratteri.Visible = False
+                   fmScop.cmdBrowse.Visible = False
+                   fmScop.Show()
+                   fmScop.Activate()
+                   Application.DoEvents()
+                   Assert.Equal(oApp.Db.Nome, fmScop.grvAziende.GetFocusedRowCellValue(fmScop.AzCodaz))
+                   fmScop.grvAziende.FocusedRowHandle = 1
+                   fmScop.cmdProcedi.PerformClick()
+                   Assert.Equal("sytavanaz2", fmScop.gstrAzienda)
+                   Assert.Equal("admin", fmScop.gstrUtente)
+               End Sub)
+    End Sub
+End Class
