@@ -37,13 +37,13 @@ Partial Public Class FRMESEGUI
         ' Six characters or fewer are treated as part of a name: the first DLL in the program
         ' folder whose name ends with that text is taken, so "ABCDEF" may become "BSABCDEF".
         If cbEsegui.Text.Length <= 6 Then
-            Programmi = System.IO.Directory.GetFiles(oApp.Dir, "*" & Me.cbEsegui.Text & ".DLL")
+            Programmi = System.IO.Directory.GetFiles(oApp.Dir, "*" & Me.cbEsegui.Text & ".dll")
             If Programmi.Length > 0 Then
                 Programmi(0) = Programmi(0).Substring(0, Programmi(0).Length - 4)
-                nPos = Programmi(0).IndexOf("\")
+                nPos = Programmi(0).IndexOf(System.IO.Path.DirectorySeparatorChar)
                 Do While nPos > -1
                     Programmi(0) = Programmi(0).Substring(nPos + 1)
-                    nPos = Programmi(0).IndexOf("\")
+                    nPos = Programmi(0).IndexOf(System.IO.Path.DirectorySeparatorChar)
                 Loop
                 cbEsegui.Text = Programmi(0).ToUpper
             Else
