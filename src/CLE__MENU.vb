@@ -227,6 +227,226 @@ Public Class CLE__MENU
 #End Region
 
 #Region "Social"
+    Public oSocialColorButton As Color
+    Public oSocialColorTitle As Color
+    Public oSocialColorBack As Color
+    Public oSocialColorBackAlt As Color
+    Public oSocialColorButtonSelected As Color
+    Public oSocialColorButtonOver As Color
+    Public oSocialColorText As Color
+
+    Public dsSocial As New DataSet
+    Public dttSocialDitte As DataTable = Nothing
+    Public bSocialforzaRefreshMessaggi As Boolean = False
+    Public oCleComm As Object = Nothing
+
+    Public Function getImagesDir() As String
+        Return oApp.ChildImageDir & System.IO.Path.DirectorySeparatorChar
+    End Function
+
+    Public Sub timerDSCache_Elapsed(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs)
+        dttSocialDitte = Nothing
+        oApp.dtDSSharedDate = Now
+    End Sub
+
+    Public Sub LeggiOpzioniRegistroGlobali()
+        oApp.Style = GetSettingBus("BS--MENU", "OPZIONI", ".", "Skin", "", " ", "")
+        oApp.bSuonoMsgBox = CBool(GetSettingBus("OPZIONI", ".", ".", "BeepSuMessaggio", "-1", ".", "-1"))
+    End Sub
+
+    Public Function ModuliDittaDitt(ByVal strDitta As String) As Integer
+        Return NTSCInt(oApp.Db.ExecuteScalar("SELECT tb_azmoduli FROM tabanaz WHERE codditt = @p0", strDitta))
+    End Function
+
+    Public Function ModuliSupDittaDitt(ByVal strDitta As String) As Integer
+        Return NTSCInt(oApp.Db.ExecuteScalar("SELECT tb_azmodsup FROM tabanaz WHERE codditt = @p0", strDitta))
+    End Function
+
+    ''' <summary>strDitta = "": table of the administrative database; otherwise the rows of that firm in the company database.</summary>
+    Public Function LeggiTabellaSemplice(ByVal strDitta As String, ByVal strTabella As String, ByRef ds As DataSet) As Boolean
+        If Not System.Text.RegularExpressions.Regex.IsMatch(strTabella, "^\w+$") Then Return False
+        If ds Is Nothing Then ds = New DataSet
+        If ds.Tables.Contains(strTabella) Then ds.Tables.Remove(strTabella)
+        Dim dtt As DataTable
+        If strDitta = "" Then
+            dtt = oApp.DbAp.OpenRecordset("SELECT * FROM " & strTabella.ToLower & " ORDER BY 1")
+        Else
+            dtt = oApp.Db.OpenRecordset("SELECT * FROM " & strTabella.ToLower & " WHERE codditt = @p0 ORDER BY 1", strDitta)
+        End If
+        dtt.TableName = strTabella
+        ds.Tables.Add(dtt)
+        Return True
+    End Function
+
+    Public Sub SocialGetData()
+        Dim ds As New DataSet
+        Dim dtt As DataTable = oApp.DbAp.OpenRecordset("SELECT opnome AS ""opNome"", opdescont AS ""opDescont"", opdescont2 AS ""opDescont2"", opsuimage AS ""opSuImage"", " & _
+                                                       "opsutipouser AS ""opSutipouser"", opsumail AS ""opSumail"" FROM operat WHERE opnome = @p0", oApp.User.Nome)
+        dtt.TableName = "OPERAT"
+        ds.Tables.Add(dtt)
+        dtt = oApp.Db.OpenRecordset("SELECT codditt, tb_azrags1 FROM tabanaz WHERE codditt = @p0", oApp.Ditta)
+        dtt.TableName = "TABANAZ"
+        ds.Tables.Add(dtt)
+        dsSocial = ds
+    End Sub
+
+    Public Function SocialGetDitte() As DataTable
+        If dttSocialDitte Is Nothing Then dttSocialDitte = oApp.Db.OpenRecordset("SELECT codditt, tb_azrags1 FROM tabanaz ORDER BY codditt")
+        Return dttSocialDitte
+    End Function
+
+    Public Sub SocialSaveUserImage(ByVal strUser As String, ByVal strFileName As String)
+        oApp.DbAp.Execute("UPDATE operat SET opsuimage = @p0 WHERE opnome = @p1", strFileName, strUser)
+    End Sub
+
+    ''' <summary>A password other than the one stored (encrypted) is taken as a new one in clear and encrypted.</summary>
+    Public Function SocialSalvaUser(ByVal dr As DataRow) As Boolean
+        If dr Is Nothing Then Return False
+        Try
+            Dim strPwd As String = NTSCStr(dr!oppasswd)
+            If strPwd <> NTSCStr(oApp.DbAp.ExecuteScalar("SELECT oppasswd FROM operat WHERE opnome = @p0", NTSCStr(dr!opnome))) Then PwdCript(strPwd, strPwd)
+            Return oApp.DbAp.Execute("UPDATE operat SET opdescont = @p0, opdescont2 = @p1, opsumail = @p2, oppasswd = @p3, opsutipouser = @p4, opsuimage = @p5 WHERE opnome = @p6", _
+                                     NTSCStr(dr!opdescont), NTSCStr(dr!opdescont2), NTSCStr(dr!opsumail), strPwd, NTSCStr(dr!opsutipouser), NTSCStr(dr!opsuimage), NTSCStr(dr!opnome)) > 0
+        Catch ex As Exception
+            CLN__STD.GestError(ex, Nothing, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Return False
+        End Try
+    End Function
+
+    Public Sub SocialScollegaUser(ByVal strOpNome As String)
+        oApp.DbAp.Execute("UPDATE operat SET opsutipouser = 'N' WHERE opnome = @p0", strOpNome)
+    End Sub
+
+    Public Sub SocialCancellaUser(ByVal strOpNome As String)
+        oApp.DbAp.Execute("DELETE FROM operat WHERE opnome = @p0 AND opsutipouser <> 'I'", strOpNome)
+    End Sub
+
+    Public Sub SocialCancellaRelaz(ByVal strUser1 As String, ByVal strUser2 As String)
+        oApp.DbAp.Execute("DELETE FROM surelaz WHERE (sr_opnome = @p0 AND sr_opnome2 = @p1) OR (sr_opnome = @p1 AND sr_opnome2 = @p0)", strUser1, strUser2)
+    End Sub
+
+    Public Function SocialCaricaUserRelaz(ByVal strOpNome As String, ByRef dtt As DataTable) As Boolean
+        dtt = oApp.DbAp.OpenRecordset("SELECT o.opnome AS ""opNome"", o.opdescont AS ""opDescont"", o.opdescont2 AS ""opDescont2"", o.opsutipouser AS ""opSutipouser"" " & _
+                                      "FROM surelaz r JOIN operat o ON o.opnome = r.sr_opnome2 WHERE r.sr_opnome = @p0 ORDER BY o.opdescont, o.opdescont2, o.opnome", strOpNome)
+        Return True
+    End Function
+
+    ''' <summary>Default notification settings of the operator: rows chiave, valore.</summary>
+    Public Sub SocialLeggiDefault(ByRef dtt As DataTable)
+        dtt = oApp.DbAp.OpenRecordset("SELECT rgchiave AS chiave, rgvalore AS valore FROM registro WHERE rgprogr = @p0 AND rgsez = @p1 AND rgsottosez = '.' AND rgopnome = @p2 ORDER BY rgchiave", _
+                                      "BS--SOCI", "PERMESSI", oApp.User.Nome)
+    End Sub
+
+    Public Sub SocialSalvaDefault(ByVal dtt As DataTable)
+        If dtt Is Nothing Then Return
+        For Each dr As DataRow In dtt.Rows
+            If dr.RowState = DataRowState.Deleted Then Continue For
+            SaveSettingBus("BS--SOCI", "PERMESSI", ".", NTSCStr(dr!chiave), NTSCStr(dr!valore), " ", "SSS", "NNN", "NNN")
+        Next
+    End Sub
+
+    Public Sub SocialRicercaArticoli(ByVal strTesto As String, ByRef dtt As DataTable)
+        dtt = oApp.Db.OpenRecordset("SELECT codditt, ar_codart, ar_descr FROM artico WHERE ar_codart ILIKE '%' || @p0 || '%' OR ar_descr ILIKE '%' || @p0 || '%' " & _
+                                    "ORDER BY codditt, ar_codart", strTesto.Trim)
+    End Sub
+
+    Public Sub SocialRicercaConti(ByVal strTesto As String, ByRef dtt As DataTable)
+        dtt = oApp.Db.OpenRecordset("SELECT codditt, an_conto, an_tipo, an_descr1 FROM anagra WHERE an_descr1 ILIKE '%' || @p0 || '%' OR an_conto::text LIKE '%' || @p0 || '%' " & _
+                                    "ORDER BY codditt, an_conto", strTesto.Trim)
+    End Sub
+
+    ''' <summary>The company database holds no documents: always an empty table with the columns callers read.</summary>
+    Public Sub SocialRicercaDocumenti(ByVal strTesto As String, ByRef dtt As DataTable)
+        dtt = New DataTable
+        dtt.Columns.Add("codditt", GetType(String))
+        dtt.Columns.Add("ar_codart", GetType(String))
+    End Sub
+
+    Public Sub SocialCercaListe(ByRef dtt As DataTable)
+        dtt = oApp.DbAp.OpenRecordset("SELECT tb_codsuli, tb_dessuli FROM tabsuli WHERE tb_opnome = @p0 ORDER BY tb_codsuli", oApp.User.Nome)
+    End Sub
+
+    Public Sub SocialCreaNuovaLista()
+        oApp.DbAp.Execute("INSERT INTO tabsuli (tb_dessuli, tb_opnome) VALUES (@p0, @p1)", "Nuova lista", oApp.User.Nome)
+    End Sub
+
+    ''' <summary>
+    ''' bNuove = False: the operator's relations (of list lLista when > 0); True: the other social users not yet related.
+    ''' Both filtered by strTesto on name and description.
+    ''' </summary>
+    Public Sub SocialCercaRelazioni(ByVal strTesto As String, ByVal bNuove As Boolean, ByVal lLista As Integer, ByRef dttUser As DataTable)
+        Dim strSql As String = "SELECT o.opnome AS ""opNome"", o.opdescont AS ""opDescont"", o.opdescont2 AS ""opDescont2"", o.opsutipouser AS ""opSutipouser"", o.opsuimage AS ""opSuImage"" "
+        If bNuove Then
+            strSql &= "FROM operat o WHERE o.opnome <> @p0 AND o.opsutipouser <> 'N' AND o.opabil = 'S' " & _
+                      "AND NOT EXISTS (SELECT 1 FROM surelaz r WHERE r.sr_opnome = @p0 AND r.sr_opnome2 = o.opnome) "
+        Else
+            strSql &= "FROM surelaz r JOIN operat o ON o.opnome = r.sr_opnome2 WHERE r.sr_opnome = @p0 AND (@p1 <= 0 OR r.sr_codsuli = @p1) "
+        End If
+        strSql &= "AND (@p2 = '' OR o.opnome ILIKE '%' || @p2 || '%' OR (o.opdescont || ' ' || o.opdescont2) ILIKE '%' || @p2 || '%' " & _
+                  "OR (o.opdescont2 || ' ' || o.opdescont) ILIKE '%' || @p2 || '%') ORDER BY o.opdescont, o.opdescont2, o.opnome"
+        dttUser = oApp.DbAp.OpenRecordset(strSql, oApp.User.Nome, lLista, strTesto.Trim)
+    End Sub
+
+    ''' <summary>The last lNum posts of the operator and of the users related to him, latest update first; dttFiltri (column spt_opnome) keeps only those authors.</summary>
+    Public Function SocialGetNotizie(ByVal lNum As Integer, ByVal dttFiltri As DataTable, ByRef dtt As DataTable) As Boolean
+        Dim strSql As String = "SELECT spt_postid, spt_opnome, spt_dtorpost, spt_ultagg, spt_testo FROM supost " & _
+                               "WHERE (spt_opnome = @p0 OR spt_opnome IN (SELECT sr_opnome2 FROM surelaz WHERE sr_opnome = @p0)) "
+        Dim lAutori As New List(Of String)
+        If Not dttFiltri Is Nothing AndAlso dttFiltri.Columns.Contains("spt_opnome") Then
+            For Each dr As DataRow In dttFiltri.Rows
+                If dr.RowState <> DataRowState.Deleted Then lAutori.Add(NTSCStr(dr!spt_opnome))
+            Next
+        End If
+        If lAutori.Count > 0 Then strSql &= "AND spt_opnome = ANY(@p2) "
+        strSql &= "ORDER BY spt_ultagg DESC, spt_postid DESC LIMIT @p1"
+        dtt = oApp.DbAp.OpenRecordset(strSql, oApp.User.Nome, lNum, lAutori.ToArray)
+        Return True
+    End Function
+
+    ''' <summary>The last nVisibili messages sent or received by the operator, latest first.</summary>
+    Public Function SocialGetMessaggi(ByRef dttMsg As DataTable, ByVal nVisibili As Integer, ByRef dttButtons As DataTable, ByRef bBtnRed As Boolean) As Boolean
+        dttMsg = oApp.DbAp.OpenRecordset("SELECT m.id AS ""ID"", m.last_update AS ""LAST_UPDATE"", m.em_opnome, m.em_dtorsent, m.em_testomsg FROM sumess m " & _
+                                         "WHERE m.em_opnome = @p0 OR EXISTS (SELECT 1 FROM sumessd d WHERE d.id = m.id AND d.em_opdest = @p0) " & _
+                                         "ORDER BY m.last_update DESC, m.id DESC LIMIT @p1", oApp.User.Nome, nVisibili)
+        Return True
+    End Function
+
+    ''' <summary>Enabled operators of the current company, whose agenda can be shown.</summary>
+    Public Sub SocialGetUserAgenda(ByVal strDitta As String, ByRef dtt As DataTable)
+        dtt = oApp.DbAp.OpenRecordset("SELECT o.opnome AS ""opNome"", o.opdescont AS ""opDescont"", o.opdescont2 AS ""opDescont2"" FROM operat o " & _
+                                      "JOIN operazi z ON z.oaopnome = o.opnome WHERE lower(z.oacodaz) = lower(@p0) AND o.opabil = 'S' ORDER BY o.opnome", oApp.Db.Nome)
+    End Sub
+
+    ''' <summary>
+    ''' Activities of the firm between the two dates (actual date when done), of strOperat ("" = all):
+    ''' those linked to a call when bChiamate, the others when bAppuntamenti or bAttivita.
+    ''' </summary>
+    Public Function SocialGetDataAgenda(ByVal strDitta As String, ByVal strDaData As String, ByVal strAData As String, ByVal strOperat As String, _
+                                        ByVal bAppuntamenti As Boolean, ByVal bChiamate As Boolean, ByVal bAttivita As Boolean, ByRef dtt As DataTable) As Boolean
+        dtt = oApp.Db.OpenRecordset("SELECT c.codditt, c.ca_codcrac, COALESCE(h.op_codchia, 0) AS op_codchia, c.ca_oggetto, c.ca_note, c.ca_luogo, c.ca_opnomeinc, " & _
+            "c.ca_opnomeinc AS xx_operat, c.ca_dataprev, c.ca_oraprev, c.ca_temppr, COALESCE(p.cap_status, 'D') AS cap_status, p.cap_dataes, " & _
+            "COALESCE(p.cap_oraes, 0) AS cap_oraes, COALESCE(p.cap_tempes, 0) AS cap_tempes, COALESCE(t.tb_color, 0) AS tb_color, " & _
+            "COALESCE(l.le_codlead, 0) AS le_codlead, COALESCE(l.le_descr1, '') AS le_descr1, COALESCE(l.le_indir, '') AS le_indir, COALESCE(l.le_citta, '') AS le_citta, " & _
+            "COALESCE(l.le_telef, '') AS le_telef, COALESCE(l.le_faxtlx, '') AS le_faxtlx, COALESCE(l.le_cell, '') AS le_cell, COALESCE(l.le_email, '') AS le_email " & _
+            "FROM cracti c LEFT JOIN cractp p ON p.codditt = c.codditt AND p.cap_codcrac = c.ca_codcrac " & _
+            "LEFT JOIN tabtpac t ON t.codditt = c.codditt AND t.tb_codtpac = c.ca_codtpac " & _
+            "LEFT JOIN lead l ON l.codditt = c.codditt AND l.le_codlead = c.ca_codlead " & _
+            "LEFT JOIN chiamate h ON h.codditt = c.codditt AND h.op_codcrac = c.ca_codcrac " & _
+            "WHERE c.codditt = @p0 AND (CASE WHEN p.cap_status = 'E' THEN p.cap_dataes ELSE c.ca_dataprev END) BETWEEN @p1 AND @p2 " & _
+            "AND (@p3 = '' OR lower(c.ca_opnomeinc) = lower(@p3)) AND ((h.op_codchia IS NULL AND @p4) OR (h.op_codchia IS NOT NULL AND @p5)) " & _
+            "ORDER BY c.ca_dataprev, c.ca_oraprev, c.ca_codcrac", _
+            strDitta, NTSCDate(strDaData).Date, NTSCDate(strAData).Date, strOperat.Trim, bAppuntamenti Or bAttivita, bChiamate)
+        Return True
+    End Function
+
+    ''' <summary>The operator's next three activities to do in the current firm.</summary>
+    Public Function GetProssimeAttivit(ByRef dtt As DataTable) As Boolean
+        dtt = oApp.Db.OpenRecordset("SELECT c.codditt, c.ca_codcrac, to_char(c.ca_dataprev, 'DD/MM/YYYY') || ' ' || replace(to_char(c.ca_oraprev, 'FM00.00'), '.', ':') AS xx_riga1, " & _
+            "c.ca_oggetto AS xx_riga2, c.ca_note AS xx_descr FROM cracti c LEFT JOIN cractp p ON p.codditt = c.codditt AND p.cap_codcrac = c.ca_codcrac " & _
+            "WHERE c.codditt = @p0 AND lower(c.ca_opnomeinc) = lower(@p1) AND COALESCE(p.cap_status, 'D') = 'D' AND c.ca_dataprev >= CURRENT_DATE " & _
+            "ORDER BY c.ca_dataprev, c.ca_oraprev, c.ca_codcrac LIMIT 3", oApp.Ditta, oApp.User.Nome)
+        Return True
+    End Function
 #End Region
 
 #Region "Menu dock"
