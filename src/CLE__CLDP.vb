@@ -6,6 +6,7 @@ Public Class CLE__CLDP
     Public bPar1 As Boolean = False
     Public bPar2 As Boolean = False
     Public bPar5 As Boolean = False
-    Public dPar1 As Date = Nothing
-    Public dPar2 As Date = Nothing
+    Public dPar1 As Decimal = 0
+    Public dPar2 As Decimal = 0
+    Public ctlPar1 As Object = Nothing
 End Class

@@ -112,10 +112,11 @@ Public Class CLE__MENU
         End Try
     End Function
 
-    Public Sub Start(ByRef strQuestion As String)
+    Public Function Start(ByRef strQuestion As String) As Boolean
         Progresso("Avvio")
         strQuestion = ""
-    End Sub
+        Return True
+    End Function
 
     Public Sub Fine(ByVal bAsk As Boolean)
         If oApp Is Nothing Then Return
@@ -601,6 +602,7 @@ Public Class CLE__MENU
         If strDitta = "" Then strDitta = NTSCStr(oDb.ExecuteScalar("SELECT MIN(codditt) FROM tabanaz"))
         oApp.Db = oDb
         oApp.SetDittaCorrente(strDitta)
+        dttSocialDitte = Nothing
         Return True
     End Function
 
@@ -635,6 +637,10 @@ Public Class CLE__MENU
     Public Function CheckLiveUpdateAbilitato(ByVal bMsg As Boolean) As Boolean
         Return GetSettingReg("Business", oApp.Profilo & "\Busagg", "BusAggLive", "N") <> "N"
     End Function
+
+    Public Sub AvviaLiveUpdate(ByVal bInterattivo As Boolean)
+        ThrowRemoteEvent(New NTSEventArgs("BUSAGGLIVE", ""))
+    End Sub
 
     Public Function Remoting(ByVal strModulo As String, ByRef strServer As String, ByRef strPorta As String) As Boolean
         Return False
@@ -672,7 +678,77 @@ Public Class CLE__MENU
     End Sub
 #End Region
 
+#Region "Licenza e stampe"
+    Public Function InitFriend_CallWebService(ByVal bInterattivo As Boolean, ByVal bAcquista As Boolean, ByVal bAttiva As Boolean, ByVal bRevocaDisdetta As Boolean, _
+                                              ByVal strMatricola As String, ByVal strPIVA As String, ByVal strTel As String, ByVal strFax As String, ByVal strEmail As String, _
+                                              ByVal strProv As String, ByVal strCap As String, ByVal strCitta As String, ByVal strIndirizzo As String, ByVal nUtenti As Integer, _
+                                              ByVal strRagSocRiv As String, ByVal strLegaleRapp As String, ByVal strDesAttivita As String, ByVal strX As String) As Boolean
+        Dim strAzione As String = IIf(bAcquista, "ACQUISTO", IIf(bAttiva, "ATTIVAZIONE", IIf(bRevocaDisdetta, "REVOCADISDETTA", "VERIFICA"))).ToString
+        Dim hDati As New Dictionary(Of String, String) From {{"Matricola", strMatricola}, {"PartitaIva", strPIVA}, {"Tel", strTel}, {"Fax", strFax}, {"Email", strEmail}, _
+            {"Provincia", strProv}, {"Cap", strCap}, {"Citta", strCitta}, {"Indirizzo", strIndirizzo}, {"Utenti", nUtenti.ToString}, {"Rivenditore", strRagSocRiv}, _
+            {"LegaleRapp", strLegaleRapp}, {"Attivita", strDesAttivita}}
+        Dim strRisposta As String = ""
+        Dim bOk As Boolean = New ServizioLicenze.ServizioLicenze().Invia(strAzione, hDati, strRisposta)
+        If bInterattivo Then
+            If bOk Then oApp.MsgBoxInfo(strRisposta) Else oApp.MsgBoxErr(strRisposta)
+        End If
+        Return bOk
+    End Function
+
+    Public Function GetProvince(ByRef dtt As DataTable) As Boolean
+        dtt = oApp.DbAp.OpenRecordset("SELECT tb_codprov AS cod, tb_desprov AS val FROM tabprov ORDER BY tb_desprov")
+        Return True
+    End Function
+
+    Public ReadOnly Property CrpeVersion() As String
+        Get
+            Return CrystalDecisions.CrystalReports.Engine.PrintJobs.Versione
+        End Get
+    End Property
+
+    Public Sub ReportPECloseJob(ByVal nJob As Integer)
+        CrystalDecisions.CrystalReports.Engine.PrintJobs.Close(nJob)
+    End Sub
+
+    Public Sub ReportPEExportPreviewToPdf(ByVal nJob As Integer, ByVal strFile As String)
+        CrystalDecisions.CrystalReports.Engine.PrintJobs.Item(nJob).ExportToDisk(CrystalDecisions.Shared.ExportFormatType.PortableDocFormat, strFile)
+    End Sub
+#End Region
+
 #Region "Menu dock"
+    Public Function GetVociMenuDock(ByRef dtt As DataTable) As Boolean
+        dtt = oApp.DbAp.OpenRecordset("SELECT mnoliv1pr AS ""MnoLiv1pr"", mnodescr AS ""MnoDescr"" FROM menuoper WHERE mnoopnome = @p0 AND mnolivellopr = 2 AND mnoliv2pr = 0 ORDER BY mnoliv1pr", oApp.User.Nome)
+        Return True
+    End Function
+
+    Private Function SelectVociDock(ByVal strCampi As String) As String
+        Return "SELECT " & strCampi & " FROM menuoper o JOIN menu m ON m.mnlivello = o.mnolivello AND m.mnliv1 = o.mnoliv1 AND m.mnliv2 = o.mnoliv2 AND m.mnliv3 = o.mnoliv3 " & _
+               "WHERE o.mnoopnome = @p0 AND o.mnolivellopr = 2 AND o.mnoliv1pr = @p1 AND o.mnoliv2pr > 0 ORDER BY o.mnoliv2pr"
+    End Function
+
+    Public Function GetSubMenuDock(ByVal nMenu As Integer, ByRef dtt As DataTable) As Boolean
+        dtt = oApp.DbAp.OpenRecordset(SelectVociDock("o.mnodescr AS ""MnDescr"", m.mnprogr AS ""MnProgr"", m.mnparam AS ""MnParam"""), oApp.User.Nome, nMenu)
+        Return True
+    End Function
+
+    Public Function GetAvvioVeloceMenuDock(ByVal nMenu As Integer, ByRef dtt As DataTable) As Boolean
+        dtt = oApp.DbAp.OpenRecordset(SelectVociDock("CASE WHEN m.mnparam = '' THEN m.mnprogr ELSE m.mnprogr || '.' || m.mnparam END AS mnprogr"), oApp.User.Nome, nMenu)
+        Return True
+    End Function
+
+    Public Sub RenameMenuDock(ByVal nMenu As Integer, ByVal strNome As String)
+        oApp.DbAp.Execute("INSERT INTO menuoper (mnoopnome, mnolivellopr, mnoliv1pr, mnoliv2pr, mnodescr) VALUES (@p0, 2, @p1, 0, @p2) " & _
+                          "ON CONFLICT (mnoopnome, mnolivellopr, mnoliv1pr, mnoliv2pr) DO UPDATE SET mnodescr = @p2", oApp.User.Nome, nMenu, strNome)
+    End Sub
+
+    Public Sub DeleteItemDock(ByVal nMenu As Integer, ByVal strDescr As String)
+        If nMenu = 0 Then
+            oApp.DbAp.Execute("DELETE FROM recenti WHERE rcopnome = @p0 AND rcdescr = @p1", oApp.User.Nome, strDescr)
+            Return
+        End If
+        oApp.DbAp.Execute("DELETE FROM menuoper WHERE mnoopnome = @p0 AND mnolivellopr = 2 AND mnoliv1pr = @p1 AND mnoliv2pr > 0 AND mnodescr = @p2", oApp.User.Nome, nMenu, strDescr)
+    End Sub
+
     Public Function GetNewItemDock(ByVal nMenu As Integer) As Integer
         Return NTSCInt(oApp.DbAp.ExecuteScalar("SELECT COALESCE(MAX(mnoliv2pr), 0) FROM menuoper WHERE mnoopnome = @p0 AND mnolivellopr = 2 AND mnoliv1pr = @p1", oApp.User.Nome, nMenu))
     End Function

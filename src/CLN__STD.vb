@@ -46,13 +46,17 @@ Public Module CLN__STD
         Return New Date(1900, 1, 1)
     End Function
 
-    Public Function GestError(ByVal ex As Exception, ByVal frm As Object, ByVal strExtra As String, ByVal nInfoError As Integer, ByVal strErrorLogFile As String, ByVal bShow As Boolean) As String
+    Public Function GestError(ByVal ex As Exception, ByVal frm As Object, Optional ByVal strExtra As String = "", Optional ByVal nInfoError As Integer = 0, Optional ByVal strErrorLogFile As String = "", Optional ByVal bShow As Boolean = True) As String
         Dim strMsg As String = ex.Message & IIf(strExtra <> "", vbCrLf & strExtra, "").ToString
         Try
             If strErrorLogFile <> "" Then System.IO.File.AppendAllText(strErrorLogFile, Now.ToString & " " & ex.ToString & vbCrLf)
         Catch
         End Try
-        If bShow Then MsgBox(strMsg, MsgBoxStyle.Critical)
+        If bShow AndAlso TypeOf frm Is FRM__CHIL AndAlso Not CType(frm, FRM__CHIL).oApp Is Nothing Then
+            CType(frm, FRM__CHIL).oApp.MsgBoxErr(strMsg)
+        ElseIf bShow Then
+            MsgBox(strMsg, MsgBoxStyle.Critical)
+        End If
         Return strMsg
     End Function
 
@@ -132,5 +136,53 @@ Public Module CLN__STD
 
     Public Function CStrSQL(ByVal strVal As String) As String
         Return "'" & strVal.Replace("'", "''") & "'"
+    End Function
+
+    Public IsWebApp As Boolean = False
+
+    Public Function IsBis() As Boolean
+        Return False
+    End Function
+
+    Public Function IsWin64Bit() As Boolean
+        Return Environment.Is64BitProcess
+    End Function
+
+    <System.Runtime.InteropServices.DllImport("user32.dll")> _
+    Private Function GetSystemMetrics(ByVal nIndex As Integer) As Integer
+    End Function
+
+    Public Function IsWindowsTablet() As Boolean
+        Try
+            Return GetSystemMetrics(86) <> 0
+        Catch
+            Return False
+        End Try
+    End Function
+
+    Public Function IntSetDate(ByVal strData As String) As Date
+        Return Date.ParseExact(strData, "dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
+    End Function
+
+    ''' <summary>9.50 hours (hundredths) become 9.30 (hours.minutes).</summary>
+    Public Function ConvOra100Ora60(ByVal dOra As Decimal) As Decimal
+        Return Math.Truncate(dOra) + (dOra - Math.Truncate(dOra)) * 0.6D
+    End Function
+
+    Public Function ArrDbl(ByVal dVal As Decimal, ByVal nDec As Integer) As Decimal
+        Return Math.Round(dVal, nDec, MidpointRounding.AwayFromZero)
+    End Function
+
+    ''' <summary>Creates the entity of strEntity.dll (class "CL" + the name after its first letter, so BEXXSOCI gives CLEXXSOCI).</summary>
+    Public Function NTSIstanziaDll(ByVal strServerDir As String, ByVal strNetDir As String, ByVal strProgr As String, ByVal strEntity As String, _
+                                   ByRef oOut As Object, ByRef strErr As String, ByVal bX As Boolean, ByVal s1 As String, ByVal s2 As String) As Boolean
+        Try
+            Dim oAss As Reflection.Assembly = Reflection.Assembly.LoadFrom(System.IO.Path.Combine(dir, strEntity & ".dll"))
+            oOut = Activator.CreateInstance(oAss.GetTypes.First(Function(t) String.Compare(t.Name, "CL" & strEntity.Substring(1), True) = 0))
+            Return True
+        Catch ex As Exception
+            strErr = ex.Message
+            Return False
+        End Try
     End Function
 End Module

@@ -13,18 +13,6 @@ Partial Public Class FRMMENU
 
 #Region "Variabili"
 
-    <DllImport("SHELL32", CallingConvention:=CallingConvention.StdCall)> _
-    Private Shared Function SHAppBarMessage(ByVal dwMessage As Integer, ByRef pData As APPBARDATA) As UInteger
-    End Function
-
-    <DllImport("User32.dll", ExactSpelling:=True, charSet:=System.Runtime.InteropServices.CharSet.Auto)> _
-    Private Shared Function MoveWindow(ByVal hWnd As IntPtr, ByVal x As Integer, ByVal y As Integer, ByVal cx As Integer, ByVal cy As Integer, ByVal repaint As Boolean) As Boolean
-    End Function
-
-    <DllImport("User32.dll", charSet:=System.Runtime.InteropServices.CharSet.Auto)> _
-    Private Shared Function RegisterWindowMessage(ByVal msg As String) As Integer
-    End Function
-
 #End Region
 
     Private Sub liRecent_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles liRecent.MouseUp

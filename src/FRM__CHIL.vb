@@ -44,6 +44,7 @@ Public Class FRM__CHIL
         If bActivatedFirst Then Return
         bActivatedFirst = True
         RaiseEvent ActivatedFirst(Me, e)
+        NTSActiveFirstOccured = True
     End Sub
 
     Public NTSLastControlFocussed As Control = Nothing
@@ -64,6 +65,61 @@ Public Class FRM__CHIL
     Public Function NTSScriptExec(ByVal strEvento As String, ByVal oForm As Object, ByVal oArgs As Object) As Object
         Return Nothing
     End Function
+
+    Public NTSActiveFirstOccured As Boolean = False
+    Public NTSScript As Object = Nothing
+    Public CustomClass As Object = Nothing
+    Public Manager As DevExpress.XtraBars.BarManager = Nothing
+    Public bRemoting As Boolean = False
+    Public strRemoteServer As String = ""
+    Public strRemotePort As String = ""
+    Private WithEvents liAuto As ListBox = Nothing
+    Private ctrlAuto As Control = Nothing
+
+    ''' <summary>Shows under ctrl the rows of the form's autocomplete data whose xx_where holds strTesto; a pick writes tb_name into ctrl.</summary>
+    Public Sub AutocompleteShow(ByVal ctrl As Control, ByVal strTabName As String, ByVal strTesto As String, ByVal nLeft As Integer, ByVal nTop As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer)
+        Dim ds As New DataSet
+        If Not NTSGetDataAutocompletamento(strTabName, strTesto, False, ds) OrElse ds.Tables.Count = 0 Then Return
+        If liAuto Is Nothing Then
+            liAuto = New ListBox With {.Dock = DockStyle.Fill, .DisplayMember = "tb_desc", .ValueMember = "tb_name"}
+            frmAuto.Controls.Add(liAuto)
+        End If
+        If frmAuto.Parent Is Nothing Then Me.Controls.Add(frmAuto)
+        ctrlAuto = ctrl
+        liAuto.DataSource = New DataView(ds.Tables(0), "xx_where LIKE " & CStrSQL("%" & strTesto.Replace("[", "[[]").Replace("%", "[%]").Replace("*", "[*]") & "%"), "", DataViewRowState.CurrentRows)
+        frmAuto.SetBounds(nLeft, nTop + nHeight, Math.Max(nWidth, 300), 150)
+        frmAuto.Visible = liAuto.Items.Count > 0
+        frmAuto.BringToFront()
+    End Sub
+
+    Private Sub liAuto_Click(ByVal sender As Object, ByVal e As EventArgs) Handles liAuto.Click
+        If liAuto.SelectedValue Is Nothing Then Return
+        ctrlAuto.Text = NTSCStr(liAuto.SelectedValue)
+        frmAuto.Hide()
+        ctrlAuto.Focus()
+    End Sub
+
+    Public Function CheckInvokeCustomFunction(ByVal oCustom As Object, ByVal oForm As Object, ByVal oMetodo As Reflection.MethodBase, ByVal oIn As Object, ByRef oOut As Object) As Boolean
+        Return False
+    End Function
+
+    Public Sub NTSFormClearDataBinding(ByVal ctrl As Control)
+        ctrl.DataBindings.Clear()
+        For Each ctrlFiglio As Control In ctrl.Controls
+            NTSFormClearDataBinding(ctrlFiglio)
+        Next
+    End Sub
+
+    ''' <summary>Binds the Text of each control whose NTSDbField is "TABLE.Column" to that column of dc.</summary>
+    Public Sub NTSFormAddDataBinding(ByVal dc As BindingSource, ByVal ctrl As Control)
+        Dim oProp As Reflection.PropertyInfo = ctrl.GetType.GetProperty("NTSDbField")
+        If Not oProp Is Nothing AndAlso NTSCStr(oProp.GetValue(ctrl, Nothing)).Contains(".") Then
+            ctrl.DataBindings.Add("Text", dc, NTSCStr(oProp.GetValue(ctrl, Nothing)).Split("."c)(1))
+        End If
+        For Each ctrlFiglio As Control In ctrl.Controls
+            NTSFormAddDataBinding(dc, ctrlFiglio)
+        Next
+    End Sub
 
     Public Sub ValidaLastControl()
         Me.Validate()

@@ -257,3 +257,12 @@ INSERT INTO sumess (em_opnome, em_dtorsent, em_testomsg, last_update) VALUES
   ('mario',  now() - interval '1 hour',  'Ciao Giulia, te lo mando oggi',    now() - interval '1 hour');
 
 INSERT INTO sumessd (id, em_opdest) VALUES (1, 'mario'), (2, 'giulia');
+
+-- Province (GetProvince: cod = tb_codprov, val = tb_desprov).
+CREATE TABLE tabprov (
+  tb_codprov char(2)     NOT NULL PRIMARY KEY,
+  tb_desprov varchar(40) NOT NULL DEFAULT ''
+);
+
+INSERT INTO tabprov (tb_codprov, tb_desprov) VALUES
+  ('BG', 'Bergamo'), ('BO', 'Bologna'), ('MI', 'Milano'), ('NA', 'Napoli'), ('RM', 'Roma'), ('TO', 'Torino');
