@@ -14,7 +14,7 @@ Partial Public Class FRMMENU : Inherits FRM__CHIL
     ''' each get their own setup below. Any exception is logged by GestError and the rest of the
     ''' load is skipped.
     ''' </summary>
-    Public Overridable Sub FRMMENU_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Public Overridable Sub FRMMENU_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim nProcess As Integer = 0
         Try
             If oApp.AvvioRestrict Then
@@ -29,9 +29,9 @@ Partial Public Class FRMMENU : Inherits FRM__CHIL
                 If Not CLN__STD.IsBis Then
                     If Not oApp.Batch Then
                         If CLN__STD.FRIENDLY Then
-                            Me.NotifyIcon1.Icon = New System.Drawing.Icon(System.String.Concat(oApp.ChildImageDir, "\friend.ico"))
+                            Me.NotifyIcon1.Icon = New System.Drawing.Icon(System.String.Concat(oApp.ChildImageDir, "/friend.ico"))
                         Else
-                            Me.NotifyIcon1.Icon = New System.Drawing.Icon(System.String.Concat(oApp.ChildImageDir, "\child.ico"))
+                            Me.NotifyIcon1.Icon = New System.Drawing.Icon(System.String.Concat(oApp.ChildImageDir, "/child.ico"))
                         End If
                         Me.NotifyIcon1.Visible = True
                         ' The balloon shows only when the text already holds something other than
@@ -69,7 +69,7 @@ Partial Public Class FRMMENU : Inherits FRM__CHIL
                                     Me.Left = nLeft
                                 End If
                             End If
-                            Me.lbMenu.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "\menu.jpg"))
+                            Me.lbMenu.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "/menu.jpg"))
                             Me.lbMenu.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
                         End If
                         If nMenuOld = -2 Then
@@ -143,32 +143,32 @@ Partial Public Class FRMMENU : Inherits FRM__CHIL
                         ' fixed.
                         oToolTipTitolo.SetToolTip(Me.lbTitolo, oApp.Tr(Me, 128248945880264703, "Per spostare il menu muovere il mouse tenendo premuto il tasto SINISTRO ..."))
 
-                        Me.lbChiudiMenu.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "\closemenu.gif"))
+                        Me.lbChiudiMenu.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "/closemenu.gif"))
                         Me.lbChiudiMenu.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-                        Me.lbTitolo.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "\menu1.gif"))
+                        Me.lbTitolo.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "/menu1.gif"))
                         Me.lbTitolo.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-                        Me.lbMenu.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "\menu2.gif"))
+                        Me.lbMenu.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "/menu2.gif"))
                         Me.lbMenu.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-                        Me.lbEsci.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "\close.gif"))
+                        Me.lbEsci.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "/close.gif"))
                         Me.lbEsci.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-                        Me.lbCambioDB.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "\cmdbase.gif"))
+                        Me.lbCambioDB.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "/cmdbase.gif"))
                         Me.lbCambioDB.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
                         Me.lbCambioDB.BorderStyle = System.Windows.Forms.BorderStyle.None
 
-                        Me.lbCambioDitta.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "\cmdbase.gif"))
+                        Me.lbCambioDitta.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "/cmdbase.gif"))
                         Me.lbCambioDitta.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
                         Me.lbCambioDitta.BorderStyle = System.Windows.Forms.BorderStyle.None
 
-                        Me.lbProp.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "\cmdbase.gif"))
+                        Me.lbProp.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "/cmdbase.gif"))
                         Me.lbProp.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
                         Me.lbProp.BorderStyle = System.Windows.Forms.BorderStyle.None
 
-                        Me.lbHelp.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "\cmdbase.gif"))
+                        Me.lbHelp.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "/cmdbase.gif"))
                         Me.lbHelp.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
                         Me.lbHelp.BorderStyle = System.Windows.Forms.BorderStyle.None
 
 
-                        Me.lbProdotto.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "\cmdbase.gif"))
+                        Me.lbProdotto.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "/cmdbase.gif"))
                         Me.lbProdotto.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
                         Me.lbProdotto.BorderStyle = System.Windows.Forms.BorderStyle.None
 
@@ -267,7 +267,7 @@ Partial Public Class FRMMENU : Inherits FRM__CHIL
         End Try
     End Sub
 
-    Public Overridable Sub FRMMENU_ActivatedFirst(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Overridable Sub FRMMENU_ActivatedFirst(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.ActivatedFirst
         'SE SONO STATI SPECIFICATI DITTA O AVVIO PROGRAMMA DA LINEA DI COMANDO GESTIRLI
         Dim cDittaCambiata As String = ""
         Dim cAvvio As String = ""
@@ -394,7 +394,7 @@ Partial Public Class FRMMENU : Inherits FRM__CHIL
 
     End Sub
 
-    Public Overridable Sub FRMMENU_Activated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Public Overridable Sub FRMMENU_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
         Dim bFlash As Boolean = False
         Dim oDt As New DataTable
         Dim i As Integer = 0
@@ -452,7 +452,7 @@ Partial Public Class FRMMENU : Inherits FRM__CHIL
         End If
 
     End Sub
-    Private Sub FRMMENU_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub FRMMENU_SizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.SizeChanged
         Try
             If nMenuOld = -2 Then
                 Me.DesktopCalcolaTopDesktopPassaa()
@@ -463,7 +463,7 @@ Partial Public Class FRMMENU : Inherits FRM__CHIL
         End Try
     End Sub
 
-    Public Overridable Sub FRMMENU_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs)
+    Public Overridable Sub FRMMENU_FormClosing(ByVal sender As Object, ByVal e As FormClosingEventArgs) Handles Me.FormClosing
         ' When bInChiusura is set, the close goes through untouched.
         If bInChiusura Then
             Exit Sub
@@ -505,7 +505,7 @@ Partial Public Class FRMMENU : Inherits FRM__CHIL
         End Try
     End Sub
 
-    Public Overridable Sub FRMMENU_Disposed(ByVal sender As Object, ByVal e As EventArgs)
+    Public Overridable Sub FRMMENU_Disposed(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Disposed
         Try
             ' Fine can run here again after FormClosing has already called it.
             oMenu.Fine(False)

@@ -108,14 +108,14 @@ Partial Public Class FRMMENU
                     cmdSocialChiudi.Left = lbWhite7.Width - cmdSocialChiudi.Width - 2
                     cmdSocialChiudi.Anchor = AnchorStyles.Top Or AnchorStyles.Right
                     cmdSocialChiudi.Parent = lbWhite7
-                    cmdSocialChiudi.Image = System.Drawing.Image.FromFile(oApp.ChildImageDir & "\chiudi_app_f.png")
+                    cmdSocialChiudi.Image = System.Drawing.Image.FromFile(oApp.ChildImageDir & "/chiudi_app_f.png")
                     cmdSocialChiudi.Height += 2
                     cmdSocialChiudi.Width += 2
                     cmdSocialMassimizza.Top = 1
                     cmdSocialMassimizza.Left = lbWhite7.Width - cmdSocialChiudi.Width - cmdSocialMassimizza.Width - 4
                     cmdSocialMassimizza.Anchor = AnchorStyles.Top Or AnchorStyles.Right
                     cmdSocialMassimizza.Parent = lbWhite7
-                    cmdSocialMassimizza.Image = System.Drawing.Image.FromFile(oApp.ChildImageDir & "\Massimizza_app_f.png")
+                    cmdSocialMassimizza.Image = System.Drawing.Image.FromFile(oApp.ChildImageDir & "/Massimizza_app_f.png")
                     cmdSocialMassimizza.Height += 2
                     cmdSocialMassimizza.Width += 2
 
@@ -123,7 +123,7 @@ Partial Public Class FRMMENU
                     cmdSocialRiduci.Left = lbWhite7.Width - cmdSocialChiudi.Width - cmdSocialMassimizza.Width - cmdSocialRiduci.Width - 6
                     cmdSocialRiduci.Anchor = AnchorStyles.Top Or AnchorStyles.Right
                     cmdSocialRiduci.Parent = lbWhite7
-                    cmdSocialRiduci.Image = System.Drawing.Image.FromFile(oApp.ChildImageDir & "\Riduci_app_f.png")
+                    cmdSocialRiduci.Image = System.Drawing.Image.FromFile(oApp.ChildImageDir & "/Riduci_app_f.png")
                     cmdSocialRiduci.Height += 2
                     cmdSocialRiduci.Width += 2
                 End If

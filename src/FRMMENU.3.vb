@@ -120,6 +120,7 @@ Partial Public Class FRMMENU
 
                     Return False
                 End If
+                AddHandler oMenu.RemoteEvent, AddressOf GestisciEventiEntity
 
                 If strErr <> "" Then
                     oApp.MsgBoxErr(strErr)

@@ -55,7 +55,7 @@ Partial Public Class FRMMENU
     ''' An ArrayList holds items as Object, so every read needs a cast to the stored type. A wrong
     ''' type fails only at run time, not at compile time.
     ''' </summary>
-    Private liRam As ArrayList
+    Private liRam As New ArrayList
     Private bSocialNoInternet As Boolean
     Private bInChiusura As Boolean
     Private fBarRegistered As Boolean
@@ -94,8 +94,8 @@ Partial Public Class FRMMENU
 #End Region
 
 #Region "Variabili da cancellare"
-    Public dttMenupop As DataTable
-    Public dttRecentPrg As DataTable
+    Public dttMenupop As New DataTable
+    Public dttRecentPrg As New DataTable
 #End Region
 
 #Region "Variabili di Shell e AppBar"
@@ -172,7 +172,7 @@ Partial Public Class FRMMENU
     ''' Tick runs on the UI thread. Any slow query in the handler delays painting and input for the
     ''' whole desktop until it returns.
     ''' </summary>
-    Public tmUpdateSocial As System.Windows.Forms.Timer
+    Public tmUpdateSocial As New System.Windows.Forms.Timer
     Public lbSplash As NTSLabel
     Public lPassaACorrente As Integer
     Public bInLoadResize As Boolean
@@ -211,7 +211,7 @@ Partial Public Class FRMMENU
     Public nCurrentPageUser As Integer
 
     Public dttUser As DataTable
-    Public strUser As String
+    Public strUser As String = ""
     Public lLista As Integer
 
     Public bFirstNewsUpdate As Boolean
@@ -221,11 +221,11 @@ Partial Public Class FRMMENU
 #End Region
 
 #Region "Variabili Amministrazione"
-    Public dsOperat As DataSet
+    Public dsOperat As New DataSet
     Public dttRelaz As DataTable
 
-    Public dcOperat As BindingSource
-    Public dcRelaz As BindingSource
+    Public dcOperat As New BindingSource
+    Public dcRelaz As New BindingSource
     Public bLockAmmi As Boolean
     Public bInCaricaDatiAmmi As Boolean
 
@@ -234,8 +234,8 @@ Partial Public Class FRMMENU
 #Region "Variabili Messaggi"
     Public nPagMess As Integer
 
-    Public dttLastMsg As DataTable
-    Public bFirstMessaggiUpdate As Boolean
+    Public dttLastMsg As New DataTable
+    Public bFirstMessaggiUpdate As Boolean = True
     Public nSocialCheckMsg As Integer
 
 #End Region
@@ -251,13 +251,13 @@ Partial Public Class FRMMENU
 
 #Region "Variabili condivise"
     Public bLock As Boolean
-    Public mnuOption As NTSPopupMenu
+    Public mnuOption As New NTSPopupMenu
 
     ''' <summary>
     ''' Items come back as Object and must be cast when read. Duplicates are not rejected by the
     ''' list itself.
     ''' </summary>
-    Public arPrgOpenSocial As ArrayList
+    Public arPrgOpenSocial As New ArrayList
 
     Public bBigMenu As Boolean
 

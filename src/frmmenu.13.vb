@@ -143,14 +143,14 @@ Partial Public Class FRMMENU
 				Me.trMenu.ImageList.ImageSize = New System.Drawing.Size(16, 16)
 				' Images are added in the order DIR then PRG, because the nodes below refer to
 				' them by index: 0 is a folder, 1 is a program.
-				Me.trMenu.ImageList.Images.Add("DIR", Image.FromFile(Me.oApp.ChildImageDir & "\semi_closed.gif"))
-				Me.trMenu.ImageList.Images.Add("PRG", Image.FromFile(Me.oApp.ChildImageDir & "\materia_prima.gif"))
+				Me.trMenu.ImageList.Images.Add("DIR", Image.FromFile(Me.oApp.ChildImageDir & "/semi_closed.gif"))
+				Me.trMenu.ImageList.Images.Add("PRG", Image.FromFile(Me.oApp.ChildImageDir & "/materia_prima.gif"))
 			Else
 				If Me.nMenuOld = -3 Then
 					Me.trMenu.ImageList = New ImageList()
 					Me.trMenu.ImageList.ImageSize = New System.Drawing.Size(20, 20)
-					Me.trMenu.ImageList.Images.Add("DIR", Image.FromFile(Me.oApp.ChildImageDir & "\Apri.png"))
-					Me.trMenu.ImageList.Images.Add("PRG", Image.FromFile(Me.oApp.ChildImageDir & "\rotella_bianca.png"))
+					Me.trMenu.ImageList.Images.Add("DIR", Image.FromFile(Me.oApp.ChildImageDir & "/Apri.png"))
+					Me.trMenu.ImageList.Images.Add("PRG", Image.FromFile(Me.oApp.ChildImageDir & "/rotella_bianca.png"))
 				End If
 			End If
 			' Rows whose MnProgr has 3 characters or fewer, or starts with "---", never become
