@@ -3,5 +3,7 @@
 set -e
 cd "$(dirname "$0")/.."
 . scripts/env.sh
-dotnet build src/SytaVan.vbproj -nologo -v q -clp:NoSummary
+for p in src/SytaVan.vbproj stubs/BN*/*.vbproj stubs/Busagg/Busagg.vbproj; do
+    dotnet build "$p" -nologo -v q -clp:NoSummary -o src/bin/Debug/net48
+done
 exec mono src/bin/Debug/net48/SytaVan.exe "$@"

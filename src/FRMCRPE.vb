@@ -136,6 +136,8 @@ Partial Public Class FRMCRPE
         End Try
     End Sub
     Public Overridable Sub FRMCRPE_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+        ' No preview window yet (the designer sizes the form before Init): nothing to move.
+        If lHprev = IntPtr.Zero Then Exit Sub
         Try
             'Cambio la dimensione della form
             MoveWindow(lHprev, 0, 0, Me.Width - 15, Me.Height - 40, True)
