@@ -8,7 +8,7 @@ Public Module CLN__STD
         Try
             Using oKey As Microsoft.Win32.RegistryKey = RegRoot().OpenSubKey("Software\" & strApp & "\" & strSection)
                 If oKey Is Nothing Then Return strDefault
-                Return NTSCStr(oKey.GetValue(strKey, strDefault))
+                Return NTSCStr(oKey.GetValue(NomeValore(oKey, strKey), strDefault))
             End Using
         Catch
             Return strDefault
@@ -17,9 +17,14 @@ Public Module CLN__STD
 
     Public Sub SaveSettingReg(ByVal strApp As String, ByVal strSection As String, ByVal strKey As String, ByVal strValue As String)
         Using oKey As Microsoft.Win32.RegistryKey = RegRoot().CreateSubKey("Software\" & strApp & "\" & strSection)
-            oKey.SetValue(strKey, strValue)
+            oKey.SetValue(NomeValore(oKey, strKey), strValue)
         End Using
     End Sub
+
+    ' Value names are case-insensitive in the Windows registry, not in Mono's: the stored spelling is used.
+    Private Function NomeValore(ByVal oKey As Microsoft.Win32.RegistryKey, ByVal strKey As String) As String
+        Return If(Array.Find(oKey.GetValueNames, Function(s) String.Compare(s, strKey, True) = 0), strKey)
+    End Function
 
     Public Function NTSCStr(ByVal o As Object) As String
         If o Is Nothing OrElse IsDBNull(o) Then Return ""

@@ -40,7 +40,8 @@ Partial Public Class FRMSTYLE
       ' Each rejection branch below restores the group code saved just above, so a refused switch
       ' leaves the current operator's group unchanged. Any other return value lets the switch
       ' continue.
-      Select Case oMenu.CheckOperatore(edNome.Text, edPwd.Text)
+      Dim nCheck As Integer = oMenu.CheckOperatore(edNome.Text, edPwd.Text)
+      Select Case nCheck
         Case -1
           oApp.User.CodGruppo = nGruppoPreviousUtenteCorrente
           oApp.MsgBoxErr(oApp.Tr(Me, 127791222148593750, _
@@ -67,12 +68,9 @@ Partial Public Class FRMSTYLE
       ' approvato
       '-----------------------------------------------------
       oMenu.RitornaDatiNuovoOperatore(edNome.Text, oOperatore)
-      ' The length check keeps Substring from throwing on names shorter than three characters.
       ' This branch only warns and does not stop the switch.
-      If edNome.Text.Length >= 3 Then
-        If edNome.Text.Substring(0, 3) = "..2" Then
-          oApp.MsgBoxErr(oApp.Tr(Me, 129170858075146430, "Attenzione!" & vbCrLf & "La Password dell'operatore indicato è in scadenza." & vbCrLf & "Cambiarla il prima possibile"))
-        End If
+      If nCheck = 2 Then
+        oApp.MsgBoxErr(oApp.Tr(Me, 129170858075146430, "Attenzione!" & vbCrLf & "La Password dell'operatore indicato è in scadenza." & vbCrLf & "Cambiarla il prima possibile"))
       End If
       '-----------------------------------------------------
       ' Andiamo a cercare le aziende a cui può accedere
@@ -146,7 +144,7 @@ Partial Public Class FRMSTYLE
     Dim bRetVal As Boolean
     Dim sTmp As String
     Try
-      If GetSettingRegPerUser = 1 Then
+      If GetSettingRegPerUser = 0 Then
         bHKLM = True
       Else
         bHKLM = False

@@ -67,7 +67,7 @@ Partial Public Class FRMSTYLE
             ' this pair order for all four colours.
             cSetting = cSetting & "#GRI_READONLY=Transparent|"
             If colorReadOnly.Color = Color.Transparent Then
-                oApp.StyleRgbReadOnly = "Transaprent"
+                oApp.StyleRgbReadOnly = "Transparent"
                 cSetting = cSetting & "GRI_READONLY=Transparent|"
             Else
                 ' Only R, G and B are kept and alpha is dropped. For example, 255,250,192 becomes
@@ -81,8 +81,8 @@ Partial Public Class FRMSTYLE
             End If
             cSetting = cSetting & "#REQUIRED=Transaprent|"
             If colorRequired.Color = Color.Transparent Then
-                oApp.StyleRgbRichiesto = "Transaprent"
-                cSetting = cSetting & "REQUIRED=Transaprent|"
+                oApp.StyleRgbRichiesto = "Transparent"
+                cSetting = cSetting & "REQUIRED=Transparent|"
             Else
                 oApp.StyleRgbRichiesto = colorRequired.Color.R.ToString & "," & colorRequired.Color.G.ToString & "," & colorRequired.Color.B.ToString
                 cSetting = cSetting & "REQUIRED=" & _
@@ -93,8 +93,8 @@ Partial Public Class FRMSTYLE
             End If
             cSetting = cSetting & "#FOCUS=Transaprent|"
             If colorFocus.Color = Color.Transparent Then
-                oApp.StyleRgbCampoCorrente = "Transaprent"
-                cSetting = cSetting & "FOCUS=Transaprent|"
+                oApp.StyleRgbCampoCorrente = "Transparent"
+                cSetting = cSetting & "FOCUS=Transparent|"
             Else
                 oApp.StyleRgbCampoCorrente = colorFocus.Color.R.ToString & "," & colorFocus.Color.G.ToString & "," & colorFocus.Color.B.ToString
                 cSetting = cSetting & "FOCUS=" & _
@@ -106,8 +106,8 @@ Partial Public Class FRMSTYLE
             End If
             cSetting = cSetting & "#RIGAG=Transaprent|"
             If colorRiga.Color = Color.Transparent Then
-                oApp.StyleRgbRigaCorrente = "Transaprent"
-                cSetting = cSetting & "RIGAG=Transaprent|"
+                oApp.StyleRgbRigaCorrente = "Transparent"
+                cSetting = cSetting & "RIGAG=Transparent|"
             Else
                 oApp.StyleRgbRigaCorrente = colorRiga.Color.R.ToString & "," & colorRiga.Color.G.ToString & "," & colorRiga.Color.B.ToString
                 cSetting = cSetting & "RIGAG=" & _
