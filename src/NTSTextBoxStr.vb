@@ -1,7 +1,7 @@
 Public Class NTSTextBoxStr
     Inherits NTSTextBox
 
-    Public ReadOnly Property NTSAllowEmpty As Boolean = True
+    Private bAutocompletamento As Boolean = False
 
     Public Property TextStr As String
         Get
@@ -12,10 +12,24 @@ Public Class NTSTextBoxStr
         End Set
     End Property
 
-    Public Sub NTSSetParam(ByRef Menu As CLE__MENU, ByVal strDescr As String, ByVal nMaxLen As Integer, Optional ByVal bAllowEmpty As Boolean = True)
+    Public Sub NTSSetParam(ByRef Menu As CLE__MENU, ByVal strDescr As String, ByVal nMaxLen As Integer, Optional ByVal bAutocomplete As Boolean = False)
         SetParam(Menu, strDescr)
-        _NTSAllowEmpty = bAllowEmpty
+        bAutocompletamento = bAutocomplete
         If nMaxLen > 0 Then Properties.MaxLength = nMaxLen
+    End Sub
+
+    ' With autocomplete on, typing asks the form for its data and shows the matching rows under the field.
+    Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
+        MyBase.OnTextChanged(e)
+        Dim frm As FRM__CHIL = TryCast(FindForm(), FRM__CHIL)
+        If Not bAutocompletamento OrElse Not Focused OrElse frm Is Nothing OrElse frm.oApp Is Nothing OrElse frm.oApp.styleVisAutocomplete = 0 Then Return
+        If Text.Trim = "" Then
+            frm.frmAuto.Hide()
+            Return
+        End If
+        Dim nLeft, nTop, nWidth, nHeight As Integer
+        AutocompleteCalcTopLeft(Me, nLeft, nTop, nWidth, nHeight)
+        frm.AutocompleteShow(Me, NTSDbField, Text, nLeft, nTop, nWidth, nHeight)
     End Sub
 
     Public Sub AutocompleteCalcTopLeft(ByVal ctl As Control, ByRef nLeft As Integer, ByRef nTop As Integer, ByRef nWidth As Integer, ByRef nHeight As Integer)

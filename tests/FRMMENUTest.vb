@@ -48,4 +48,158 @@ Public Class FRMMENUTest
                    End Using
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub EsciChiedeConfermaChiudeIProgrammiEPoiTutto()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
+                       frmMenu.RunProgr("BNXXSOCI.FRMXXNEWU")
+                       Dim frmFiglio As Form = Application.OpenForms.OfType(Of FRM__CHIL).Last
+                       Assert.Equal("FRMXXNEWU", frmFiglio.GetType.Name)
+                       Assert.Contains(frmMenu.liPassaa.Items.Cast(Of Object), Function(o) o.ToString.EndsWith("|BNXXSOCI|FRMXXNEWU|1"))
+                       oApp.nRisposta = DialogResult.Cancel
+                       Clicca(frmMenu.lbEsci)
+                       Assert.True(frmFiglio.Visible And frmMenu.Visible)
+                       oApp.nRisposta = DialogResult.OK
+                       Clicca(frmMenu.lbEsci)
+                       Assert.Equal("Confermi l'uscita da SytaVan", oApp.lMessaggi.Last)
+                       Assert.True(frmFiglio.IsDisposed)
+                       Assert.True(fmBusExe.IsDisposed)
+                       Assert.Empty(oApp.lMessaggi.Where(Function(m) Not m.StartsWith("Confermi")))
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PulsantiLateraliAprStileProdottoEGuida()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       oDialoghi.Su(Of FRMSTYLE)(Sub(f) f.Close())
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
+                       Dim nPrima As Integer = oDialoghi.lAperti.Count
+                       Clicca(frmMenu.lbProp)
+                       Clicca(frmMenu.lbProdotto)
+                       Assert.Equal({"FRMSTYLE", "FRMINFO"}, oDialoghi.lAperti.Skip(oDialoghi.lAperti.Count - 2).Select(Function(f) f.GetType.Name))
+                       Assert.True(oDialoghi.lAperti.Count >= nPrima + 2)
+                       Clicca(frmMenu.lbHelp)
+                       Assert.Equal("FRM__HELP", Application.OpenForms.OfType(Of FRM__CHIL).Last.GetType.Name)
+                       Assert.Equal("Help", Application.OpenForms.OfType(Of FRM__CHIL).Last.Text)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CambioOperatoreDaStileRicaricaIlMenu()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       oDialoghi.Su(Of FRMSTYLE)(Sub(f)
+                                                     f.tsProp.SelectedTabPageIndex = 4
+                                                     f.edNome.Text = "bianchi"
+                                                     f.edPwd.Text = "bianchi"
+                                                     f.cmdCambiaUtente.PerformClick()
+                                                 End Sub)
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
+                       Clicca(frmMenu.lbProp)
+                       Assert.Equal("SytaVan - sytavanaz1/DITTA1 [bianchi]", frmMenu.Text)
+                       Assert.Equal({"Per aggiungere voci", "vedi tooltip ..."}, frmMenu.liMnucustom.Items.Cast(Of String))
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CambioAziendaEDitta()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim bAnnulla As Boolean = True
+                       oDialoghi.Su(Of FRM__SCOP)(Sub(fmScop)
+                                                      If bAnnulla Then
+                                                          fmScop.cmdAnnulla.PerformClick()
+                                                      Else
+                                                          fmScop.grvAziende.FocusedRowHandle = 1
+                                                          fmScop.cmdProcedi.PerformClick()
+                                                      End If
+                                                  End Sub)
+                       oDialoghi.Su(Of Form)(Sub(frm)
+                                                 If frm.Text <> "Cambio ditta" Then Return
+                                                 CType(frm.Controls(0), ListBox).SelectedValue = "DITTA2"
+                                                 CType(frm.Controls(1), Button).PerformClick()
+                                             End Sub)
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
+                       Clicca(frmMenu.lbCambioDB)
+                       Assert.Equal("SytaVan - sytavanaz1/DITTA1 [admin]", frmMenu.Text)
+                       bAnnulla = False
+                       Clicca(frmMenu.lbCambioDB)
+                       Assert.Equal("sytavanaz2", oApp.Db.Nome)
+                       Assert.Equal("SytaVan - sytavanaz2/DITTA1 [admin]", frmMenu.Text)
+                       Clicca(frmMenu.lbCambioDitta)
+                       Assert.Equal("SytaVan - sytavanaz2/DITTA2 [admin]", frmMenu.Text)
+                       Assert.Equal("DITTA2", oApp.Ditta)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DialogoEseguiEAutocompletamento()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       oDialoghi.Su(Of FRMESEGUI)(Sub(frmEsegui)
+                                                      frmEsegui.cbEsegui.Text = "BNSUMESS"
+                                                      frmEsegui.cmdEsegui.PerformClick()
+                                                  End Sub)
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
+                       frmMenu.RunProgr("Esegui_")
+                       Assert.Equal("FRMSUMESS", Application.OpenForms.OfType(Of FRM__CHIL).Last.GetType.Name)
+                       frmMenu.edEsegui.Focus()
+                       frmMenu.edEsegui.Text = "Propr"
+                       Assert.True(frmMenu.frmAuto.Visible)
+                       Dim liAuto As ListBox = frmMenu.frmAuto.Controls.OfType(Of ListBox).Single
+                       Assert.Equal("Stile", liAuto.SelectedValue)
+                       Clicca(liAuto)
+                       Assert.Equal("Stile", frmMenu.edEsegui.Text)
+                       Assert.False(frmMenu.frmAuto.Visible)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ProgrammaDaRigaDiComandoAllaPrimaAttivazione()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin /R:BNCSGCHI", oApp, fmBusExe)
+                       Assert.Equal("FRMCSGCHI", Application.OpenForms.OfType(Of FRM__CHIL).Last.GetType.Name)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TitoloTrascinatoInOrizzontaleEFattoreCaratteriGrandi()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       oDialoghi.Su(Of FRM__SCOP)(Sub(fmScop)
+                                                      fmScop.edNome.Text = "admin"
+                                                      fmScop.edPwd.Text = "admin"
+                                                      fmScop.cbCaratteri.SelectedValue = "BIGCHAR"
+                                                      fmScop.cmdProcedi.PerformClick()
+                                                      fmScop.cmdProcedi.PerformClick()
+                                                  End Sub)
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("", oApp, fmBusExe)
+                       Dim nAltezza As Integer = Screen.PrimaryScreen.WorkingArea.Height
+                       Assert.Equal(Math.Max(1D, Math.Round(CDec(nAltezza / 600), 2)), oApp.BigCharResizeFactor)
+                       frmMenu.Left = 100
+                       Dim oMetodo As Reflection.MethodInfo = GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                       oMetodo.Invoke(frmMenu.lbTitolo, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 10, 5, 0)})
+                       Cursor.Position = New Point(250, 300)
+                       GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMenu.lbTitolo, New Object() {New MouseEventArgs(MouseButtons.Left, 0, 60, 40, 0)})
+                       Assert.Equal(240, frmMenu.Left)
+                   End Using
+               End Sub)
+    End Sub
 End Class
