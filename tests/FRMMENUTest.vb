@@ -63,7 +63,7 @@ Public Class FRMMENUTest
                        Clicca(frmMenu.lbEsci)
                        Assert.True(frmFiglio.Visible And frmMenu.Visible)
                        oApp.nRisposta = DialogResult.OK
-                       Clicca(frmMenu.lbEsci)
+                       frmMenu.Close()
                        Assert.Equal("Confermi l'uscita da SytaVan", oApp.lMessaggi.Last)
                        Assert.True(frmFiglio.IsDisposed)
                        Assert.True(fmBusExe.IsDisposed)
@@ -82,8 +82,9 @@ Public Class FRMMENUTest
                        Dim nPrima As Integer = oDialoghi.lAperti.Count
                        Clicca(frmMenu.lbProp)
                        Clicca(frmMenu.lbProdotto)
-                       Assert.Equal({"FRMSTYLE", "FRMINFO"}, oDialoghi.lAperti.Skip(oDialoghi.lAperti.Count - 2).Select(Function(f) f.GetType.Name))
-                       Assert.True(oDialoghi.lAperti.Count >= nPrima + 2)
+                       frmMenu.RunProgr("proprietà")
+                       Assert.Equal({"FRMSTYLE", "FRMINFO", "FRMSTYLE"}, oDialoghi.lAperti.Skip(oDialoghi.lAperti.Count - 3).Select(Function(f) f.GetType.Name))
+                       Assert.True(oDialoghi.lAperti.Count >= nPrima + 3)
                        Clicca(frmMenu.lbHelp)
                        Assert.Equal("FRM__HELP", Application.OpenForms.OfType(Of FRM__CHIL).Last.GetType.Name)
                        Assert.Equal("Help", Application.OpenForms.OfType(Of FRM__CHIL).Last.Text)
@@ -199,6 +200,22 @@ Public Class FRMMENUTest
                        Cursor.Position = New Point(250, 300)
                        GetType(Control).GetMethod("OnMouseMove", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMenu.lbTitolo, New Object() {New MouseEventArgs(MouseButtons.Left, 0, 60, 40, 0)})
                        Assert.Equal(240, frmMenu.Left)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MenuAComparsaDalleVociDellOperatore()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:paolo /P:paolo", oApp, fmBusExe)
+                       Assert.Equal(-1, frmMenu.nMenuOld)
+                       Dim lVoci As List(Of ToolStripItem) = frmMenu.mnuPop.Items.Cast(Of ToolStripItem).ToList
+                       Assert.Equal("&1 - Sistema", lVoci(0).Text)
+                       Dim oSocial As ToolStripMenuItem = CType(lVoci(1), ToolStripMenuItem)
+                       Assert.Equal("BNXXSOCI.FRMXXNEWU", oSocial.DropDownItems(0).Name)
+                       Assert.Equal({"Esegui_", "Recenti", "Passa_A", "Cambio_Azienda", "Cambio_Ditta", "Stile", "Busagg", "Guida", "Prodotto", "Esci"}, lVoci.Where(Function(v) v.Name <> "" AndAlso Not TypeOf v Is ToolStripSeparator).Skip(4).Select(Function(v) v.Name))
                    End Using
                End Sub)
     End Sub
