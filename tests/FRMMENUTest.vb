@@ -192,6 +192,7 @@ Public Class FRMMENUTest
                                                   End Sub)
                        Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
                        Dim frmMenu As FRMMENU = AvviaMenu("", oApp, fmBusExe)
+                       frmMenu.oMenu.SaveSettingBus("OPZIONI", ".", ".", "InputMode_" & frmMenu.oMenu.CpuGetPcName, "STD", " ", "NNN", "...", "...")
                        Dim nAltezza As Integer = Screen.PrimaryScreen.WorkingArea.Height
                        Assert.Equal(Math.Max(1D, Math.Round(CDec(nAltezza / 600), 2)), oApp.BigCharResizeFactor)
                        frmMenu.Left = 100
