@@ -203,59 +203,59 @@ Partial Public Class FRMMENU
     Private Sub lbProp_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbProp.MouseEnter
         ' The image is read from disk on every hover. If the file is missing, the call throws
         ' inside the event handler.
-        CType(lbProp, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "\cmdbase_sel.gif")
+        CType(lbProp, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase_sel.gif")
     End Sub
 
     Private Sub lbProp_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbProp.MouseLeave
-        CType(lbProp, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "\cmdbase.gif")
+        CType(lbProp, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase.gif")
     End Sub
 
     Private Sub lbCambioDb_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbCambioDB.MouseEnter
-        CType(lbCambioDB, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "\cmdbase_sel.gif")
+        CType(lbCambioDB, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase_sel.gif")
     End Sub
 
     Private Sub lbCambioDb_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbCambioDB.MouseLeave
-        CType(lbCambioDB, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "\cmdbase.gif")
+        CType(lbCambioDB, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase.gif")
     End Sub
 
     Private Sub lbCambioDitta_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbCambioDitta.MouseEnter
-        CType(lbCambioDitta, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "\cmdbase_sel.gif")
+        CType(lbCambioDitta, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase_sel.gif")
     End Sub
 
     Private Sub lbCambioDitta_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbCambioDitta.MouseLeave
-        CType(lbCambioDitta, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "\cmdbase.gif")
+        CType(lbCambioDitta, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase.gif")
     End Sub
 
     Private Sub lbHelp_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbHelp.MouseEnter
-        CType(lbHelp, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "\cmdbase_sel.gif")
+        CType(lbHelp, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase_sel.gif")
     End Sub
 
     Private Sub lbHelp_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbHelp.MouseLeave
-        CType(lbHelp, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "\cmdbase.gif")
+        CType(lbHelp, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase.gif")
     End Sub
 
     Private Sub lbProdotto_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbProdotto.MouseEnter
-        CType(lbProdotto, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir & "\cmdbase_sel.gif")
+        CType(lbProdotto, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir & "/cmdbase_sel.gif")
     End Sub
 
     Private Sub lbProdotto_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbProdotto.MouseLeave
-        CType(lbProdotto, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir & "\cmdbase.gif")
+        CType(lbProdotto, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir & "/cmdbase.gif")
     End Sub
 
     Private Sub lbChiudiMenu_MouseEnter(sender As Object, e As System.EventArgs) Handles lbChiudiMenu.MouseEnter
-        CType(lbChiudiMenu, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir & "\closemenu_sel.gif")
+        CType(lbChiudiMenu, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir & "/closemenu_sel.gif")
     End Sub
 
     Private Sub lbChiudiMenu_MouseLeave(sender As Object, e As System.EventArgs) Handles lbChiudiMenu.MouseLeave
-        CType(lbChiudiMenu, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir & "\closemenu.gif")
+        CType(lbChiudiMenu, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir & "/closemenu.gif")
     End Sub
 
     Private Sub lbEsci_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbEsci.MouseEnter
-        CType(lbEsci, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "\close_sel.gif")
+        CType(lbEsci, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/close_sel.gif")
     End Sub
 
     Private Sub lbEsci_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbEsci.MouseLeave
-        CType(lbEsci, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "\close.gif")
+        CType(lbEsci, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/close.gif")
     End Sub
 
     'Modifica per dock
@@ -407,18 +407,18 @@ Partial Public Class FRMMENU
     End Property
 
     Private Sub OnLoadDock()
-        Me.BackgroundImage = Image.FromFile(String.Concat(oApp.ChildImageDir, "\mnuDockBase.jpg"))
+        Me.BackgroundImage = Image.FromFile(String.Concat(oApp.ChildImageDir, "/mnuDockBase.jpg"))
 
-        cmdMenuDock.Image = Image.FromFile(String.Concat(oApp.ChildImageDir, "\mnuDockMain.gif"))
-        cmdMenuDock1.Image = Image.FromFile(String.Concat(oApp.ChildImageDir, "\mnuDockMen1.gif"))
-        cmdMenuDock2.Image = Image.FromFile(String.Concat(oApp.ChildImageDir, "\mnuDockMen2.gif"))
-        cmdPrgDock1.Image = Image.FromFile(String.Concat(oApp.ChildImageDir, "\mnuDockEseg1.gif"))
-        cmdPrgDock2.Image = Image.FromFile(String.Concat(oApp.ChildImageDir, "\mnuDockEseg2.gif"))
-        cmdDockPassaa.Image = Image.FromFile(String.Concat(oApp.ChildImageDir, "\mnuDockPassaa.gif"))
-        cmdDockEsci.Image = Image.FromFile(String.Concat(oApp.ChildImageDir, "\mnuDockEsci.gif"))
+        cmdMenuDock.Image = Image.FromFile(String.Concat(oApp.ChildImageDir, "/mnuDockMain.gif"))
+        cmdMenuDock1.Image = Image.FromFile(String.Concat(oApp.ChildImageDir, "/mnuDockMen1.gif"))
+        cmdMenuDock2.Image = Image.FromFile(String.Concat(oApp.ChildImageDir, "/mnuDockMen2.gif"))
+        cmdPrgDock1.Image = Image.FromFile(String.Concat(oApp.ChildImageDir, "/mnuDockEseg1.gif"))
+        cmdPrgDock2.Image = Image.FromFile(String.Concat(oApp.ChildImageDir, "/mnuDockEseg2.gif"))
+        cmdDockPassaa.Image = Image.FromFile(String.Concat(oApp.ChildImageDir, "/mnuDockPassaa.gif"))
+        cmdDockEsci.Image = Image.FromFile(String.Concat(oApp.ChildImageDir, "/mnuDockEsci.gif"))
 
-        pnDockLeft.BackgroundImage = Image.FromFile(String.Concat(oApp.ChildImageDir, "\logodock.gif"))
-        pnDockRight.BackgroundImage = Image.FromFile(String.Concat(oApp.ChildImageDir, "\logorivdock.gif"))
+        pnDockLeft.BackgroundImage = Image.FromFile(String.Concat(oApp.ChildImageDir, "/logodock.gif"))
+        pnDockRight.BackgroundImage = Image.FromFile(String.Concat(oApp.ChildImageDir, "/logorivdock.gif"))
         ' ABSetPos reads nCurPos, so it must be copied from nMenuOld before RegisterBar runs.
         nCurPos = nMenuOld
         RegisterBar()

@@ -336,12 +336,12 @@ Partial Public Class FRMMENU
             End If
 
             If FRIENDLY Then
-                wbLogo.DocumentText = "<body style=""background-color:white;margin:0;padding:0;""><img width=121 height=58 src=""" & oApp.ChildImageDir & "\Ntslogo.gif""></body>"
+                wbLogo.DocumentText = "<body style=""background-color:white;margin:0;padding:0;""><img width=121 height=58 src=""" & oApp.ChildImageDir & "/Ntslogo.gif""></body>"
                 lbSocialERP.Visible = False
                 Try
                     ' A missing or unreadable logo file is ignored, and the picture stays as it
                     ' was.
-                    imgFriendly.Image = Image.FromFile(oApp.ChildImageDir & "\logo_friendly.png")
+                    imgFriendly.Image = Image.FromFile(oApp.ChildImageDir & "/logo_friendly.png")
                 Catch ex As Exception
 
                 End Try

@@ -126,7 +126,7 @@ Partial Public Class FRMMENU
             ' A missing or unreadable logo is ignored, so the rest of the setup still completes.
             Try
                 ' Logo Business
-                pbBusinessVersion.Image = Image.FromFile(oApp.ChildImageDir & "\Social_BusNetLogo.png")
+                pbBusinessVersion.Image = Image.FromFile(oApp.ChildImageDir & "/Social_BusNetLogo.png")
             Catch ex As Exception
             End Try
 
@@ -349,7 +349,7 @@ Partial Public Class FRMMENU
             ElseIf System.IO.File.Exists(oApp.ChildImageDir & "\BS" & lbIconameTmp.Substring(2, 2) & ".gif") Then
                 lbIcon.Image = Image.FromFile(oApp.ChildImageDir & "\BS" & lbIconameTmp.Substring(2, 2) & ".gif")
             Else
-                lbIcon.Image = Image.FromFile(oApp.ChildImageDir & "\child.gif")
+                lbIcon.Image = Image.FromFile(oApp.ChildImageDir & "/child.gif")
             End If
             pnCtrl.Size = New System.Drawing.Size(80, 90)
             pnCtrl.BackColor = System.Drawing.Color.FromArgb(0, 0, 0, 0)
@@ -357,7 +357,7 @@ Partial Public Class FRMMENU
             bt = New NTSButton
             bt.Size = New Size(40, 36)
             bt.Location = New System.Drawing.Point(20, 27)
-            bt.Image = Image.FromFile(oApp.ChildImageDir & "\Rimuovi_grigio.png")
+            bt.Image = Image.FromFile(oApp.ChildImageDir & "/Rimuovi_grigio.png")
             bt.LookAndFeel.Style = DevExpress.LookAndFeel.LookAndFeelStyle.UltraFlat
             bt.LookAndFeel.UseDefaultLookAndFeel = False
             bt.Visible = False

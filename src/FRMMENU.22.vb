@@ -152,7 +152,7 @@ Partial Public Class FRMMENU
         Try
             If bLock = True Then
                 Try
-                    cmdMenuLock.Image = System.Drawing.Image.FromFile(oApp.ChildImageDir + "\Modifiche_disabilitate.png")
+                    cmdMenuLock.Image = System.Drawing.Image.FromFile(oApp.ChildImageDir + "/Modifiche_disabilitate.png")
                 Catch ex As Exception
                 End Try
                 ' The lock is stored as "-1" when locked and "0" when unlocked. A missing image
@@ -160,7 +160,7 @@ Partial Public Class FRMMENU
                 oMenu.SaveSettingBus("BS--MENU", "RECENT", ".", "MenuSocialLock", "-1", ".", "NS.", "NN.", "...")
             Else
                 Try
-                    cmdMenuLock.Image = System.Drawing.Image.FromFile(oApp.ChildImageDir + "\Modifiche_abilitate.png")
+                    cmdMenuLock.Image = System.Drawing.Image.FromFile(oApp.ChildImageDir + "/Modifiche_abilitate.png")
                 Catch ex As Exception
                 End Try
                 oMenu.SaveSettingBus("BS--MENU", "RECENT", ".", "MenuSocialLock", "0", ".", "NS.", "NN.", "...")

@@ -49,10 +49,10 @@ Partial Public Class FRMMENU
                     ' instead of raising an error.
                     imgOpSuImage.Image = New System.Drawing.Bitmap(oMenu.getImagesDir() & "\" & NTSCStr(grvUser.NTSGetCurrentDataRow()("opSuImage")))
                 Catch ex As Exception
-                    imgOpSuImage.Image = New System.Drawing.Bitmap(oApp.ChildImageDir & "\User.gif")
+                    imgOpSuImage.Image = New System.Drawing.Bitmap(oApp.ChildImageDir & "/User.gif")
                 End Try
             Else
-                imgOpSuImage.Image = New System.Drawing.Bitmap(oApp.ChildImageDir & "\User.gif")
+                imgOpSuImage.Image = New System.Drawing.Bitmap(oApp.ChildImageDir & "/User.gif")
             End If
             ' If the relations cannot be read, the relation grid keeps whatever it showed before.
             If oMenu.SocialCaricaUserRelaz(NTSCStr(grvUser.NTSGetCurrentDataRow()("opNome")), dttRelaz) = False Then Exit Sub
@@ -137,7 +137,7 @@ Partial Public Class FRMMENU
                 edOpSumail.Properties.ReadOnly = True
                 edOpPasswd.Properties.ReadOnly = True
                 Try
-                    cmdAmmiAbilitaMod.Image = Bitmap.FromFile(oApp.ChildImageDir & "\Modifiche_disabilitate.png")
+                    cmdAmmiAbilitaMod.Image = Bitmap.FromFile(oApp.ChildImageDir & "/Modifiche_disabilitate.png")
                 Catch Ex As Exception
                 End Try
             Else
@@ -146,7 +146,7 @@ Partial Public Class FRMMENU
                 edOpSumail.Properties.ReadOnly = False
                 edOpPasswd.Properties.ReadOnly = False
                 Try
-                    cmdAmmiAbilitaMod.Image = Bitmap.FromFile(oApp.ChildImageDir & "\Modifiche_abilitate.png")
+                    cmdAmmiAbilitaMod.Image = Bitmap.FromFile(oApp.ChildImageDir & "/Modifiche_abilitate.png")
                 Catch Ex As Exception
                 End Try
             End If
@@ -305,7 +305,7 @@ Partial Public Class FRMMENU
                     wbLogo.Visible = False
                 End If
             Else
-                wbLogo.DocumentText = "<body style=""background-color:white;margin:0;padding:0;""><img src=""" & oApp.ChildImageDir & "\Company_name.png""></body>"
+                wbLogo.DocumentText = "<body style=""background-color:white;margin:0;padding:0;""><img src=""" & oApp.ChildImageDir & "/Company_name.png""></body>"
             End If
             For nNumBanner = 0 To nLastBanner - 1
                 sLinkBanner = oMenu.GetSettingBus("OPZIONI", ".", ".", "LinkBanner" & CStr(nNumBanner + 1), "", ".", "")
@@ -375,7 +375,7 @@ Partial Public Class FRMMENU
                     End With
                 End If
             Else
-                wbBanner4.DocumentText = "<body style=""background-color:white;margin:0;padding:0;""><img src=""" & oApp.ChildImageDir & "\Partner_name.png""></body>"
+                wbBanner4.DocumentText = "<body style=""background-color:white;margin:0;padding:0;""><img src=""" & oApp.ChildImageDir & "/Partner_name.png""></body>"
             End If
         Catch ex As Exception
             Dim sMessErr As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)

@@ -149,7 +149,7 @@ Partial Public Class FRMMENU
                     Call GetMessaggi(dttMsg)
                 Else
                     Try
-                        Me.cmdMessaggi.Image = Image.FromFile(Me.oApp.ChildImageDir & "\penna.png")
+                        Me.cmdMessaggi.Image = Image.FromFile(Me.oApp.ChildImageDir & "/penna.png")
                         Me.cmdMessaggi.ImageAlignment = DevExpress.Utils.HorzAlignment.Far
                     Catch ex As Exception
                     End Try

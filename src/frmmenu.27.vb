@@ -91,7 +91,7 @@ Partial Public Class FRMMENU
                         If cmdNotizie.Appearance.BackColor <> oMenu.oSocialColorButtonSelected Then
 
                             Try
-                                cmdNotizie.Image = Drawing.Image.FromFile(oApp.ChildImageDir & "\penna.png")
+                                cmdNotizie.Image = Drawing.Image.FromFile(oApp.ChildImageDir & "/penna.png")
                                 cmdNotizie.ImageAlignment = DevExpress.Utils.HorzAlignment.Far
                             Catch ex As Exception
 
