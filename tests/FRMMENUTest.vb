@@ -80,6 +80,9 @@ Public Class FRMMENUTest
                        Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
                        Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
                        Dim nPrima As Integer = oDialoghi.lAperti.Count
+                       Dim oImmagine As Image = frmMenu.lbProp.BackgroundImage
+                       GetType(Control).GetMethod("OnMouseEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMenu.lbProp, New Object() {EventArgs.Empty})
+                       Assert.NotSame(oImmagine, frmMenu.lbProp.BackgroundImage)
                        Clicca(frmMenu.lbProp)
                        Clicca(frmMenu.lbProdotto)
                        frmMenu.RunProgr("proprietà")
