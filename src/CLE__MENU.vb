@@ -464,6 +464,7 @@ Public Class CLE__MENU
     Public strDisdetto As String = "N"
     Public strFormActiveWhenAppLostFocus As String = ""
     Public bAvviaAggLiveAutomatico As Boolean = False
+    Public strIS_MsgChat As String = ""
 
     ''' <summary>
     ''' Starts a child program: the form class strModulo.strClasse of this assembly when it is here,
@@ -494,7 +495,8 @@ Public Class CLE__MENU
             End If
 
             Dim frmChild As FRM__CHIL = CType(Activator.CreateInstance(tipo), FRM__CHIL)
-            frmChild.Init(Me, oParam, strDitta, Nothing)
+            ' Late bound, so that a form's own Init (which builds its controls) runs.
+            CType(frmChild, Object).Init(Me, oParam, strDitta, Nothing)
             If strTitolo <> "" Then frmChild.Text = strTitolo
             Dim strServer As String = IIf(strNomeProg <> "", strNomeProg, strModulo).ToString
             Dim nIstanza As Integer = oCld.AddChild(strServer, strClasse, frmChild)
@@ -515,7 +517,11 @@ Public Class CLE__MENU
         End Try
     End Function
 
+    ' The description is the program's menu item, else the window title, else the program.
     Private Sub SalvaRecent(ByVal strProgr As String, ByVal strDescr As String)
+        Dim strVoce As String = NTSCStr(oApp.DbAp.ExecuteScalar("SELECT mndescr FROM menu WHERE upper(mnprogr) = upper(@p0) OR upper(mnprogr || '.' || mnparam) = upper(@p0) LIMIT 1", strProgr))
+        If strVoce <> "" Then strDescr = strVoce
+        If strDescr = "" Then strDescr = strProgr
         oApp.DbAp.Execute("INSERT INTO recenti (rcopnome, rcprogr, rcdescr, rcdtuso) VALUES (@p0, @p1, @p2, now()) " & _
                           "ON CONFLICT (rcopnome, rcprogr) DO UPDATE SET rcdescr = @p2, rcdtuso = now()", oApp.User.Nome, strProgr, strDescr)
     End Sub

@@ -190,4 +190,10 @@ Public Module CLN__STD
             Return False
         End Try
     End Function
+
+    Public Function NTSCBool(ByVal o As Object) As Boolean
+        Dim b As Boolean = False
+        If Boolean.TryParse(NTSCStr(o), b) Then Return b
+        Return NTSCInt(o) <> 0
+    End Function
 End Module

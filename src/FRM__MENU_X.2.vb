@@ -107,8 +107,8 @@ Partial Public Class FRM__MENU_X
             ' filled ImageList discards its images.
             ImageList1.ImageSize = New Drawing.Size(20, 20)
             ' A missing image file throws here, and every later step up to the Catch is skipped.
-            ImageList1.Images.Add("DIR", Image.FromFile(oApp.ChildImageDir & "\sbc_menu.png"))
-            ImageList1.Images.Add("PRG", Image.FromFile(oApp.ChildImageDir & "\sbc_child.png"))
+            ImageList1.Images.Add("DIR", Image.FromFile(oApp.ChildImageDir & "/sbc_menu.png"))
+            ImageList1.Images.Add("PRG", Image.FromFile(oApp.ChildImageDir & "/sbc_child.png"))
             trMenu.ImageList = ImageList1
             grvNotizie.NTSSetParam(oMenu, "")
             ' Date cells accept only 1900 to 2099.

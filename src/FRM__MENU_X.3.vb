@@ -76,7 +76,7 @@ Partial Public Class FRM__MENU_X
             ' outer handler.
             Try
                 'carico logo riv
-                pcLogoriv.Image = Image.FromFile(oApp.ChildImageDir & "\sbs_logoriv.png")
+                pcLogoriv.Image = Image.FromFile(oApp.ChildImageDir & "/sbs_logoriv.png")
 
                 ' The logo is placed at the bottom of the panel, and the anchor keeps it
                 ' bottom-right on resize.

@@ -346,7 +346,7 @@ Partial Public Class FRM__MENU_X
 			ElseIf File.Exists(oApp.ChildImageDir & "\BS" & strImgName.Substring(2, 2) & ".gif") Then
 				Return Image.FromFile(oApp.ChildImageDir & "\BS" & strImgName.Substring(2, 2) & ".gif")
 			Else
-				Return Image.FromFile(oApp.ChildImageDir & "\child.gif")
+				Return Image.FromFile(oApp.ChildImageDir & "/child.gif")
 			End If
 
 		Catch ex As Exception

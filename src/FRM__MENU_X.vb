@@ -4,12 +4,6 @@ Imports SytaVan.CLE__CLDP
 Partial Public Class FRM__MENU_X
   Inherits FRM__CHIL
 
-  Private ModuliExt_P As Integer
-  Private ModuliSup_P As Integer
-  Private ModuliSupExt_P As Integer
-  Private ModuliPtn_P As Integer
-  Private ModuliPtnExt_P As Integer
-
   ''' <summary>
   ''' Each property returns its backing field as it is, with no check, so callers see whatever value
   ''' was last assigned inside this class.
@@ -63,8 +57,6 @@ Partial Public Class FRM__MENU_X
 
   Public nCurrentPageUser As Integer
   Public nCurrentPage As Integer
-
-  Public lNotizie As Integer
 
 #Region " Codice di form generato dal Progettista Windows "
 

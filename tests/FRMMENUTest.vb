@@ -223,4 +223,19 @@ Public Class FRMMENUTest
                    End Using
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub MenuCompattoApertoComeProgrammaFiglio()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
+                       frmMenu.RunProgr("BN__MENU_X")
+                       Dim frmX As FRM__MENU_X = Application.OpenForms.OfType(Of FRM__MENU_X).Single
+                       Assert.True(frmX.trMenu.Nodes.Count > 0)
+                       Assert.Empty(oApp.lMessaggi)
+                       frmX.Close()
+                   End Using
+               End Sub)
+    End Sub
 End Class
