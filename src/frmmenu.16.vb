@@ -377,19 +377,19 @@ SkipBisMenu:
                 ' first and BN files only if none match. When several match, the first one
                 ' returned by Directory.GetFiles is used, and that order is not guaranteed.
                 If Me.edEsegui.Text.Length <= 6 Then
-                    A_sPAdre = Directory.GetFiles(oApp.Dir, "BS*" & Me.edEsegui.Text & ".DLL")
+                    A_sPAdre = Directory.GetFiles(oApp.Dir, "BS*" & Me.edEsegui.Text & ".dll")
                     If A_sPAdre.Length = 0 Then
-                        A_sPAdre = Directory.GetFiles(oApp.Dir, "BN*" & Me.edEsegui.Text & ".DLL")
+                        A_sPAdre = Directory.GetFiles(oApp.Dir, "BN*" & Me.edEsegui.Text & ".dll")
                     End If
                     If A_sPAdre.Length > 0 Then
-                        ' This drops the ".DLL" extension, and the loop below strips the directory
+                        ' This drops the ".dll" extension, and the loop below strips the directory
                         ' part.
                         A_sPAdre(0) = A_sPAdre(0).Substring(0, A_sPAdre(0).Length - 4)
                         'tolgo tutti i path di directory:
-                        Col = A_sPAdre(0).IndexOf("\")
+                        Col = A_sPAdre(0).IndexOf(Path.DirectorySeparatorChar)
                         While Col > -1
                             A_sPAdre(0) = A_sPAdre(0).Substring(Col + 1)
-                            Col = A_sPAdre(0).IndexOf("\")
+                            Col = A_sPAdre(0).IndexOf(Path.DirectorySeparatorChar)
                         End While
 
                         Me.edEsegui.Text = A_sPAdre(0).ToUpper

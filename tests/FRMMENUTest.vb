@@ -167,6 +167,9 @@ Public Class FRMMENUTest
                        Clicca(liAuto)
                        Assert.Equal("Stile", frmMenu.edEsegui.Text)
                        Assert.False(frmMenu.frmAuto.Visible)
+                       frmMenu.edEsegui.Text = "SUMESS"
+                       GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMenu.edEsegui, New Object() {New KeyEventArgs(Keys.Enter)})
+                       Assert.Equal(2, Application.OpenForms.OfType(Of FRM__CHIL).Count(Function(f) f.GetType.Name = "FRMSUMESS"))
                    End Using
                End Sub)
     End Sub
