@@ -27,6 +27,28 @@ Public Class FRM__SCOPTest
     End Sub
 
     <Fact>
+    Public Sub GrigliaAziendeMostraIlTestoDelleRighe()
+        Ui.Run(Sub()
+                   Dim oApp As AppProva = Nothing
+                   Dim fmScop As FRM__SCOP = Apri(oApp)
+                   fmScop.edNome.Text = "admin"
+                   fmScop.edPwd.Text = "admin"
+                   fmScop.cmdProcedi.PerformClick()
+                   Dim oCella As Rectangle = fmScop.grAziende.GetCellDisplayRectangle(0, 0, False)
+                   Using bmp As New Bitmap(fmScop.grAziende.Width, fmScop.grAziende.Height)
+                       fmScop.grAziende.DrawToBitmap(bmp, New Rectangle(Point.Empty, bmp.Size))
+                       Dim nTesto As Integer = 0
+                       For x As Integer = oCella.Left To oCella.Right - 1
+                           For y As Integer = oCella.Top To oCella.Bottom - 1
+                               If Math.Abs(bmp.GetPixel(x, y).GetBrightness - bmp.GetPixel(oCella.Left + 1, oCella.Top + 2).GetBrightness) > 0.3 Then nTesto += 1
+                           Next
+                       Next
+                       Assert.True(nTesto > 50, "sytavanaz1 non si vede: " & nTesto.ToString)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub OperatoriRifiutatiConIlMessaggioDelCodice()
         Ui.Run(Sub()
                    Dim oApp As AppProva = Nothing

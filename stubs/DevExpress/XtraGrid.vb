@@ -77,7 +77,8 @@ Namespace DevExpress.XtraGrid
             [ReadOnly] = Not oView.OptionsBehavior.Editable
             AutoSizeColumnsMode = If(oView.OptionsView.ColumnAutoWidth, DataGridViewAutoSizeColumnsMode.Fill, DataGridViewAutoSizeColumnsMode.None)
             AllowUserToResizeRows = oView.OptionsCustomization.AllowRowSizing
-            If oView.RowHeight > 0 Then RowTemplate.Height = oView.RowHeight
+            ' Mono's DataGridView draws no text in a row lower than its font plus the cell's border and margins.
+            If oView.RowHeight > 0 Then RowTemplate.Height = Math.Max(oView.RowHeight, If(DefaultCellStyle.Font, Font).Height + 5)
         End Sub
     End Class
 End Namespace
