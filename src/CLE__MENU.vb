@@ -476,6 +476,7 @@ Public Class CLE__MENU
                              Optional ByRef nProcess As Integer = 0) As Boolean
         Try
             strModulo = strModulo.Replace("§", "")
+            If strNomeProg.IndexOf(":") > -1 Then strNomeProg = strNomeProg.Substring(0, strNomeProg.IndexOf(":"))
             If strDitta = "" Then strDitta = oApp.Ditta
             If strClasse = "" Then
                 Dim oProc As Process = Process.Start(strModulo, strParam)

@@ -241,4 +241,24 @@ Public Class FRMMENUTest
                    End Using
                End Sub)
     End Sub
+    ' Guida in linea (BN__HELP with caption Indice) through the tree's click and the menu's timer.
+    <Fact>
+    Public Sub FogliaDellAlberoAvviataDalClicEDalTimer()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
+                       Dim oFoglia As TreeNode = frmMenu.trMenu.Nodes(3).Nodes(2).Nodes(0)
+                       frmMenu.Activate()
+                       frmMenu.trMenu.Focus()
+                       GetType(TreeView).GetMethod("OnNodeMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMenu.trMenu, New Object() {New TreeNodeMouseClickEventArgs(oFoglia, MouseButtons.Left, 1, 30, 5)})
+                       Dim dtFine As Date = Now.AddSeconds(5)
+                       While Not Application.OpenForms.OfType(Of FRM__CHIL).Any(Function(f) f.GetType.Name = "FRM__HELP") AndAlso Now < dtFine
+                           Application.DoEvents()
+                       End While
+                       Assert.Empty(oApp.lMessaggi)
+                       Assert.Equal("FRM__HELP", Application.OpenForms.OfType(Of FRM__CHIL).Last.GetType.Name)
+                   End Using
+               End Sub)
+    End Sub
 End Class
