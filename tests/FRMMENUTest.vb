@@ -58,7 +58,7 @@ Public Class FRMMENUTest
                        frmMenu.RunProgr("BNXXSOCI.FRMXXNEWU")
                        Dim frmFiglio As Form = Application.OpenForms.OfType(Of FRM__CHIL).Last
                        Assert.Equal("FRMXXNEWU", frmFiglio.GetType.Name)
-                       Assert.Contains(frmMenu.liPassaa.Items.Cast(Of Object), Function(o) o.ToString.EndsWith("|BNXXSOCI|FRMXXNEWU|1"))
+                       Assert.Contains("BNXXSOCI.FRMXXNEWU" & Space(100) & "|BNXXSOCI|FRMXXNEWU|1", frmMenu.liPassaa.Items.Cast(Of String))
                        oApp.nRisposta = DialogResult.Cancel
                        Clicca(frmMenu.lbEsci)
                        Assert.True(frmFiglio.Visible And frmMenu.Visible)

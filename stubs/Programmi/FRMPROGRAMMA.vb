@@ -6,8 +6,12 @@ Public Class FRMPROGRAMMA
     Public lbDati As New Label With {.Dock = DockStyle.Fill, .Padding = New Padding(8)}
     Public WithEvents cmdChiudi As New Button With {.Text = "Chiudi", .Dock = DockStyle.Bottom}
 
+    ' The title is there before the menu announces the program in "Passa a".
+    Public Sub New()
+        Text = GetType(FRMPROGRAMMA).Assembly.GetName.Name & "." & Me.GetType.Name
+    End Sub
+
     Private Sub FRMPROGRAMMA_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        If Text = "" Then Text = GetType(FRMPROGRAMMA).Assembly.GetName.Name & "." & Me.GetType.Name
         Size = New Size(420, 260)
         Controls.Add(lbDati)
         Controls.Add(cmdChiudi)
