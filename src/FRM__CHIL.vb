@@ -76,7 +76,7 @@ Public Class FRM__CHIL
     Private WithEvents liAuto As ListBox = Nothing
     Private ctrlAuto As Control = Nothing
 
-    ''' <summary>Shows under ctrl the rows of the form's autocomplete data whose xx_where holds strTesto; a pick writes tb_name into ctrl.</summary>
+    ''' <summary>Shows under ctrl the rows of the form's autocomplete data whose xx_where holds strTesto; a pick writes AutocompleteScelta into ctrl.</summary>
     Public Sub AutocompleteShow(ByVal ctrl As Control, ByVal strTabName As String, ByVal strTesto As String, ByVal nLeft As Integer, ByVal nTop As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer)
         Dim ds As New DataSet
         If Not NTSGetDataAutocompletamento(strTabName, strTesto, False, ds) OrElse ds.Tables.Count = 0 Then Return
@@ -94,10 +94,15 @@ Public Class FRM__CHIL
 
     Private Sub liAuto_Click(ByVal sender As Object, ByVal e As EventArgs) Handles liAuto.Click
         If liAuto.SelectedValue Is Nothing Then Return
-        ctrlAuto.Text = NTSCStr(liAuto.SelectedValue)
+        ctrlAuto.Text = AutocompleteScelta(ctrlAuto, CType(liAuto.SelectedItem, DataRowView).Row)
         frmAuto.Hide()
         ctrlAuto.Focus()
     End Sub
+
+    ''' <summary>The text that a pick of the row dr writes into ctrl: its tb_name.</summary>
+    Public Overridable Function AutocompleteScelta(ByVal ctrl As Control, ByVal dr As DataRow) As String
+        Return NTSCStr(dr!tb_name)
+    End Function
 
     Public Function CheckInvokeCustomFunction(ByVal oCustom As Object, ByVal oForm As Object, ByVal oMetodo As Reflection.MethodBase, ByVal oIn As Object, ByRef oOut As Object) As Boolean
         Return False

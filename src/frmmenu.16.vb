@@ -482,6 +482,12 @@ SkipFurtherLooking:
         End If
     End Sub
 
+    ' The run box's Enter takes the key from the text "description ... (prefix |key)".
+    Public Overrides Function AutocompleteScelta(ByVal ctrl As Control, ByVal dr As DataRow) As String
+        If ctrl Is edEsegui Then Return NTSCStr(dr!tb_desc)
+        Return MyBase.AutocompleteScelta(ctrl, dr)
+    End Function
+
     Public Overridable Function AvviaProgrammaDaPercorso(ByVal strPercorso As String) As Boolean
         Dim nodes As TreeNodeCollection
         Dim bx As Boolean

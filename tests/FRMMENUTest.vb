@@ -1,4 +1,10 @@
 Public Class FRMMENUTest
+    ' Enter in the quick-run box.
+    Private Sub Invio(ByVal frmMenu As FRMMENU, ByVal strTesto As String)
+        frmMenu.edEsegui.Text = strTesto
+        GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMenu.edEsegui, New Object() {New KeyEventArgs(Keys.Enter)})
+    End Sub
+
     <Fact>
     Public Sub AvvioConOperatoreDaRigaDiComando()
         Ui.Run(Sub()
@@ -151,6 +157,7 @@ Public Class FRMMENUTest
     Public Sub DialogoEseguiEAutocompletamento()
         Ui.Run(Sub()
                    Using oDialoghi As New Dialoghi
+                       oDialoghi.Su(Of FRMSTYLE)(Sub(f) f.Close())
                        oDialoghi.Su(Of FRMESEGUI)(Sub(frmEsegui)
                                                       frmEsegui.cbEsegui.Text = "BNSUMESS"
                                                       frmEsegui.cmdEsegui.PerformClick()
@@ -165,10 +172,11 @@ Public Class FRMMENUTest
                        Dim liAuto As ListBox = frmMenu.frmAuto.Controls.OfType(Of ListBox).Single
                        Assert.Equal("Stile", liAuto.SelectedValue)
                        Clicca(liAuto)
-                       Assert.Equal("Stile", frmMenu.edEsegui.Text)
                        Assert.False(frmMenu.frmAuto.Visible)
-                       frmMenu.edEsegui.Text = "SUMESS"
-                       GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMenu.edEsegui, New Object() {New KeyEventArgs(Keys.Enter)})
+                       Invio(frmMenu, frmMenu.edEsegui.Text)
+                       Assert.Equal("FRMSTYLE", oDialoghi.lAperti.Last.GetType.Name)
+                       Assert.Empty(oApp.lMessaggi)
+                       Invio(frmMenu, "SUMESS")
                        Assert.Equal(2, Application.OpenForms.OfType(Of FRM__CHIL).Count(Function(f) f.GetType.Name = "FRMSUMESS"))
                    End Using
                End Sub)
