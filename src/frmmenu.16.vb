@@ -171,6 +171,7 @@ Partial Public Class FRMMENU
 
 #Region "form menu"
     Private Sub CalcolaBigCharResizeFactor()
+        oApp.bBigChar = oApp.InputMode.IndexOf("BIGCHAR") > -1
         If oApp.InputMode <> "STD" And oApp.InputMode <> "BIGCHAR2" Then
             If System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height > 600 Then
                 oApp.BigCharResizeFactor = NTSCDec(Math.Round(System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height / 600, 2))

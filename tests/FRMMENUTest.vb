@@ -200,7 +200,7 @@ Public Class FRMMENUTest
                        oDialoghi.Su(Of FRM__SCOP)(Sub(fmScop)
                                                       fmScop.edNome.Text = "admin"
                                                       fmScop.edPwd.Text = "admin"
-                                                      fmScop.cbCaratteri.SelectedValue = "BIGCHAR"
+                                                      fmScop.cbCaratteri.SelectedValue = "BIGCHAR2"
                                                       fmScop.cmdProcedi.PerformClick()
                                                       fmScop.cmdProcedi.PerformClick()
                                                   End Sub)
@@ -208,7 +208,9 @@ Public Class FRMMENUTest
                        Dim frmMenu As FRMMENU = AvviaMenu("", oApp, fmBusExe)
                        frmMenu.oMenu.SaveSettingBus("OPZIONI", ".", ".", "InputMode_" & frmMenu.oMenu.CpuGetPcName, "STD", " ", "NNN", "...", "...")
                        Dim nAltezza As Integer = Screen.PrimaryScreen.WorkingArea.Height
-                       Assert.Equal(Math.Max(1D, Math.Round(CDec(nAltezza / 600), 2)), oApp.BigCharResizeFactor)
+                       Assert.Equal(Math.Max(1D, Math.Round(CDec(nAltezza / 768), 2)), oApp.BigCharResizeFactor)
+                       Assert.True(oApp.bBigChar)
+                       Assert.Equal(12.0!, frmMenu.liRecent.Font.Size)
                        frmMenu.Left = 100
                        Dim oMetodo As Reflection.MethodInfo = GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
                        oMetodo.Invoke(frmMenu.lbTitolo, New Object() {New MouseEventArgs(MouseButtons.Left, 1, 10, 5, 0)})
