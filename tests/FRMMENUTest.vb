@@ -47,10 +47,14 @@ Public Class FRMMENUTest
     Public Sub AccessoAnnullatoChiudeTutto()
         Ui.Run(Sub()
                    Using oDialoghi As New Dialoghi
-                       oDialoghi.Su(Of FRM__SCOP)(Sub(fmScop) fmScop.cmdAnnulla.PerformClick())
                        Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       ' The host on screen, as the message loop shows it, so that its closing is seen.
+                       oDialoghi.Su(Of FRM__SCOP)(Sub(fmScop)
+                                                      fmBusExe.Show()
+                                                      fmScop.cmdAnnulla.PerformClick()
+                                                  End Sub)
                        AvviaMenu("", oApp, fmBusExe, False)
-                       Assert.True(fmBusExe.IsDisposed Or Not fmBusExe.Visible)
+                       Assert.True(fmBusExe.IsDisposed)
                    End Using
                End Sub)
     End Sub
@@ -86,9 +90,18 @@ Public Class FRMMENUTest
                        Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
                        Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
                        Dim nPrima As Integer = oDialoghi.lAperti.Count
-                       Dim oImmagine As Image = frmMenu.lbProp.BackgroundImage
+                       ' Pictures told apart by their width: 2 for cmdbase, 3 for cmdbase_sel.
+                       oApp.ChildImageDir = IO.Path.Combine(IO.Path.GetTempPath, "SytaVanImg8")
+                       IO.Directory.CreateDirectory(oApp.ChildImageDir)
+                       For Each strImg As String In {"cmdbase", "cmdbase_sel"}
+                           Using bmp As New Bitmap(If(strImg = "cmdbase", 2, 3), 1)
+                               bmp.Save(oApp.ChildImageDir & "/" & strImg & ".gif", Imaging.ImageFormat.Gif)
+                           End Using
+                       Next
                        GetType(Control).GetMethod("OnMouseEnter", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMenu.lbProp, New Object() {EventArgs.Empty})
-                       Assert.NotSame(oImmagine, frmMenu.lbProp.BackgroundImage)
+                       Assert.Equal(3, frmMenu.lbProp.BackgroundImage.Width)
+                       GetType(Control).GetMethod("OnMouseLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMenu.lbProp, New Object() {EventArgs.Empty})
+                       Assert.Equal(2, frmMenu.lbProp.BackgroundImage.Width)
                        Clicca(frmMenu.lbProp)
                        Clicca(frmMenu.lbProdotto)
                        frmMenu.RunProgr("proprietà")
