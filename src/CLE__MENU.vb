@@ -392,9 +392,10 @@ Public Class CLE__MENU
         dttUser = oApp.DbAp.OpenRecordset(strSql, oApp.User.Nome, lLista, strTesto.Trim)
     End Sub
 
-    ''' <summary>The last lNum posts of the operator and of the users related to him, latest update first; dttFiltri (column spt_opnome) keeps only those authors.</summary>
+    ''' <summary>The last lNum posts of the operator and of the users related to him, latest update first, each with its latest comment (spc_*, NULL when none); dttFiltri (column spt_opnome) keeps only those authors.</summary>
     Public Function SocialGetNotizie(ByVal lNum As Integer, ByVal dttFiltri As DataTable, ByRef dtt As DataTable) As Boolean
-        Dim strSql As String = "SELECT spt_postid, spt_opnome, spt_dtorpost, spt_ultagg, spt_testo FROM supost " & _
+        Dim strSql As String = "SELECT spt_postid, spt_opnome, spt_dtorpost, spt_ultagg, spt_testo, c.spc_dtorcomm, c.spc_opnome, c.spc_testo FROM supost " & _
+                               "LEFT JOIN LATERAL (SELECT spc_dtorcomm, spc_opnome, spc_testo FROM sucomm WHERE spc_postid = spt_postid ORDER BY spc_dtorcomm DESC, spc_commid DESC LIMIT 1) c ON true " & _
                                "WHERE (spt_opnome = @p0 OR spt_opnome IN (SELECT sr_opnome2 FROM surelaz WHERE sr_opnome = @p0)) "
         Dim lAutori As New List(Of String)
         If Not dttFiltri Is Nothing AndAlso dttFiltri.Columns.Contains("spt_opnome") Then
