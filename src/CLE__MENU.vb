@@ -17,8 +17,17 @@ Public Class CLE__MENU
         End Get
     End Property
 
-    Public Sub ThrowRemoteEvent(ByVal e As NTSEventArgs)
-        RaiseEvent RemoteEvent(Me, e)
+    Public oMittenteRemoteEvent As Object = Nothing
+
+    ''' <summary>oMittente: the form that raises the event; while it is handed round, that form's IsMyThrowRemoteEvent is True.</summary>
+    Public Sub ThrowRemoteEvent(ByVal e As NTSEventArgs, Optional ByVal oMittente As Object = Nothing)
+        Dim oMittentePrec As Object = oMittenteRemoteEvent
+        oMittenteRemoteEvent = oMittente
+        Try
+            RaiseEvent RemoteEvent(Me, e)
+        Finally
+            oMittenteRemoteEvent = oMittentePrec
+        End Try
     End Sub
 
     Private Sub Progresso(ByVal strMsg As String)
@@ -503,6 +512,8 @@ Public Class CLE__MENU
             Dim nIstanza As Integer = oCld.AddChild(strServer, strClasse, frmChild)
             SalvaRecent(IIf(strNomeProg <> "" And "FRM" & strNomeProg.Substring(Math.Min(2, strNomeProg.Length)) <> strClasse.ToUpper, strServer & "." & strClasse, strServer).ToString, frmChild.Text)
             ThrowRemoteEvent(New NTSEventArgs("ADDPASSAA", frmChild.Text & "|" & strServer & "|" & strClasse & "|" & frmChild.Name & "|" & nIstanza.ToString))
+            AddHandler RemoteEvent, AddressOf frmChild.GestisciEventiEntity
+            AddHandler frmChild.FormClosed, Sub() RemoveHandler RemoteEvent, AddressOf frmChild.GestisciEventiEntity
             If bModale Then
                 oChildModal.Add(frmChild)
                 frmChild.ShowDialog()

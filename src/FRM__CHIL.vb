@@ -126,7 +126,7 @@ Public Class FRM__CHIL
     End Sub
 
     Public Function IsMyThrowRemoteEvent() As Boolean
-        Return False
+        Return Not oMenu Is Nothing AndAlso oMenu.oMittenteRemoteEvent Is Me
     End Function
 
     Public Overridable Sub GestisciEventiEntity(ByVal sender As Object, ByRef e As NTSEventArgs)
