@@ -99,7 +99,7 @@ Partial Public Class FRM__MENU_X
         Try
 
             pnAgenda.Visible = False
-            pnNotizie.Visible = False
+            If pnBusMenuBase.Visible Then pnNotizie.Visible = False
             pnMessaggio.Visible = False
             pnRelazioni.Visible = False
 
@@ -252,6 +252,7 @@ Partial Public Class FRM__MENU_X
         Finally
 
             trMenu.ResumeLayout()
+            Me.Visible = True
 
             dttMenu.Dispose()
         End Try
@@ -383,6 +384,7 @@ Partial Public Class FRM__MENU_X
         ' Collapsing everything first leaves only the clicked branch open.
         If e.Node.Nodes.Count > 0 Then
             e.Node.TreeView.CollapseAll()
+            e.Node.EnsureVisible()
             e.Node.Expand()
         End If
 

@@ -22,11 +22,12 @@ Public Class NTSTextBoxStr
     Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
         MyBase.OnTextChanged(e)
         Dim frm As FRM__CHIL = TryCast(FindForm(), FRM__CHIL)
-        If Not bAutocompletamento OrElse Not Focused OrElse frm Is Nothing OrElse frm.oApp Is Nothing OrElse frm.oApp.styleVisAutocomplete = 0 Then Return
+        If Not bAutocompletamento OrElse frm Is Nothing OrElse frm.oApp Is Nothing OrElse frm.oApp.styleVisAutocomplete = 0 Then Return
         If Text.Trim = "" Then
             frm.frmAuto.Hide()
             Return
         End If
+        If Not Focused Then Return
         Dim nLeft, nTop, nWidth, nHeight As Integer
         AutocompleteCalcTopLeft(Me, nLeft, nTop, nWidth, nHeight)
         frm.AutocompleteShow(Me, NTSDbField, Text, nLeft, nTop, nWidth, nHeight)
