@@ -1,4 +1,15 @@
 Public Class FRMMENUTest
+    ' Shift held down or released, as Mono's X11 keyboard state records it.
+    Private Sub Maiuscolo(ByVal bGiu As Boolean)
+        Dim tX11 As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")
+        Dim oTastiera As Object = tX11.GetField("Keyboard", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Instance).GetValue(tX11.GetField("Instance", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)?.GetValue(Nothing))
+        CType(oTastiera.GetType.GetField("key_state_table", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(oTastiera), Byte())(Keys.ShiftKey) = CByte(IIf(bGiu, &H80, 0))
+    End Sub
+
+    Private Sub Evento(ByVal ctrl As Control, ByVal strMetodo As String, ByVal e As EventArgs)
+        GetType(Control).GetMethod(strMetodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctrl, New Object() {e})
+    End Sub
+
     ' Enter in the quick-run box.
     Private Sub Invio(ByVal frmMenu As FRMMENU, ByVal strTesto As String)
         frmMenu.edEsegui.Text = strTesto
@@ -281,6 +292,80 @@ Public Class FRMMENUTest
                        End While
                        Assert.Empty(oApp.lMessaggi)
                        Assert.Equal("FRM__HELP", Application.OpenForms.OfType(Of FRM__CHIL).Last.GetType.Name)
+                   End Using
+               End Sub)
+    End Sub
+    <Fact>
+    Public Sub RecentiDiNuovoDopoIlRiavvioEAvviatiColClic()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
+                       frmMenu.RunProgr("BNCSGCHI")
+                       oApp.nRisposta = DialogResult.OK
+                       frmMenu.Close()
+                       frmMenu = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
+                       Assert.Equal("Gestione chiamate" & Space(100) & " |BNCSGCHI", frmMenu.liRecent.Items(0))
+                       frmMenu.liRecent.SelectedIndex = 0
+                       Evento(frmMenu.liRecent, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                       Assert.Equal("FRMCSGCHI", Application.OpenForms.OfType(Of FRM__CHIL).Last.GetType.Name)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ListaPersonalizzataTrascinaSalvaAvviaETogliConMaiuscolo()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
+                       Dim nVoci As Integer = frmMenu.liMnucustom.Items.Count
+                       Evento(frmMenu.liMnucustom, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.Text, "Console" & Space(100) & "|BNDKKONS"), 0, 0, 0, DragDropEffects.All, DragDropEffects.All))
+                       frmMenu = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
+                       Assert.Equal("Console" & Space(100) & " |BNDKKONS", frmMenu.liMnucustom.Items(nVoci))
+                       frmMenu.liMnucustom.SelectedIndex = nVoci
+                       Evento(frmMenu.liMnucustom, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                       Assert.Equal("FRMDKKONS", Application.OpenForms.OfType(Of FRM__CHIL).Last.GetType.Name)
+                       Maiuscolo(True)
+                       Evento(frmMenu.liMnucustom, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                       Maiuscolo(False)
+                       Assert.Equal(nVoci, AvviaMenu("/U:admin /P:admin", oApp, fmBusExe).liMnucustom.Items.Count)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PassaAToglieIlProgrammaChiusoECambiNegatiConProgrammiAperti()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
+                       frmMenu.RunProgr("BNCSGCHI")
+                       Assert.Equal(1, frmMenu.liPassaa.Items.Count)
+                       Clicca(frmMenu.lbCambioDB)
+                       Clicca(frmMenu.lbCambioDitta)
+                       Assert.Equal({"Prima di fare il cambio azienda occorre uscire da tutti i programmi", "Prima di fare il cambio ditta occorre uscire da tutti i programmi"}, oApp.lMessaggi)
+                       Assert.Equal("SytaVan - sytavanaz1/DITTA1 [admin]", frmMenu.Text)
+                       Application.OpenForms.OfType(Of FRM__CHIL).Last.Close()
+                       Assert.Empty(frmMenu.liPassaa.Items)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CasellaEseguiSceltaInesistenteFormatoErratoProgrammaNonTrovato()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
+                       Invio(frmMenu, "SZ")
+                       Invio(frmMenu, "BNCSGCH")
+                       Invio(frmMenu, "QWERTY")
+                       Assert.Equal(3, oApp.lMessaggi.Count)
+                       Assert.StartsWith("Scelta di menu 'SZ' inesistente", oApp.lMessaggi(0))
+                       Assert.StartsWith("Nome di programma non valido", oApp.lMessaggi(1))
+                       Assert.StartsWith("Non è stato trovato nessun programma che nel nome del file da eseguire contiene il testo 'QWERTY'", oApp.lMessaggi(2))
+                       Assert.Empty(Application.OpenForms.OfType(Of FRM__CHIL).Where(Function(f) f.oMenu Is frmMenu.oMenu AndAlso Not TypeOf f Is FRMMENU))
                    End Using
                End Sub)
     End Sub
