@@ -3,7 +3,7 @@
 set -e
 cd "$(dirname "$0")/.."
 . scripts/env.sh
-for p in src/SytaVan.vbproj stubs/BN*/*.vbproj stubs/Busagg/Busagg.vbproj; do
+for p in src/SytaVan.vbproj stubs/BN*/*.vbproj stubs/Busagg/Busagg.vbproj stubs/Buschat/Buschat.vbproj; do
     dotnet build "$p" -nologo -v q -clp:NoSummary -o src/bin/Debug/net48
 done
 exec mono src/bin/Debug/net48/SytaVan.exe "$@"

@@ -369,4 +369,27 @@ Public Class FRMMENUTest
                    End Using
                End Sub)
     End Sub
+    ' What the suite's programs ask of the menu: show it, a message, a print preview.
+    <Fact>
+    Public Sub ProgrammaAvviatoMostraIlMenuMandaUnMessaggioEStampa()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
+                       frmMenu.RunProgr("BNCSGCHI")
+                       Dim frmFiglio As Object = Application.OpenForms.OfType(Of FRM__CHIL).Last
+                       Dim lEventi As New List(Of String)
+                       AddHandler frmMenu.oMenu.RemoteEvent, Sub(sender As Object, ByRef e As NTSEventArgs) lEventi.Add(e.TipoEvento)
+                       frmFiglio.cmdMenu.PerformClick()
+                       Assert.Equal({"SHOWMENU"}, lEventi)
+                       frmFiglio.cmdMessaggio.PerformClick()
+                       Assert.Equal("Elaborazione di BNCSGCHI.FRMCSGCHI terminata", oApp.lMessaggi.Last)
+                       frmFiglio.cmdStampa.PerformClick()
+                       Dim frmCrpe As FRMCRPE = Application.OpenForms.OfType(Of FRMCRPE).Last
+                       Assert.Equal("DITTA1", frmCrpe.DittaCorrente)
+                       Assert.Contains("Programma: BNCSGCHI.FRMCSGCHI", PrintJobs.Item(frmCrpe.nPjob).Righe)
+                       frmCrpe.Close()
+                   End Using
+               End Sub)
+    End Sub
 End Class
