@@ -102,7 +102,7 @@ Public Class FRMMENUTest
                        Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
                        Dim nPrima As Integer = oDialoghi.lAperti.Count
                        ' Pictures told apart by their width: 2 for cmdbase, 3 for cmdbase_sel.
-                       oApp.ChildImageDir = IO.Path.Combine(IO.Path.GetTempPath, "SytaVanImg8")
+                       oApp.ChildImageDir = IO.Path.Combine(IO.Path.GetTempPath, IO.Path.GetRandomFileName)
                        IO.Directory.CreateDirectory(oApp.ChildImageDir)
                        For Each strImg As String In {"cmdbase", "cmdbase_sel"}
                            Using bmp As New Bitmap(If(strImg = "cmdbase", 2, 3), 1)
