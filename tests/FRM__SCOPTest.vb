@@ -34,6 +34,7 @@ Public Class FRM__SCOPTest
                    fmScop.edNome.Text = "admin"
                    fmScop.edPwd.Text = "admin"
                    fmScop.cmdProcedi.PerformClick()
+                   Assert.Equal("sytavanaz1", fmScop.grAziende.Rows(0).Cells(0).FormattedValue)
                    Dim oCella As Rectangle = fmScop.grAziende.GetCellDisplayRectangle(0, 0, False)
                    Using bmp As New Bitmap(fmScop.grAziende.Width, fmScop.grAziende.Height)
                        fmScop.grAziende.DrawToBitmap(bmp, New Rectangle(Point.Empty, bmp.Size))
