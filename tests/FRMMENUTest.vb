@@ -378,10 +378,9 @@ Public Class FRMMENUTest
                        Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
                        frmMenu.RunProgr("BNCSGCHI")
                        Dim frmFiglio As Object = Application.OpenForms.OfType(Of FRM__CHIL).Last
-                       Dim lEventi As New List(Of String)
-                       AddHandler frmMenu.oMenu.RemoteEvent, Sub(sender As Object, ByRef e As NTSEventArgs) lEventi.Add(e.TipoEvento)
+                       frmMenu.WindowState = FormWindowState.Minimized
                        frmFiglio.cmdMenu.PerformClick()
-                       Assert.Equal({"SHOWMENU"}, lEventi)
+                       Assert.Equal(FormWindowState.Normal, frmMenu.WindowState)
                        frmFiglio.cmdMessaggio.PerformClick()
                        Assert.Equal("Elaborazione di BNCSGCHI.FRMCSGCHI terminata", oApp.lMessaggi.Last)
                        frmFiglio.cmdStampa.PerformClick()

@@ -34,18 +34,21 @@ Public Class FRMPROGRAMMA
     Private Sub cmdStampa_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdStampa.Click
         Dim oReport As New CrystalDecisions.CrystalReports.Engine.ReportDocument With {.Titolo = Text}
         oReport.Righe.AddRange(lbDati.Text.Split(New String() {vbCrLf}, StringSplitOptions.None))
-        oMenu.ThrowRemoteEvent(New NTSEventArgs("CRPEPREVIEW", DittaCorrente & "§0§" & CrystalDecisions.CrystalReports.Engine.PrintJobs.Open(oReport).ToString))
+        oMenu.ThrowRemoteEvent(New NTSEventArgs("CRPEPREVIEW", DittaCorrente & "§0§" & CrystalDecisions.CrystalReports.Engine.PrintJobs.Open(oReport).ToString), Me)
     End Sub
 
     Private Sub cmdMenu_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdMenu.Click
-        oMenu.ThrowRemoteEvent(New NTSEventArgs("SHOWMENU", ""))
+        oMenu.ThrowRemoteEvent(New NTSEventArgs("SHOWMENU", ""), Me)
     End Sub
 
     Private Sub cmdMessaggio_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdMessaggio.Click
-        oMenu.ThrowRemoteEvent(New NTSEventArgs("ThreadProcess", "Elaborazione di " & Text & " terminata"))
+        oMenu.ThrowRemoteEvent(New NTSEventArgs("ThreadProcess", "Elaborazione di " & Text & " terminata"), Me)
     End Sub
 
+    ' A chat message travels as a file, whose path follows "*MSG*: ".
     Private Sub cmdChat_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdChat.Click
-        oMenu.ThrowRemoteEvent(New NTSEventArgs("ThreadProcess", "*MSG*: " & oApp.User.Nome & ": " & Text))
+        Dim strFile As String = IO.Path.GetTempFileName
+        IO.File.WriteAllText(strFile, oApp.User.Nome & ": " & Text)
+        oMenu.ThrowRemoteEvent(New NTSEventArgs("ThreadProcess", "*MSG*: " & strFile), Me)
     End Sub
 End Class
