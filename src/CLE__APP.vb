@@ -79,7 +79,20 @@ Public Class CLE__APP
         Return strTesto.Replace("|", "")
     End Function
 
-    Public Overridable Function MsgBox(ByVal strMsg As String, ByVal nButtons As MessageBoxButtons, ByVal nIcon As MessageBoxIcon, ByVal nDefault As MessageBoxDefaultButton) As DialogResult
+    ' A batch start has no user: the message goes to the error log and its default button answers.
+    Public Function MsgBox(ByVal strMsg As String, ByVal nButtons As MessageBoxButtons, ByVal nIcon As MessageBoxIcon, ByVal nDefault As MessageBoxDefaultButton) As DialogResult
+        If Not Batch Then Return MostraMsgBox(strMsg, nButtons, nIcon, nDefault)
+        If ErrorLogFile <> "" Then System.IO.File.AppendAllText(ErrorLogFile, Now.ToString & " " & strMsg & vbCrLf)
+        Dim aRisposte() As DialogResult = {DialogResult.OK}
+        Select Case nButtons
+            Case MessageBoxButtons.OKCancel : aRisposte = {DialogResult.OK, DialogResult.Cancel}
+            Case MessageBoxButtons.YesNo : aRisposte = {DialogResult.Yes, DialogResult.No}
+            Case MessageBoxButtons.YesNoCancel : aRisposte = {DialogResult.Yes, DialogResult.No, DialogResult.Cancel}
+        End Select
+        Return aRisposte(Math.Min(nDefault \ 256, aRisposte.Length - 1))
+    End Function
+
+    Public Overridable Function MostraMsgBox(ByVal strMsg As String, ByVal nButtons As MessageBoxButtons, ByVal nIcon As MessageBoxIcon, ByVal nDefault As MessageBoxDefaultButton) As DialogResult
         If bSuonoMsgBox Then Beep()
         Return MessageBox.Show(strMsg, NomeProcedura, nButtons, nIcon, nDefault)
     End Function

@@ -197,9 +197,9 @@ Partial Public Class FRMESEGUI
                                                     CLN__STD.NTSCStr(t.Rows(0).Item("MnLiv1")), _
                                                     CLN__STD.NTSCStr(t.Rows(0).Item("MnLiv2")), _
                                                     CLN__STD.NTSCStr(t.Rows(0).Item("MnLiv3")))
+                bRicaricaMenuDock = True
+                oApp.MsgBoxInfo("Collegamento eseguito")
             End If
-            bRicaricaMenuDock = True
-            oApp.MsgBoxInfo("Collegamento eseguito")
 
         Catch Err As Exception
             Dim sErrMsg As String = CLN__STD.GestError(Err, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)

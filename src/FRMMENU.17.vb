@@ -274,6 +274,7 @@ Partial Public Class FRMMENU
 
         ' If the application bar is not registered, register it. 
         ' If it is registered, unregister it.
+        Try
         If Not fBarRegistered Then
 
             ' Register the new application bar.
@@ -294,6 +295,9 @@ Partial Public Class FRMMENU
             ' reserved screen area.
             fBarRegistered = False
         End If
+        Catch ex As TypeLoadException
+            ' user32/shell32 exist only on Windows: elsewhere the bar stays a plain window.
+        End Try
     End Sub
 
     Private Sub ABSetPos()

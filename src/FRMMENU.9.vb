@@ -92,7 +92,6 @@ Partial Public Class FRMMENU
         Me.cmdMenuDock.Text = "Menu comp."
         Me.cmdMenuDock.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.cmdMenuDock.VisitedLinkColor = System.Drawing.Color.White
-        AddHandler Me.cmdMenuDock.LinkClicked, AddressOf cmdMenuDock_LinkClicked
         '
         'mnuPop
         '
@@ -116,7 +115,6 @@ Partial Public Class FRMMENU
         Me.cmdMenuDock1.Text = "Menu custom 1"
         Me.cmdMenuDock1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.cmdMenuDock1.VisitedLinkColor = System.Drawing.Color.White
-        AddHandler Me.cmdMenuDock1.LinkClicked, AddressOf cmdMenuDock1_LinkClicked
         '
         'cmdMenuDock2
         '
@@ -133,7 +131,6 @@ Partial Public Class FRMMENU
         Me.cmdMenuDock2.Text = "Menu custom 2"
         Me.cmdMenuDock2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.cmdMenuDock2.VisitedLinkColor = System.Drawing.Color.White
-        AddHandler Me.cmdMenuDock2.LinkClicked, AddressOf cmdMenuDock2_LinkClicked
         '
         'cmdPrgDock1
         '
@@ -150,7 +147,6 @@ Partial Public Class FRMMENU
         Me.cmdPrgDock1.Text = "Progr. pers. 1"
         Me.cmdPrgDock1.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.cmdPrgDock1.VisitedLinkColor = System.Drawing.Color.White
-        AddHandler Me.cmdPrgDock1.LinkClicked, AddressOf cmdPrg1_LinkClicked
         '
         'cmdPrgDock2
         '
@@ -167,7 +163,6 @@ Partial Public Class FRMMENU
         Me.cmdPrgDock2.Text = "Progr. pers. 2"
         Me.cmdPrgDock2.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.cmdPrgDock2.VisitedLinkColor = System.Drawing.Color.White
-        AddHandler Me.cmdPrgDock2.LinkClicked, AddressOf cmdPrg2_LinkClicked
         '
         'cmdDockPassaa
         '
@@ -184,7 +179,6 @@ Partial Public Class FRMMENU
         Me.cmdDockPassaa.Text = "Recenti/Passa a"
         Me.cmdDockPassaa.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.cmdDockPassaa.VisitedLinkColor = System.Drawing.Color.White
-        AddHandler Me.cmdDockPassaa.LinkClicked, AddressOf cmdPassaa_LinkClicked
         '
         'cmdDockEsci
         '
@@ -201,7 +195,6 @@ Partial Public Class FRMMENU
         Me.cmdDockEsci.Text = "Esci"
         Me.cmdDockEsci.TextAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.cmdDockEsci.VisitedLinkColor = System.Drawing.Color.White
-        AddHandler Me.cmdDockEsci.LinkClicked, AddressOf cmdEsci_LinkClicked
         '
         'pnDockLeft
         '

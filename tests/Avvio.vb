@@ -4,9 +4,16 @@ Public Class AppProva
     Public lMessaggi As New List(Of String)
     Public nRisposta As DialogResult = DialogResult.Yes
 
-    Public Overrides Function MsgBox(ByVal strMsg As String, ByVal nButtons As MessageBoxButtons, ByVal nIcon As MessageBoxIcon, ByVal nDefault As MessageBoxDefaultButton) As DialogResult
+    Public lRisposte As New Queue(Of String)
+
+    Public Overrides Function MostraMsgBox(ByVal strMsg As String, ByVal nButtons As MessageBoxButtons, ByVal nIcon As MessageBoxIcon, ByVal nDefault As MessageBoxDefaultButton) As DialogResult
         lMessaggi.Add(strMsg)
         Return nRisposta
+    End Function
+
+    Public Overrides Function InputBoxNew(ByVal strPrompt As String, ByVal strDefault As String) As String
+        lMessaggi.Add(strPrompt)
+        Return lRisposte.Dequeue
     End Function
 End Class
 

@@ -48,6 +48,10 @@ Public Class FRMESEGUITest
                        frmEsegui.cbEsegui.Text = ""
                        frmEsegui.cmdMenu1.PerformClick()
                        Assert.Contains("selezionare il programma", Assert.Single(oApp.lMessaggi))
+                       frmEsegui.cbEsegui.Text = "Nuovo messaggio" & Space(100) & " |BNSUMESS"
+                       frmEsegui.cmdMenu1.PerformClick()
+                       Assert.Single(oApp.lMessaggi)
+                       Assert.False(frmEsegui.bRicaricaMenuDock)
                        frmEsegui.cbEsegui.SelectedIndex = frmEsegui.cbEsegui.Properties.Items.IndexOf(frmEsegui.cbEsegui.Properties.Items.Cast(Of Object).First(Function(o) o.ToString.EndsWith("|BNCRCRAC.FRMCRCRA2")))
                        frmEsegui.cmdMenu1.PerformClick()
                        frmEsegui.cmdProg1.PerformClick()

@@ -1,0 +1,100 @@
+Public Class FRMMENULayoutTest
+    Private Sub ClickLink(ByVal lnk As LinkLabel, Optional ByVal bShift As Boolean = False)
+        FRM__MENDTest.Shift(bShift)
+        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lnk, New Object() {New LinkLabelLinkClickedEventArgs(lnk.Links(0))})
+        FRM__MENDTest.Shift(False)
+    End Sub
+
+    Private Function Tendina(ByVal frmMenu As FRMMENU) As FRM__MEND
+        Return CType(GetType(FRMMENU).GetField("frmMend", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmMenu), FRM__MEND)
+    End Function
+
+    <Fact>
+    Public Sub BarraDockCaricataEAvvioVeloceUnaVolta()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:anna /P:anna", oApp, fmBusExe)
+                       Assert.Equal(2, frmMenu.nMenuOld)
+                       Assert.Empty(oApp.lMessaggi)
+                       Assert.Equal({"Sistema", "CRM", "Messaggi", "Menu X"}, {frmMenu.cmdMenuDock1.Text, frmMenu.cmdMenuDock2.Text, frmMenu.cmdPrgDock1.Text, frmMenu.cmdPrgDock2.Text})
+                       Assert.Same(frmMenu, frmMenu.oMenu.frmBnMenu)
+                       ClickLink(frmMenu.cmdMenuDock)
+                       Assert.True(frmMenu.mnuPop.Items.Count > 10)
+                       ClickLink(frmMenu.cmdPrgDock1)
+                       Assert.Equal(1, frmMenu.oMenu.oCld.GetNChildOpen)
+                       ClickLink(frmMenu.cmdDockPassaa)
+                       Assert.Contains(Tendina(frmMenu).liPrg.Items.Cast(Of String), Function(s) s.EndsWith("|BNSUMESS|FRMSUMESS|1"))
+                       Assert.Empty(oApp.lMessaggi)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TendinaDockScegliCancellaERinomina()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:anna /P:anna", oApp, fmBusExe)
+                       Try
+                           ClickLink(frmMenu.cmdMenuDock1)
+                           Assert.Equal(2, Tendina(frmMenu).liPrg.Items.Count)
+                           FRM__MENDTest.Clicca(Tendina(frmMenu), 1, False)
+                           Assert.IsType(Of FRMINFO)(oDialoghi.lAperti.Last)
+                           ClickLink(frmMenu.cmdMenuDock1)
+                           FRM__MENDTest.Clicca(Tendina(frmMenu), 0, True)
+                           ClickLink(frmMenu.cmdMenuDock1)
+                           Assert.StartsWith("Informazioni prodotto", Assert.Single(Tendina(frmMenu).liPrg.Items.Cast(Of String)))
+                           oApp.lRisposte.Enqueue("Quattordici ch")
+                           oApp.lRisposte.Enqueue("Clienti")
+                           ClickLink(frmMenu.cmdMenuDock2, True)
+                           Assert.Equal("Il testo selezionato supera i 13 caratteri: riperete", oApp.lMessaggi(1))
+                           Assert.Equal(3, oApp.lMessaggi.Count)
+                           Assert.Equal("Clienti", frmMenu.cmdMenuDock2.Text)
+                       Finally
+                           oApp.DbAp.Execute("INSERT INTO menuoper (mnoopnome, mnolivellopr, mnoliv1pr, mnoliv2pr, mnodescr, mnolivello, mnoliv1, mnoliv2) VALUES (@p0, 2, 1, 1, @p1, 2, 1, 1) ON CONFLICT DO NOTHING", "anna", "Proprieta' e stile")
+                           oApp.DbAp.Execute("UPDATE menuoper SET mnodescr = @p0 WHERE mnoopnome = @p1 AND mnolivellopr = 2 AND mnoliv1pr = 2 AND mnoliv2pr = 0", "CRM", "anna")
+                       End Try
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EseguiCollegaIlProgrammaAlMenuDock()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       oDialoghi.Su(Of FRMESEGUI)(Sub(frmEsegui)
+                                                      frmEsegui.cbEsegui.Text = "Gestione attivita'" & Space(100) & " |BNCRCRAC.FRMCRCRA2"
+                                                      frmEsegui.cmdMenu2.PerformClick()
+                                                      frmEsegui.cmdAnnulla.PerformClick()
+                                                  End Sub)
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:anna /P:anna", oApp, fmBusExe)
+                       Try
+                           frmMenu.RunProgr("Esegui_")
+                           Assert.Equal("Collegamento eseguito", Assert.Single(oApp.lMessaggi))
+                           ClickLink(frmMenu.cmdMenuDock2)
+                           Assert.Equal(3, Tendina(frmMenu).liPrg.Items.Count)
+                           Assert.EndsWith("|BNCRCRAC.FRMCRCRA2", Tendina(frmMenu).liPrg.Items(2).ToString)
+                       Finally
+                           oApp.DbAp.Execute("DELETE FROM menuoper WHERE mnoopnome = @p0 AND mnolivellopr = 2 AND mnoliv1pr = 2 AND mnoliv2pr = 3", "anna")
+                       End Try
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AvvioBatchRifiutatoScriveNelLogSenzaDialoghi()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim strLog As String = IO.Path.Combine(IO.Path.GetTempPath(), "SytaVan", "errori.log")
+                       Dim nRighe As Integer = If(IO.File.Exists(strLog), IO.File.ReadAllLines(strLog).Length, 0)
+                       AvviaMenu("/U:admin /P:sbagliata /BATCH", oApp, fmBusExe, False)
+                       Assert.Empty(oApp.lMessaggi)
+                       Assert.Contains(IO.File.ReadAllLines(oApp.ErrorLogFile).Skip(nRighe), Function(s) s.EndsWith(" Operatore inesistente o Password non corretta"))
+                       Assert.True(fmBusExe.IsDisposed Or Not fmBusExe.Visible)
+                   End Using
+               End Sub)
+    End Sub
+End Class
