@@ -71,6 +71,11 @@ Partial Public Class FRMMENU : Inherits FRM__CHIL
                             End If
                             Me.lbMenu.BackgroundImage = System.Drawing.Image.FromFile(System.String.Concat(oApp.ChildImageDir, "/menu.jpg"))
                             Me.lbMenu.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+                            ' Mono stacks child windows in the order their handles are made, so this
+                            ' full-size label would cover cmdMenu and take its clicks: to the front and
+                            ' back again puts its window under the button.
+                            Me.lbMenu.BringToFront()
+                            Me.lbMenu.SendToBack()
                         End If
                         If nMenuOld = -2 Then
                             Me.ConfiguraMenuDesktop()

@@ -5,6 +5,24 @@ Public Class FRMMENULayoutTest
         FRM__MENDTest.Shift(False)
     End Sub
 
+    Private Declare Function XOpenDisplay Lib "libX11.so.6" (ByVal strNome As IntPtr) As IntPtr
+    Private Declare Function XDefaultRootWindow Lib "libX11.so.6" (ByVal hDisplay As IntPtr) As IntPtr
+    Private Declare Function XTranslateCoordinates Lib "libX11.so.6" (ByVal hDisplay As IntPtr, ByVal hDa As IntPtr, ByVal hA As IntPtr, ByVal nX As Integer, ByVal nY As Integer, ByRef nXA As Integer, ByRef nYA As Integer, ByRef hFiglio As IntPtr) As Integer
+    Private Declare Function XCloseDisplay Lib "libX11.so.6" (ByVal hDisplay As IntPtr) As Integer
+
+    ''' <summary>The window that the X server hands a mouse click at the point p (screen coordinates).</summary>
+    Private Function FinestraInPunto(ByVal p As Point) As IntPtr
+        Dim hDisplay As IntPtr = XOpenDisplay(IntPtr.Zero)
+        Dim hFinestra As IntPtr = XDefaultRootWindow(hDisplay), hFiglio As IntPtr = IntPtr.Zero, nX As Integer, nY As Integer
+        Do
+            XTranslateCoordinates(hDisplay, XDefaultRootWindow(hDisplay), hFinestra, p.X, p.Y, nX, nY, hFiglio)
+            If hFiglio = IntPtr.Zero Then Exit Do
+            hFinestra = hFiglio
+        Loop
+        XCloseDisplay(hDisplay)
+        Return hFinestra
+    End Function
+
     Private Function Tendina(ByVal frmMenu As FRMMENU) As FRM__MEND
         Return CType(GetType(FRMMENU).GetField("frmMend", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmMenu), FRM__MEND)
     End Function
@@ -79,6 +97,22 @@ Public Class FRMMENULayoutTest
                        Finally
                            oApp.DbAp.Execute("DELETE FROM menuoper WHERE mnoopnome = @p0 AND mnolivellopr = 2 AND mnoliv1pr = 2 AND mnoliv2pr = 3", "anna")
                        End Try
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LauncherIlClicSulPulsanteMenuApreIlMenu()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:paolo /P:paolo", oApp, fmBusExe)
+                       Application.DoEvents()
+                       Assert.Equal(frmMenu.cmdMenu.Handle, FinestraInPunto(frmMenu.cmdMenu.PointToScreen(New Point(10, 10))))
+                       Clicca(frmMenu.cmdMenu)
+                       Assert.True(frmMenu.mnuPop.Visible)
+                       Assert.Equal(17, frmMenu.mnuPop.Items.Count)
+                       frmMenu.mnuPop.Close()
                    End Using
                End Sub)
     End Sub
