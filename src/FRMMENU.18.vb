@@ -246,11 +246,11 @@ Partial Public Class FRMMENU
                 ' In a terminal session no background image is loaded, so the form stays black.
                 ' Icon text is switched to white for that case.
                 If Not SystemInformation.TerminalServerSession Then
-                    lbMenu.BackgroundImage = Drawing.Image.FromFile(oApp.ChildImageDir & "\" & "menuDesk.jpg")
+                    lbMenu.BackgroundImage = Drawing.Image.FromFile(oApp.ChildImageDir & "/" & "menuDesk.jpg")
                 End If
                 lbMenu.BackgroundImageLayout = ImageLayout.Stretch
 
-                pcMin.Image = Drawing.Image.FromFile(oApp.ChildImageDir & "\" & "deskminim.gif")
+                pcMin.Image = Drawing.Image.FromFile(oApp.ChildImageDir & "/" & "deskminim.gif")
                 If FRIENDLY Then
                     ' The default "-1" converts to True, so the run box appears unless the setting
                     ' turns it off.
@@ -337,15 +337,15 @@ Ricomincia:
             ' A "BN" prefix uses the matching "BS" image. For example, "BNABCD.X" looks for
             ' "BSABCD.gif".
             If strFileName.PadRight(2).Substring(0, 2) = "BN" Then strFileName = "BS" & strFileName.Substring(2)
-            If IO.File.Exists(oApp.ChildImageDir & "\" & strFileName & ".gif") Then
-                lbIcona.Image = Drawing.Image.FromFile(oApp.ChildImageDir & "\" & strFileName & ".gif")
+            If IO.File.Exists(oApp.ChildImageDir & "/" & strFileName & ".gif") Then
+                lbIcona.Image = Drawing.Image.FromFile(oApp.ChildImageDir & "/" & strFileName & ".gif")
             Else
                 ' The fallback is an image named by the first four characters. A name shorter than
                 ' four characters throws here, the error is reported and no icon is added.
-                If IO.File.Exists(oApp.ChildImageDir & "\" & strFileName.Substring(0, 4) & ".gif") Then
-                    lbIcona.Image = Drawing.Image.FromFile(oApp.ChildImageDir & "\" & strFileName.Substring(0, 4) & ".gif")
+                If IO.File.Exists(oApp.ChildImageDir & "/" & strFileName.Substring(0, 4) & ".gif") Then
+                    lbIcona.Image = Drawing.Image.FromFile(oApp.ChildImageDir & "/" & strFileName.Substring(0, 4) & ".gif")
                 Else
-                    lbIcona.Image = Drawing.Image.FromFile(oApp.ChildImageDir & "\" & "child.gif")
+                    lbIcona.Image = Drawing.Image.FromFile(oApp.ChildImageDir & "/" & "child.gif")
                 End If
             End If
 

@@ -184,11 +184,11 @@ Partial Public Class FRMMENU
             Dim ctrl As Control
             For Each ctrl In lbMenu.Controls
                 If ctrl.Name.IndexOf("CHILD") > -1 Then
-                    ' Each icon is saved as name-without-first-six-chars|Top|Left|Text followed by
-                    ' "§". For example, "CHILD_ABC" at Top 200, Left 300, text "Clienti" becomes
-                    ' "ABC|200|300|Clienti§". Text containing "|" or "§" would break the format.
+                    ' Each icon is saved as program (its Tag, in its own case)|Top|Left|Text followed by
+                    ' "§". For example, "Abc" at Top 200, Left 300, text "Clienti" becomes
+                    ' "Abc|200|300|Clienti§". Text containing "|" or "§" would break the format.
                     ' With no icons, an empty string is saved.
-                    sVal = sVal & ctrl.Name.Substring(6) & "|" & ctrl.Top.ToString & "|" & ctrl.Left.ToString _
+                    sVal = sVal & ctrl.Tag.ToString & "|" & ctrl.Top.ToString & "|" & ctrl.Left.ToString _
                         & "|" & ctrl.Text & "§"
                 End If
             Next

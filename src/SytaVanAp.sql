@@ -229,6 +229,7 @@ INSERT INTO registro (rgprogr, rgsez, rgsottosez, rgchiave, rgopnome, rgvalore) 
   ('WinStyle', '.', '.', 'WinStyle', 'admin', 'Money Twins|VIS_ZOOM=-1|VIS_AUTO=1|VIS_CBLIST=0|MENU_OLD=0|MINIMIZZ=N|MIN_VALUE=A|BIGMENU=0|AUTOCOM_RECENT=X|'),
   ('WinStyle', '.', '.', 'WinStyle', 'paolo', 'Money Twins|VIS_ZOOM=-1|VIS_AUTO=1|VIS_CBLIST=0|MENU_OLD=-1|MINIMIZZ=N|MIN_VALUE=A|BIGMENU=0|AUTOCOM_RECENT=X|'),
   ('WinStyle', '.', '.', 'WinStyle', 'luigi', 'Money Twins|VIS_ZOOM=-1|VIS_AUTO=1|VIS_CBLIST=0|MENU_OLD=-2|MINIMIZZ=N|MIN_VALUE=A|BIGMENU=0|AUTOCOM_RECENT=X|'),
+  ('WinStyle', '.', '.', 'DesktopIcons', 'luigi', 'BNXXSOCI.FRMXXNEWU|100|100|Nuovo utente social§BNSUMESS|100|200|Nuovo messaggio§'),
   ('WinStyle', '.', '.', 'WinStyle', 'anna',  'Money Twins|VIS_ZOOM=-1|VIS_AUTO=1|VIS_CBLIST=0|MENU_OLD=2|MINIMIZZ=N|MIN_VALUE=A|BIGMENU=0|AUTOCOM_RECENT=X|'),
   ('OPZIONI',  '.', '.', 'SocialIgnoraTestConnessione', '', '-1');
 

@@ -117,6 +117,72 @@ Public Class FRMMENULayoutTest
                End Sub)
     End Sub
 
+    Private Sub Mouse(ByVal strEvento As String, ByVal ctrl As Control, ByVal nTasto As MouseButtons, Optional ByVal nX As Integer = 5, Optional ByVal nY As Integer = 5)
+        GetType(Control).GetMethod("OnMouse" & strEvento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctrl, New Object() {New MouseEventArgs(nTasto, 1, nX, nY, 0)})
+    End Sub
+
+    <Fact>
+    Public Sub DesktopIconeTrascinateSpostateAvviateERimosse()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       oDialoghi.Su(Of FRMSTYLE)(Sub(f) f.Close())
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:luigi /P:luigi", oApp, fmBusExe)
+                       Dim Icone As Func(Of String) = Function() frmMenu.oMenu.GetSettingBus("WinStyle", ".", ".", "DesktopIcons", "", " ", "")
+                       Try
+                           Assert.Equal(-2, frmMenu.nMenuOld)
+                           Assert.Equal({"BNXXSOCI.FRMXXNEWU", "BNSUMESS"}, frmMenu.lbMenu.Controls.Cast(Of Control).Where(Function(c) c.Name.StartsWith("CHILD_")).Select(Function(c) c.Tag.ToString))
+                           Assert.Equal(New Point(200, 100), frmMenu.lbMenu.Controls("CHILD_BNSUMESS").Location)
+                           Cursor.Position = New Point(640, 370)
+                           GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMenu.lbMenu, New Object() {New DragEventArgs(New DataObject(DataFormats.Text, "Stile|1 - Proprieta' e stile|10|10"), 0, 640, 370, DragDropEffects.All, DragDropEffects.All)})
+                           Assert.True(frmMenu.bAddIconDesktop)
+                           Assert.EndsWith("§Stile|300|600|Proprieta' e stile§", Icone())
+                           Dim lbIcona As Control = frmMenu.lbMenu.Controls("CHILD_STILE")
+                           Mouse("Down", lbIcona, MouseButtons.Left)
+                           Cursor.Position = New Point(832, 570)
+                           Mouse("Move", lbIcona, MouseButtons.Left)
+                           Mouse("Up", lbIcona, MouseButtons.Left)
+                           Assert.Equal(New Point(800, 500), lbIcona.Location)
+                           Assert.EndsWith("§Stile|500|800|Proprieta' e stile§", Icone())
+                           Mouse("Down", lbIcona, MouseButtons.Left)
+                           Mouse("Up", lbIcona, MouseButtons.Left)
+                           Assert.IsType(Of FRMSTYLE)(oDialoghi.lAperti.Last)
+                           Mouse("Up", lbIcona, MouseButtons.Right)
+                           Assert.Equal("Rimuovere il collegamento?", oApp.lMessaggi.Last)
+                           Assert.DoesNotContain("Stile", Icone())
+                           Assert.Equal(2, frmMenu.lbMenu.Controls.Cast(Of Control).Count(Function(c) c.Name.StartsWith("CHILD_")))
+                       Finally
+                           frmMenu.oMenu.SaveSettingBus("WinStyle", ".", ".", "DesktopIcons", "BNXXSOCI.FRMXXNEWU|100|100|Nuovo utente social§BNSUMESS|100|200|Nuovo messaggio§", " ", "SSS", "NNN", "NNN")
+                       End Try
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DesktopProgrammaApertoNellElencoPassaA()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:luigi /P:luigi", oApp, fmBusExe)
+                       Dim lbIcona As Control = frmMenu.lbMenu.Controls("CHILD_BNSUMESS")
+                       Mouse("Down", lbIcona, MouseButtons.Left)
+                       Mouse("Up", lbIcona, MouseButtons.Left)
+                       Dim frmFiglio As Form = Application.OpenForms.OfType(Of FRM__CHIL).Last
+                       Assert.Equal("FRMSUMESS", frmFiglio.GetType.Name)
+                       Dim liPassaa As ListBox = CType(frmMenu.lbMenu.Controls("liDesktopPassaa"), ListBox)
+                       Assert.True(liPassaa.Visible)
+                       Assert.EndsWith("|BNSUMESS|FRMSUMESS|1", Assert.Single(liPassaa.Items.Cast(Of String)))
+                       frmFiglio.Hide()
+                       liPassaa.SelectedIndex = 0
+                       Clicca(liPassaa)
+                       Assert.True(frmFiglio.Visible)
+                       frmFiglio.Close()
+                       Assert.False(liPassaa.Visible)
+                       Assert.Empty(oApp.lMessaggi)
+                   End Using
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub AvvioBatchRifiutatoScriveNelLogSenzaDialoghi()
         Ui.Run(Sub()
