@@ -181,6 +181,11 @@ Partial Public Class FRMMENU
                 RemoveMenuPassaASocial()
             End If
             VisRam()
+            If e.TipoEvento = "AGGPASSAA" And oApp.AvvioRestrict And oMenu.oCld.GetNChildOpen = 0 Then
+                ' A restricted start shows only its program: when that closes, the hidden menu ends too.
+                RunProgr("Esci")
+                Return
+            End If
         Catch ex As Exception
 
         End Try

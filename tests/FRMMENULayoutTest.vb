@@ -184,6 +184,23 @@ Public Class FRMMENULayoutTest
     End Sub
 
     <Fact>
+    Public Sub AvvioRistrettoFinisceConIlSuoProgramma()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin /RESTRICT /R:BNSUMESS", oApp, fmBusExe)
+                       Assert.Equal(-5000, frmMenu.Top)
+                       Dim frmFiglio As Object = Nothing
+                       Assert.True(frmMenu.oMenu.oCld.GetChild(1, "", "", 0, frmFiglio))
+                       Assert.Equal("FRMSUMESS", frmFiglio.GetType.Name)
+                       CType(frmFiglio, Form).Close()
+                       Assert.True(fmBusExe.IsDisposed)
+                       Assert.Empty(oApp.lMessaggi)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AvvioBatchRifiutatoScriveNelLogSenzaDialoghi()
         Ui.Run(Sub()
                    Using oDialoghi As New Dialoghi
