@@ -194,7 +194,7 @@ Partial Public Class FRMMENU
             If nMenuOld = -3 Then
                 tmUpdateSocial.Stop()
                 tmUpdateSocial.Dispose()
-                cePlan.Dispose()
+                If Not cePlan Is Nothing Then cePlan.Dispose()
             End If
 
             Return True

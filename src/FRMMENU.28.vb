@@ -335,7 +335,7 @@ Partial Public Class FRMMENU
             Dim oCL As New CLE__CLDP
             oCL.ctlPar1 = oTable
 
-            cePlan.NTSSetParam(oMenu, oApp.Tr(Me, 130397207819542632, "Agenda di | " & oApp.User.Nome & "|"), oApp.User.Nome, "BN__SOCI", True, oCL)
+            If Not cePlan Is Nothing Then cePlan.NTSSetParam(oMenu, oApp.Tr(Me, 130397207819542632, "Agenda di | " & oApp.User.Nome & "|"), oApp.User.Nome, "BN__SOCI", True, oCL)
 
             pnAgenda.ResumeLayout()
             ' Refreshes the upcoming activities after the planner is set up.

@@ -200,6 +200,33 @@ Public Class FRMMENULayoutTest
                End Sub)
     End Sub
 
+    ''' <summary>The host of the "*SBS*" menu: it signs on with its own menu entity and hands it to FRMMENU through Init.</summary>
+    <Fact>
+    Public Sub MenuRidottoSBSPerUnAltroOspite()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing
+                       Dim oMenu As CLE__MENU = Entra("mario", oApp)
+                       Dim fmOspite As New Form
+                       Dim frmMenu As New FRMMENU With {.fmBusExe = fmOspite}
+                       frmMenu.Init(oMenu, Nothing, oApp.Ditta, Nothing)
+                       Assert.True(frmMenu.InitMenu("", "*SBS*", fmOspite, Nothing, Ui.ProgramDir))
+                       frmMenu.Show()
+                       Application.DoEvents()
+                       Assert.Equal(-3, frmMenu.nMenuOld)
+                       Assert.False(frmMenu.pnTop.Visible)
+                       Assert.Null(frmMenu.cePlan)
+                       Assert.Empty(oApp.lMessaggi)
+                       Clicca(frmMenu.cmdBusMenu)
+                       frmMenu.RunProgr(frmMenu.trMenu.Nodes(1).Nodes(0).Name)
+                       Assert.Equal(1, oMenu.oCld.GetNChildOpen)
+                       frmMenu.Close()
+                       Assert.True(fmOspite.IsDisposed)
+                       Assert.Equal({"Confermi l'uscita da SytaVan"}, oApp.lMessaggi)
+                   End Using
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub AvvioBatchRifiutatoScriveNelLogSenzaDialoghi()
         Ui.Run(Sub()
