@@ -9,6 +9,32 @@ Public Class FRMMENULayoutTest
     Private Declare Function XDefaultRootWindow Lib "libX11.so.6" (ByVal hDisplay As IntPtr) As IntPtr
     Private Declare Function XTranslateCoordinates Lib "libX11.so.6" (ByVal hDisplay As IntPtr, ByVal hDa As IntPtr, ByVal hA As IntPtr, ByVal nX As Integer, ByVal nY As Integer, ByRef nXA As Integer, ByRef nYA As Integer, ByRef hFiglio As IntPtr) As Integer
     Private Declare Function XCloseDisplay Lib "libX11.so.6" (ByVal hDisplay As IntPtr) As Integer
+    Private Declare Function XWarpPointer Lib "libX11.so.6" (ByVal hDisplay As IntPtr, ByVal hDa As IntPtr, ByVal hA As IntPtr, ByVal nXDa As Integer, ByVal nYDa As Integer, ByVal nL As UInteger, ByVal nA As UInteger, ByVal nX As Integer, ByVal nY As Integer) As Integer
+    Private Declare Function XSendEvent Lib "libX11.so.6" (ByVal hDisplay As IntPtr, ByVal hFinestra As IntPtr, ByVal bPropaga As Integer, ByVal nMaschera As IntPtr, ByVal pEvento As IntPtr) As Integer
+    Private Declare Function XFlush Lib "libX11.so.6" (ByVal hDisplay As IntPtr) As Integer
+
+    ''' <summary>A hand on its own X connection: while the drag runs, it moves the pointer to p and lets the left button go (an XButtonEvent to hFinestra).</summary>
+    Private Function Mano(ByVal p As Point, ByVal hFinestra As IntPtr) As Threading.Thread
+        Return New Threading.Thread(Sub()
+                                        Dim hDisplay As IntPtr = XOpenDisplay(IntPtr.Zero)
+                                        Threading.Thread.Sleep(500)
+                                        XWarpPointer(hDisplay, IntPtr.Zero, XDefaultRootWindow(hDisplay), 0, 0, 0, 0, p.X, p.Y)
+                                        XFlush(hDisplay)
+                                        Threading.Thread.Sleep(1500)
+                                        Dim pEvento As IntPtr = Runtime.InteropServices.Marshal.AllocHGlobal(192)
+                                        For i As Integer = 0 To 191 : Runtime.InteropServices.Marshal.WriteByte(pEvento, i, 0) : Next
+                                        For Each aCampo As Long() In {New Long() {0, 5}, New Long() {16, 1}, New Long() {72, p.X}, New Long() {76, p.Y}, New Long() {80, 256}, New Long() {84, 1}, New Long() {88, 1}}
+                                            Runtime.InteropServices.Marshal.WriteInt32(pEvento, CInt(aCampo(0)), CInt(aCampo(1)))
+                                        Next
+                                        For Each aCampo As Long() In {New Long() {24, hDisplay.ToInt64}, New Long() {32, hFinestra.ToInt64}, New Long() {40, XDefaultRootWindow(hDisplay).ToInt64}}
+                                            Runtime.InteropServices.Marshal.WriteInt64(pEvento, CInt(aCampo(0)), aCampo(1))
+                                        Next
+                                        XSendEvent(hDisplay, hFinestra, 0, New IntPtr(8), pEvento)
+                                        XFlush(hDisplay)
+                                        Runtime.InteropServices.Marshal.FreeHGlobal(pEvento)
+                                        XCloseDisplay(hDisplay)
+                                    End Sub)
+    End Function
 
     ''' <summary>The window that the X server hands a mouse click at the point p (screen coordinates).</summary>
     Private Function FinestraInPunto(ByVal p As Point) As IntPtr
@@ -44,6 +70,9 @@ Public Class FRMMENULayoutTest
                        ClickLink(frmMenu.cmdDockPassaa)
                        Assert.Contains(Tendina(frmMenu).liPrg.Items.Cast(Of String), Function(s) s.EndsWith("|BNSUMESS|FRMSUMESS|1"))
                        Assert.Empty(oApp.lMessaggi)
+                       Dim frmFiglio As Object = Nothing
+                       frmMenu.oMenu.oCld.GetChild(1, "", "", 0, frmFiglio)
+                       CType(frmFiglio, Form).Close()
                    End Using
                End Sub)
     End Sub
@@ -133,9 +162,17 @@ Public Class FRMMENULayoutTest
                            Assert.Equal(-2, frmMenu.nMenuOld)
                            Assert.Equal({"BNXXSOCI.FRMXXNEWU", "BNSUMESS"}, frmMenu.lbMenu.Controls.Cast(Of Control).Where(Function(c) c.Name.StartsWith("CHILD_")).Select(Function(c) c.Tag.ToString))
                            Assert.Equal(New Point(200, 100), frmMenu.lbMenu.Controls("CHILD_BNSUMESS").Location)
-                           Cursor.Position = New Point(640, 370)
-                           GetType(Control).GetMethod("OnDragDrop", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMenu.lbMenu, New Object() {New DragEventArgs(New DataObject(DataFormats.Text, "Stile|1 - Proprieta' e stile|10|10"), 0, 640, 370, DragDropEffects.All, DragDropEffects.All)})
-                           Assert.True(frmMenu.bAddIconDesktop)
+                           Clicca(frmMenu.lbMenu.Controls("lbDesktopMenu"))
+                           Dim oSistema As ToolStripMenuItem = CType(frmMenu.mnuPop.Items(0), ToolStripMenuItem)
+                           oSistema.ShowDropDown()
+                           Application.DoEvents()
+                           Dim oVoce As ToolStripItem = oSistema.DropDownItems(0)
+                           Cursor.Position = oVoce.Owner.PointToScreen(New Point(oVoce.Bounds.X + 5, oVoce.Bounds.Y + 5))
+                           Mano(New Point(640, 370), oVoce.Owner.Handle).Start()
+                           frmMenu.mnuClick(oVoce, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                           Application.DoEvents()
+                           frmMenu.mnuPop.Close()
+                           Assert.Empty(oDialoghi.lAperti.OfType(Of FRMSTYLE))
                            Assert.EndsWith("§Stile|300|600|Proprieta' e stile§", Icone())
                            Dim lbIcona As Control = frmMenu.lbMenu.Controls("CHILD_STILE")
                            Mouse("Down", lbIcona, MouseButtons.Left)
