@@ -73,6 +73,9 @@ Public Class FRMMENULayoutTest
                        Dim frmFiglio As Object = Nothing
                        frmMenu.oMenu.oCld.GetChild(1, "", "", 0, frmFiglio)
                        CType(frmFiglio, Form).Close()
+                       ClickLink(frmMenu.cmdDockEsci)
+                       Assert.True(fmBusExe.IsDisposed)
+                       Assert.Equal({"Confermi l'uscita da SytaVan"}, oApp.lMessaggi)
                    End Using
                End Sub)
     End Sub
