@@ -53,6 +53,7 @@ Public Module CLN__STD
 
     Public Function GestError(ByVal ex As Exception, ByVal frm As Object, Optional ByVal strExtra As String = "", Optional ByVal nInfoError As Integer = 0, Optional ByVal strErrorLogFile As String = "", Optional ByVal bShow As Boolean = True) As String
         Dim strMsg As String = ex.Message & IIf(strExtra <> "", vbCrLf & strExtra, "").ToString
+        If TypeOf ex Is System.Threading.ThreadAbortException Then bShow = False
         Try
             If strErrorLogFile <> "" Then System.IO.File.AppendAllText(strErrorLogFile, Now.ToString & " " & ex.ToString & vbCrLf)
         Catch

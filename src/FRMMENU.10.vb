@@ -77,6 +77,7 @@ Partial Public Class FRMMENU : Inherits FRM__CHIL
                         End If
                         If nMenuOld = -3 Then
                             Me.CreaMenuNew()
+                            If bInChiusura Then Exit Sub
                         End If
                     End If
 

@@ -365,13 +365,13 @@ Partial Public Class FRMMENU
         Catch ex As Exception
             Dim sResult As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
-            ' The splash-removal timer is created in Finally, so it starts on every path: success,
-            ' guest exit and exception. The 5 ms tick runs on the UI thread once this method has
-            ' returned.
+            ' The splash-removal timer is created in Finally, so it starts on success and on an
+            ' exception, not when the guest exit has closed the menu. The 5 ms tick runs on the UI
+            ' thread once this method has returned.
             Dim tmRemoveSplash As New System.Windows.Forms.Timer
             tmRemoveSplash.Interval = 5
             AddHandler tmRemoveSplash.Tick, AddressOf tmRemoveLoadingScreen_Tick
-            tmRemoveSplash.Start()
+            If Not bInChiusura Then tmRemoveSplash.Start()
         End Try
     End Function
 

@@ -1,4 +1,4 @@
-Imports SytaVan.CLN__STD
+﻿Imports SytaVan.CLN__STD
 Imports SytaVan.CLN__APP
 Imports System.Data.OleDb
 Imports DevExpress.XtraEditors
@@ -62,7 +62,7 @@ Partial Public Class FRMMENU
         Try
             SettaPannelloVisibile(pnMessaggio)
             VerificaNuoviMessaggi(False)
-            oMenu.SaveSettingBus("RECENT", ".", ".", "Messaggi", "Notizie", ".", "S..", "...", "...")
+            oMenu.SaveSettingBus("RECENT", ".", ".", "UltimaSelezioneSocial", "Messaggi", ".", "S..", "...", "...")
 
 
         Catch ex As Exception
@@ -356,13 +356,13 @@ Partial Public Class FRMMENU
 
     Public Overridable Sub tmRemoveLoadingScreen_Tick(ByVal sender As Object, ByVal e As System.EventArgs)
         Try
+            ' Disposing its own timer makes this tick run only once.
+            DirectCast(sender, System.Windows.Forms.Timer).Dispose()
+
             lbSplash.Visible = False
             lbSplash.Dispose()
 
             Me.Refresh()
-
-            ' Disposing its own timer makes this tick run only once.
-            DirectCast(sender, System.Windows.Forms.Timer).Dispose()
 
             ' Set only when the splash label was removed without error.
             bInitCompleted = True
