@@ -375,6 +375,16 @@ Public Class CLE__MENU
         oApp.DbAp.Execute("INSERT INTO tabsuli (tb_dessuli, tb_opnome) VALUES (@p0, @p1)", "Nuova lista", oApp.User.Nome)
     End Sub
 
+    Public Sub SocialRinominaLista(ByVal lLista As Integer, ByVal strNome As String)
+        oApp.DbAp.Execute("UPDATE tabsuli SET tb_dessuli = @p0 WHERE tb_codsuli = @p1 AND tb_opnome = @p2", strNome, lLista, oApp.User.Nome)
+    End Sub
+
+    ''' <summary>The list's relations stay, with no list.</summary>
+    Public Sub SocialCancellaLista(ByVal lLista As Integer)
+        oApp.DbAp.Execute("UPDATE surelaz SET sr_codsuli = 0 WHERE sr_opnome = @p0 AND sr_codsuli = @p1", oApp.User.Nome, lLista)
+        oApp.DbAp.Execute("DELETE FROM tabsuli WHERE tb_codsuli = @p0 AND tb_opnome = @p1", lLista, oApp.User.Nome)
+    End Sub
+
     ''' <summary>
     ''' bNuove = False: the operator's relations (of list lLista when > 0); True: the other social users not yet related.
     ''' Both filtered by strTesto on name and description.
@@ -415,6 +425,22 @@ Public Class CLE__MENU
                                          "ORDER BY m.last_update DESC, m.id DESC LIMIT @p1", oApp.User.Nome, nVisibili)
         Return True
     End Function
+
+    Public Function SocialGetMessaggio(ByVal lId As Integer, ByRef dtt As DataTable) As Boolean
+        dtt = oApp.DbAp.OpenRecordset("SELECT id, em_opnome, em_dtorsent, em_testomsg FROM sumess WHERE id = @p0", lId)
+        Return dtt.Rows.Count > 0
+    End Function
+
+    ''' <summary>A post and its comments, oldest comment first.</summary>
+    Public Function SocialGetPost(ByVal lPostId As Integer, ByRef dttPost As DataTable, ByRef dttComm As DataTable) As Boolean
+        dttPost = oApp.DbAp.OpenRecordset("SELECT spt_postid, spt_opnome, spt_dtorpost, spt_ultagg, spt_testo FROM supost WHERE spt_postid = @p0", lPostId)
+        dttComm = oApp.DbAp.OpenRecordset("SELECT spc_opnome, spc_dtorcomm, spc_testo FROM sucomm WHERE spc_postid = @p0 ORDER BY spc_dtorcomm, spc_commid", lPostId)
+        Return dttPost.Rows.Count > 0
+    End Function
+
+    Public Sub SocialNuovoPost(ByVal strTesto As String)
+        oApp.DbAp.Execute("INSERT INTO supost (spt_opnome, spt_testo) VALUES (@p0, @p1)", oApp.User.Nome, strTesto)
+    End Sub
 
     ''' <summary>Enabled operators of the current company, whose agenda can be shown.</summary>
     Public Sub SocialGetUserAgenda(ByVal strDitta As String, ByRef dtt As DataTable)

@@ -13,7 +13,7 @@ Partial Class FRMMENU
     Public WithEvents NtsBar1 As SytaVan.NTSBar
     Public WithEvents tlbUtente As SytaVan.NTSBarSubItem
     Public WithEvents tlbUserCambiaImg As SytaVan.NTSBarButtonItem
-    Public WithEvents ofdSelectImage As SytaVan.NTSOpenFileDialog
+    Public WithEvents ofdSelectImage As New SytaVan.NTSOpenFileDialog
 
     Public WithEvents cmdEventi As SytaVan.NTSButton
     Public WithEvents cmdMessaggi As SytaVan.NTSButton

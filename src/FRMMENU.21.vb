@@ -115,9 +115,9 @@ Partial Public Class FRMMENU
             ' Save Icon Info
             For Each ctlItem As Control In ctlParent.Controls
                 If ctlItem.Text <> "NO_CANCEL" Then
-                    ' Name must be at least 6 characters long. A "|" or "§" in the description
+                    ' The program is saved as written (Tag). A "|" or "§" in the description
                     ' would shift the fields when the layout is read back.
-                    sResult &= ctlItem.Name.Substring(6) & "|" & ctlItem.Top.ToString & "|" & ctlItem.Left.ToString & "|" & _
+                    sResult &= NTSCStr(ctlItem.Tag) & "|" & ctlItem.Top.ToString & "|" & ctlItem.Left.ToString & "|" & _
                                ctlItem.Controls("lbPrgName").Text & "§"
                 End If
             Next

@@ -435,10 +435,10 @@ Partial Public Class FRMMENU
             If Me.ofdSelectImage.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
                 If Me.ofdSelectImage.FileName <> "" Then
 
-                    ' This finds the last backslash. strPath keeps the trailing backslash, so
+                    ' This finds the last directory separator. strPath keeps it, so
                     ' "C:\img\my pic.png" gives strNomeFile "my pic.png" and strPath "C:\img\".
                     For x = 1 To Len(Me.ofdSelectImage.FileName)
-                        If Mid(Me.ofdSelectImage.FileName, x, 1) = "\" Then
+                        If Mid(Me.ofdSelectImage.FileName, x, 1) = IO.Path.DirectorySeparatorChar Then
                             nPosSep = x
                         End If
                     Next x

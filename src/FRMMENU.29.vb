@@ -45,14 +45,14 @@ Partial Public Class FRMMENU
             End If
             If NTSCStr(grvUser.NTSGetCurrentDataRow()("opSuImage")).Trim <> "" Then
                 Try
-                    ' If the stored picture cannot be loaded, the generic User.gif is shown
+                    ' If the stored picture cannot be loaded, the generic user.gif is shown
                     ' instead of raising an error.
                     imgOpSuImage.Image = New System.Drawing.Bitmap(oMenu.getImagesDir() & "\" & NTSCStr(grvUser.NTSGetCurrentDataRow()("opSuImage")))
                 Catch ex As Exception
-                    imgOpSuImage.Image = New System.Drawing.Bitmap(oApp.ChildImageDir & "/User.gif")
+                    imgOpSuImage.Image = New System.Drawing.Bitmap(oApp.ChildImageDir & "/user.gif")
                 End Try
             Else
-                imgOpSuImage.Image = New System.Drawing.Bitmap(oApp.ChildImageDir & "/User.gif")
+                imgOpSuImage.Image = New System.Drawing.Bitmap(oApp.ChildImageDir & "/user.gif")
             End If
             ' If the relations cannot be read, the relation grid keeps whatever it showed before.
             If oMenu.SocialCaricaUserRelaz(NTSCStr(grvUser.NTSGetCurrentDataRow()("opNome")), dttRelaz) = False Then Exit Sub

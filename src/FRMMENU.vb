@@ -165,7 +165,7 @@ Partial Public Class FRMMENU
     Public tmLock As System.Windows.Forms.Timer
 
     Public nCurrentMinute As Integer
-    Public lNotizie As Integer
+    Public lNotizie As Integer = 5
     Public nMaxDitte As Integer
 
     ''' <summary>
@@ -178,7 +178,7 @@ Partial Public Class FRMMENU
     Public bInLoadResize As Boolean
     Public dcNotizie As BindingSource
     Public dcMessaggi As BindingSource
-    Public nMessaggiVisibili As Integer
+    Public nMessaggiVisibili As Integer = 15
     Public bInitCompleted As Boolean
 
 #End Region

@@ -17,6 +17,12 @@ Public Class NTSBarMenuItem
         End Set
     End Property
 
+    Protected Overrides Function CreateToolStripItem() As ToolStripItem
+        Dim t As ToolStripItem = MyBase.CreateToolStripItem()
+        If TypeOf t Is ToolStripMenuItem Then CType(t, ToolStripMenuItem).Checked = bChecked
+        Return t
+    End Function
+
     Protected Overrides Sub OnItemClick(ByVal e As DevExpress.XtraBars.ItemClickEventArgs)
         If NTSIsCheckBox Then Checked = Not Checked
         MyBase.OnItemClick(e)

@@ -30,4 +30,10 @@ Public Class NTSBarSubItem
             End If
         End Set
     End Property
+
+    Protected Overrides Function CreateToolStripItem() As ToolStripItem
+        Dim t As ToolStripItem = MyBase.CreateToolStripItem()
+        t.Visible = bVisible
+        Return t
+    End Function
 End Class

@@ -31,7 +31,10 @@ Public Class NTSXXLISR
         ElseIf lLista = -1 Then
             lbLista.Text = "Tutti"
         Else
-            lbLista.Text = "Lista " & lLista
+            Dim dtt As DataTable = Nothing
+            oMenu.SocialCercaListe(dtt)
+            Dim dr As DataRow = dtt.Select("tb_codsuli = " & lLista).FirstOrDefault
+            lbLista.Text = If(dr Is Nothing, "Lista " & lLista, CLN__STD.NTSCStr(dr!tb_dessuli))
         End If
     End Sub
 
@@ -51,11 +54,15 @@ Public Class NTSXXLISR
     End Sub
 
     Public Sub edNomeLista_Validated(ByVal sender As Object, ByVal e As EventArgs)
-        If edNomeLista.Text.Trim <> "" Then lbLista.Text = edNomeLista.Text.Trim
+        If edNomeLista.Text.Trim <> "" And lLista > 0 Then
+            oMenu.SocialRinominaLista(lLista, edNomeLista.Text.Trim)
+            lbLista.Text = edNomeLista.Text.Trim
+        End If
         edNomeLista.Visible = False
     End Sub
 
     Public Sub Cancella()
+        If lLista > 0 Then oMenu.SocialCancellaLista(lLista)
         If Parent IsNot Nothing Then Parent.Controls.Remove(Me)
         Dispose()
     End Sub

@@ -1,7 +1,9 @@
 Public Class NTSXXMESS
     Inherits NTSUserControl
 
+    Private ReadOnly lbAutore As New Label
     Private ReadOnly lbPost As New Label
+    Private ReadOnly lbCommenti As New Label
 
     Public Event AggiornamentoInterfaccia(ByVal sender As Object, ByRef e As NTSEventArgs)
     Public Event ForzaAggiornamentoPost(ByVal sender As Object, ByRef e As NTSEventArgs)
@@ -9,8 +11,15 @@ Public Class NTSXXMESS
     Public lPostId As Integer
 
     Public Sub New()
-        lbPost.Dock = DockStyle.Fill
+        lbAutore.Dock = DockStyle.Top
+        lbAutore.Height = 20
+        lbAutore.Font = New Font(Font, FontStyle.Bold)
+        lbPost.Dock = DockStyle.Top
+        lbCommenti.Dock = DockStyle.Top
+        lbCommenti.ForeColor = SystemColors.GrayText
+        Controls.Add(lbCommenti)
         Controls.Add(lbPost)
+        Controls.Add(lbAutore)
         Dock = DockStyle.Top
         Height = 60
     End Sub
@@ -22,7 +31,18 @@ Public Class NTSXXMESS
     End Sub
 
     Public Sub AggiornaPost(ByVal bPrimoCaricamento As Boolean)
-        lbPost.Text = If(strTitolo <> "", strTitolo, "Post " & lPostId)
+        Dim dttPost As DataTable = Nothing
+        Dim dttComm As DataTable = Nothing
+        If oMenu.SocialGetPost(lPostId, dttPost, dttComm) Then
+            Dim dr As DataRow = dttPost.Rows(0)
+            lbAutore.Text = CLN__STD.NTSCStr(dr!spt_opnome) & " - " & CLN__STD.NTSCDate(dr!spt_dtorpost).ToString("g")
+            lbPost.Text = CLN__STD.NTSCStr(dr!spt_testo)
+            lbCommenti.Text = String.Join(vbCrLf, dttComm.Rows.Cast(Of DataRow).Select(Function(c) CLN__STD.NTSCStr(c!spc_opnome) & " (" & CLN__STD.NTSCDate(c!spc_dtorcomm).ToString("g") & "): " & CLN__STD.NTSCStr(c!spc_testo)))
+        End If
+        Dim nLarghezza As Integer = Math.Max(Width - 10, 100)
+        lbPost.Height = TextRenderer.MeasureText(lbPost.Text & " ", lbPost.Font, New Size(nLarghezza, 0), TextFormatFlags.WordBreak).Height + 6
+        lbCommenti.Height = If(lbCommenti.Text = "", 0, TextRenderer.MeasureText(lbCommenti.Text, lbCommenti.Font, New Size(nLarghezza, 0), TextFormatFlags.WordBreak).Height + 6)
+        Height = lbAutore.Height + lbPost.Height + lbCommenti.Height + 6
         Dim ea As New NTSEventArgs("AGGIORNA", lPostId.ToString)
         RaiseEvent AggiornamentoInterfaccia(Me, ea)
     End Sub

@@ -18,7 +18,10 @@ Public Class NTSXXMSGI
     Public Overrides Sub NTSSetParam(ByRef Menu As CLE__MENU, ByVal strTitle As String, ByVal strProgr As String, ByVal Par As CLE__CLDP)
         MyBase.NTSSetParam(Menu, strTitle, strProgr, Par)
         lMessaggio = CLN__STD.NTSCInt(Par.dPar1)
-        lbMessaggio.Text = If(strTitle <> "", strTitle, "Messaggio " & lMessaggio)
+        Dim dtt As DataTable = Nothing
+        If oMenu.SocialGetMessaggio(lMessaggio, dtt) Then
+            lbMessaggio.Text = CLN__STD.NTSCStr(dtt.Rows(0)!em_opnome) & " - " & CLN__STD.NTSCDate(dtt.Rows(0)!em_dtorsent).ToString("g") & vbCrLf & CLN__STD.NTSCStr(dtt.Rows(0)!em_testomsg)
+        End If
     End Sub
 
     Private Sub Messaggio_Click(ByVal sender As Object, ByVal e As EventArgs)
