@@ -470,6 +470,12 @@ Public Class CLE__MENU
         Return True
     End Function
 
+    ''' <summary>Planned date, time and length (hours in hundredths, as read by the agenda) of an activity.</summary>
+    Public Function SocialSalvaAttivita(ByVal strDitta As String, ByVal lCodcrac As Integer, ByVal dtInizio As Date, ByVal dtFine As Date) As Boolean
+        Return oApp.Db.Execute("UPDATE cracti SET ca_dataprev = @p0, ca_oraprev = @p1, ca_temppr = @p2 WHERE codditt = @p3 AND ca_codcrac = @p4", dtInizio.Date, _
+                               Math.Round(CDec(dtInizio.TimeOfDay.TotalHours), 2), Math.Round(CDec((dtFine - dtInizio).TotalHours), 2), strDitta, lCodcrac) > 0
+    End Function
+
     ''' <summary>The operator's next three activities to do in the current firm.</summary>
     Public Function GetProssimeAttivit(ByRef dtt As DataTable) As Boolean
         dtt = oApp.Db.OpenRecordset("SELECT c.codditt, c.ca_codcrac, to_char(c.ca_dataprev, 'DD/MM/YYYY') || ' ' || replace(to_char(c.ca_oraprev, 'FM00.00'), '.', ':') AS xx_riga1, " & _

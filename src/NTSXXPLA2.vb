@@ -14,7 +14,7 @@ Public Class NTSXXPLA2
     Private ReadOnly cmdPrec As New Button
     Private ReadOnly cmdSucc As New Button
     Private ReadOnly cmdNuovo As New Button
-    Private ReadOnly grPlan As New DataGridView
+    Public ReadOnly grPlan As New DataGridView
 
     Public Event NTSRequestData(ByVal sender As Object, ByRef e As NTSEventArgs)
     Public Event NTSEditAppointmentFormShow(ByVal sender As Object, ByRef e As NTSEventArgs)
@@ -42,7 +42,6 @@ Public Class NTSXXPLA2
         lbTitolo.TextAlign = ContentAlignment.MiddleRight
         pnTop.Controls.AddRange(New Control() {lbTitolo, cmdNuovo, lbPeriodo, cmdSucc, cmdPrec})
         grPlan.Dock = DockStyle.Fill
-        grPlan.ReadOnly = True
         grPlan.AllowUserToAddRows = False
         grPlan.AllowUserToDeleteRows = False
         grPlan.RowHeadersVisible = False
@@ -54,6 +53,7 @@ Public Class NTSXXPLA2
         AddHandler cmdSucc.Click, Sub(s, ea) Sposta(7)
         AddHandler cmdNuovo.Click, AddressOf cmdNuovo_Click
         AddHandler grPlan.CellDoubleClick, AddressOf grPlan_CellDoubleClick
+        AddHandler grPlan.CellValueChanged, AddressOf grPlan_CellValueChanged
         MostraPeriodo()
     End Sub
 
@@ -100,6 +100,7 @@ Public Class NTSXXPLA2
         grPlan.DataSource = dv
         For Each c As DataGridViewColumn In grPlan.Columns
             c.Visible = c.DataPropertyName = "DATAORASTART" OrElse c.DataPropertyName = "DATAORASTOP" OrElse c.DataPropertyName = "OGGETTO" OrElse c.DataPropertyName = "LUOGO" OrElse c.DataPropertyName = "UTENTE"
+            c.ReadOnly = c.DataPropertyName <> "DATAORASTART" AndAlso c.DataPropertyName <> "DATAORASTOP"
         Next
     End Sub
 
@@ -107,6 +108,28 @@ Public Class NTSXXPLA2
         Dim dtInizioAttivita As Date = If(Date.Today >= dtInizio AndAlso Date.Today < dtInizio.AddDays(7), Date.Today, dtInizio).AddHours(9)
         Dim e As New NTSEventArgs("NEW", dtInizioAttivita.ToString & "|1|" & strUtente)
         RaiseEvent NTSEditAppointmentFormShow(Me, e)
+    End Sub
+
+    ' A new start moves the appointment and keeps its length; a new stop changes its length. Done ones (STATUS 1) stay.
+    Private Sub grPlan_CellValueChanged(ByVal sender As Object, ByVal ea As DataGridViewCellEventArgs)
+        If ea.RowIndex < 0 Then Return
+        Dim drv As DataRowView = TryCast(grPlan.Rows(ea.RowIndex).DataBoundItem, DataRowView)
+        If drv Is Nothing Then Return
+        drv.EndEdit()
+        Dim dr As DataRow = drv.Row
+        If Not dr.HasVersion(DataRowVersion.Original) Then Return
+        If grPlan.Columns(ea.ColumnIndex).DataPropertyName = "DATAORASTART" Then
+            dr("DATAORASTOP") = CDate(dr("DATAORASTOP")).Add(CDate(dr("DATAORASTART")) - CDate(dr("DATAORASTART", DataRowVersion.Original)))
+        End If
+        Dim aKey() As String = CLN__STD.NTSCStr(dr("KEY")).Split(";"c)
+        If CLN__STD.NTSCInt(dr("STATUS")) = 1 OrElse CDate(dr("DATAORASTOP")) < CDate(dr("DATAORASTART")) OrElse _
+           Not oMenu.SocialSalvaAttivita(aKey(0), CLN__STD.NTSCInt(aKey(1)), CDate(dr("DATAORASTART")), CDate(dr("DATAORASTOP"))) Then
+            dr.RejectChanges()
+            Return
+        End If
+        dr.AcceptChanges()
+        Dim e As New NTSEventArgs("MODIFY", CLN__STD.NTSCStr(dr("KEY")))
+        RaiseEvent NTSModifiedData(Me, e)
     End Sub
 
     Private Sub grPlan_CellDoubleClick(ByVal sender As Object, ByVal ea As DataGridViewCellEventArgs)
