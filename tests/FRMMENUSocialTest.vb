@@ -167,4 +167,80 @@ Public Class FRMMENUSocialTest
                    Assert.Empty(oApp.lMessaggi)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub AmministrazioneMostraLeRelazioniEChiudeSenzaErrori()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing
+                       Dim frmMenu As FRMMENU = Mario(oApp, oDialoghi)
+                       Clicca(frmMenu.cmdAmministra)
+                       Assert.Equal("giulia", frmMenu.grvUser.NTSGetCurrentDataRow()("opNome"))
+                       Assert.Equal({"mario"}, frmMenu.dttRelaz.Rows.Cast(Of DataRow).Select(Function(r) r("op2Nome")))
+                       Assert.NotNull(frmMenu.imgOpSuImage.Image)
+                       Assert.Empty(oApp.lMessaggi)
+                       oApp.nRisposta = DialogResult.OK
+                       frmMenu.Close()
+                       Attendi()
+                       Assert.Equal({"Confermi l'uscita da SytaVan"}, oApp.lMessaggi)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RelazioniCercateEListeRinominateECancellate()
+        Ui.Run(Sub()
+                   Dim oApp As AppProva = Nothing
+                   Dim frmMenu As FRMMENU = Mario(oApp)
+                   Clicca(frmMenu.cmdRelazioni)
+                   Assert.Equal({"giulia", "ospite"}, frmMenu.pnRelazioniFill.Controls.OfType(Of NTSXXUSER).Select(Function(u) u.strUser).OrderBy(Function(u) u))
+                   frmMenu.edCercaUtenti.Text = "Giulia"
+                   frmMenu.RicercaUtenti()
+                   Assert.Equal({"giulia"}, frmMenu.pnRelazioniFill.Controls.OfType(Of NTSXXUSER).Select(Function(u) u.strUser))
+                   Clicca(frmMenu.cmdRelazNext)
+                   Assert.Equal(1, frmMenu.nCurrentPageUser)
+                   Assert.Empty(frmMenu.pnRelazioniFill.Controls.OfType(Of NTSXXUSER))
+                   Assert.Contains("Colleghi", frmMenu.pnRelazioniBottom.Controls.OfType(Of NTSXXLISR).Select(Function(l) l.lbLista.Text))
+                   Clicca(frmMenu.cmdAddLista)
+                   Dim oLista As NTSXXLISR = frmMenu.pnRelazioniBottom.Controls.OfType(Of NTSXXLISR).OrderBy(Function(l) l.lLista).Last
+                   Assert.Equal("Nuova lista", oLista.edNomeLista.Text)
+                   oLista.edNomeLista.Text = "Fornitori"
+                   oLista.edNomeLista_Validated(Nothing, Nothing)
+                   Assert.Equal("Fornitori", Dati("SELECT tb_dessuli FROM tabsuli WHERE tb_codsuli = @p0", oLista.lLista).Rows(0)(0))
+                   frmMenu.lLista = oLista.lLista
+                   Clicca(frmMenu.cmdTrash)
+                   Assert.Empty(Dati("SELECT 1 FROM tabsuli WHERE tb_codsuli = @p0", oLista.lLista).Rows)
+                   Assert.DoesNotContain("Fornitori", frmMenu.pnRelazioniBottom.Controls.OfType(Of NTSXXLISR).Select(Function(l) l.lbLista.Text))
+                   Assert.Empty(oApp.lMessaggi)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AppuntamentoSpostatoInAgendaESalvato()
+        Ui.Run(Sub()
+                   Dim oApp As AppProva = Nothing
+                   Dim frmMenu As FRMMENU = Mario(oApp)
+                   Clicca(frmMenu.cmdEventi)
+                   Dim grPlan As DataGridView = frmMenu.cePlan.grPlan
+                   If Not grPlan.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("KEY").Value) = "DITTA1;1;0") Then
+                       GetType(NTSXXPLA2).GetMethod("Sposta", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMenu.cePlan, New Object() {7})
+                   End If
+                   Dim oRiga As DataGridViewRow = grPlan.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("KEY").Value) = "DITTA1;1;0")
+                   Dim dtInizio As Date = CDate(oRiga.Cells("DATAORASTART").Value), dtFine As Date = CDate(oRiga.Cells("DATAORASTOP").Value)
+                   Dim oDb As CLA__DBAS = frmMenu.oApp.Db
+                   Dim drPrima As DataRow = oDb.OpenRecordset("SELECT ca_dataprev, ca_oraprev, ca_temppr FROM cracti WHERE codditt = 'DITTA1' AND ca_codcrac = 1").Rows(0)
+                   oRiga.Cells("DATAORASTART").Value = dtInizio.AddDays(1).AddHours(1)
+                   Dim drDopo As DataRow = oDb.OpenRecordset("SELECT ca_dataprev, ca_oraprev, ca_temppr FROM cracti WHERE codditt = 'DITTA1' AND ca_codcrac = 1").Rows(0)
+                   Assert.Equal(CDate(drPrima(0)).AddDays(1), CDate(drDopo(0)))
+                   Assert.Equal(CDec(drPrima(1)) + 1D, CDec(drDopo(1)))
+                   Assert.Equal(CDec(drPrima(2)), CDec(drDopo(2)))
+                   Assert.Equal(dtFine.AddDays(1).AddHours(1), CDate(frmMenu.cePlan.PlaningTable.Select("KEY = 'DITTA1;1;0'")(0)("DATAORASTOP")))
+                   oRiga = grPlan.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("KEY").Value) = "DITTA1;1;0")
+                   oRiga.Cells("DATAORASTOP").Value = dtInizio.AddDays(1).AddHours(-1)
+                   Assert.Equal(CDec(drPrima(2)), CDec(oDb.OpenRecordset("SELECT ca_temppr FROM cracti WHERE codditt = 'DITTA1' AND ca_codcrac = 1").Rows(0)(0)))
+                   oRiga.Cells("DATAORASTART").Value = dtInizio
+                   Assert.Equal(CDec(drPrima(1)), CDec(oDb.OpenRecordset("SELECT ca_oraprev FROM cracti WHERE codditt = 'DITTA1' AND ca_codcrac = 1").Rows(0)(0)))
+                   Assert.Empty(oApp.lMessaggi)
+               End Sub)
+    End Sub
 End Class
