@@ -243,4 +243,19 @@ Public Class FRMMENUSocialTest
                    Assert.Empty(oApp.lMessaggi)
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub RicercaMostraLeSchedeDiArticoliEClienti()
+        Ui.Run(Sub()
+                   Dim oApp As AppProva = Nothing
+                   Dim frmMenu As FRMMENU = Mario(oApp)
+                   frmMenu.edCerca.Text = "Bull"
+                   Clicca(frmMenu.cmdCerca)
+                   Clicca(frmMenu.cmdCerca)
+                   Attendi(1500)
+                   Assert.Equal({"BULL10 - Bullone 10 mm (DITTA1)"}, frmMenu.fmRicercaArticoli.Controls.OfType(Of NTSXXGEST).Select(Function(g) g.Controls(0).Text))
+                   Assert.Equal({"11010002 - Bulloneria Bianchi (DITTA1)"}, frmMenu.fmRicercaClienti.Controls.OfType(Of NTSXXGEST).Select(Function(g) g.Controls(0).Text))
+                   Assert.Empty(oApp.lMessaggi)
+               End Sub)
+    End Sub
 End Class
