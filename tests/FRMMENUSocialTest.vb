@@ -53,6 +53,12 @@ Public Class FRMMENUSocialTest
                        Assert.Equal(1, Dati("SELECT 1 FROM supost WHERE spt_opnome = 'mario' AND spt_testo = @p0", strTesto).Rows.Count)
                        Assert.False(frmMenu.pnNuovoMessaggio.Visible)
                        Assert.Contains(frmMenu.pnNotizieScroll.Controls.OfType(Of NTSXXMESS), Function(p) p.Controls.Cast(Of Control).Any(Function(c) c.Text = strTesto))
+                       oDialoghi.Su(Of FRMXXFILT)(Sub(f) f.Close())
+                       frmMenu.dttFiltri = New DataTable
+                       frmMenu.dttFiltri.Columns.Add("spt_opnome")
+                       frmMenu.dttFiltri.Rows.Add("giulia")
+                       Clicca(frmMenu.cmdFiltri)
+                       Assert.Equal({"giulia"}, frmMenu.pnNotizieScroll.Controls.OfType(Of NTSXXMESS).Select(Function(p) p.Controls(2).Text.Split(" "c)(0)).Distinct)
                        Assert.Empty(oApp.lMessaggi)
                    End Using
                End Sub)
