@@ -60,6 +60,7 @@ Public Class FRMMENUSocialTest
                        Clicca(frmMenu.cmdFiltri)
                        Assert.Equal({"giulia"}, frmMenu.pnNotizieScroll.Controls.OfType(Of NTSXXMESS).Select(Function(p) p.Controls(2).Text.Split(" "c)(0)).Distinct)
                        Assert.Empty(oApp.lMessaggi)
+                       frmMenu.oApp.DbAp.Execute("DELETE FROM supost WHERE spt_testo = @p0", strTesto)
                    End Using
                End Sub)
     End Sub
@@ -105,14 +106,13 @@ Public Class FRMMENUSocialTest
         Ui.Run(Sub()
                    Dim oApp As AppProva = Nothing
                    Dim frmMenu As FRMMENU = Mario(oApp)
-                   frmMenu.AddIconaDesktopSocial("Guida", "Guida", 0, 0)
-                   Dim strIcone As String = frmMenu.oMenu.GetSettingBus("WinStyle", ".", ".", "MenuIcons", "", " ", "")
-                   Assert.Contains("Guida|0|0|Guida§", strIcone)
+                   frmMenu.oMenu.SaveSettingBus("WinStyle", ".", ".", "MenuIcons", "", " ", "SSS", "NNN", "NNN")
                    frmMenu.CaricaIconePreferitiMenu()
-                   Dim pnGuida As Control = frmMenu.trMenu.Controls.Cast(Of Control).Single(Function(c) c.Name = "CHILD_GUIDA")
-                   Assert.Equal("Guida", pnGuida.Tag)
-                   pnGuida.Dispose()
-                   frmMenu.DesktopSalvaIconeSocial()
+                   frmMenu.AddIconaDesktopSocial("Guida", "Guida", 0, 0)
+                   Assert.Equal("Guida|0|0|Guida§", frmMenu.oMenu.GetSettingBus("WinStyle", ".", ".", "MenuIcons", "", " ", ""))
+                   frmMenu.CaricaIconePreferitiMenu()
+                   Assert.Equal("Guida", frmMenu.trMenu.Controls.Cast(Of Control).Single(Function(c) c.Name = "CHILD_GUIDA").Tag)
+                   frmMenu.oMenu.SaveSettingBus("WinStyle", ".", ".", "MenuIcons", "", " ", "SSS", "NNN", "NNN")
                End Sub)
     End Sub
 
