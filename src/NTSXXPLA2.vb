@@ -46,7 +46,7 @@ Public Class NTSXXPLA2
         grPlan.AllowUserToDeleteRows = False
         grPlan.RowHeadersVisible = False
         grPlan.SelectionMode = DataGridViewSelectionMode.FullRowSelect
-        grPlan.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.Fill
+        grPlan.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.AllCells
         Controls.Add(grPlan)
         Controls.Add(pnTop)
         AddHandler cmdPrec.Click, Sub(s, ea) Sposta(-7)
