@@ -8,7 +8,7 @@ Public Class FRMMENUSocialTest
         Loop
     End Sub
 
-    Private Shared Function Mario(ByRef oApp As AppProva, Optional ByVal oDialoghi As Dialoghi = Nothing) As FRMMENU
+    Private Shared Function Mario(ByRef oApp As AppProva) As FRMMENU
         Dim fmBusExe As Form = Nothing
         Dim frmMenu As FRMMENU = AvviaMenu("/U:mario /P:mario", oApp, fmBusExe)
         Assert.Equal(-3, frmMenu.nMenuOld)
@@ -39,7 +39,7 @@ Public Class FRMMENUSocialTest
         Ui.Run(Sub()
                    Using oDialoghi As New Dialoghi
                        Dim oApp As AppProva = Nothing
-                       Dim frmMenu As FRMMENU = Mario(oApp, oDialoghi)
+                       Dim frmMenu As FRMMENU = Mario(oApp)
                        Clicca(frmMenu.cmdNotizie)
                        Dim lPost As List(Of NTSXXMESS) = frmMenu.pnNotizieScroll.Controls.OfType(Of NTSXXMESS).ToList
                        Dim oRiunione As NTSXXMESS = lPost.Single(Function(p) p.Controls.Cast(Of Control).Any(Function(c) c.Text = "Riunione di reparto venerdi' alle 10"))
@@ -71,7 +71,7 @@ Public Class FRMMENUSocialTest
                    Using oDialoghi As New Dialoghi
                        oDialoghi.Su(Of FRMSUMESS)(Sub(f) f.Close())
                        Dim oApp As AppProva = Nothing
-                       Dim frmMenu As FRMMENU = Mario(oApp, oDialoghi)
+                       Dim frmMenu As FRMMENU = Mario(oApp)
                        Clicca(frmMenu.cmdMessaggi)
                        Dim lTesti As List(Of String) = frmMenu.pnMessaggiFill.Controls.OfType(Of NTSXXMSGI).Select(Function(m) m.Controls(0).Text).ToList
                        Assert.Contains(lTesti, Function(s) s.StartsWith("giulia - ") And s.EndsWith("Ciao Mario, mi mandi il listino?"))
@@ -89,88 +89,96 @@ Public Class FRMMENUSocialTest
     <Fact>
     Public Sub ElencoDitteSoloQuelleEsistentiConLaCorrenteSpuntata()
         Ui.Run(Sub()
-                   Dim oApp As AppProva = Nothing
-                   Dim frmMenu As FRMMENU = Mario(oApp)
-                   frmMenu.NTSShowContextMenuFile(frmMenu.tlbUtente)
-                   Dim oPopup As ContextMenuStrip = CType(GetType(DevExpress.XtraBars.PopupMenu).GetField("oMenu", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmMenu.mnuOption), ContextMenuStrip)
-                   oPopup.Close()
-                   Dim oDitte As ToolStripMenuItem = oPopup.Items.OfType(Of ToolStripMenuItem).First(Function(t) t.Text = "Cambio ditta")
-                   Dim lDitte = oDitte.DropDownItems.OfType(Of ToolStripMenuItem).Where(Function(t) t.Available).ToList
-                   Assert.Equal({"DITTA1", "DITTA2"}, lDitte.Select(Function(t) t.Text))
-                   Assert.Equal({True, False}, lDitte.Select(Function(t) t.Checked))
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing
+                       Dim frmMenu As FRMMENU = Mario(oApp)
+                       frmMenu.NTSShowContextMenuFile(frmMenu.tlbUtente)
+                       Dim oPopup As ContextMenuStrip = CType(GetType(DevExpress.XtraBars.PopupMenu).GetField("oMenu", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frmMenu.mnuOption), ContextMenuStrip)
+                       oPopup.Close()
+                       Dim oDitte As ToolStripMenuItem = oPopup.Items.OfType(Of ToolStripMenuItem).First(Function(t) t.Text = "Cambio ditta")
+                       Dim lDitte = oDitte.DropDownItems.OfType(Of ToolStripMenuItem).Where(Function(t) t.Available).ToList
+                       Assert.Equal({"DITTA1", "DITTA2"}, lDitte.Select(Function(t) t.Text))
+                       Assert.Equal({True, False}, lDitte.Select(Function(t) t.Checked))
+                   End Using
                End Sub)
     End Sub
 
     <Fact>
     Public Sub PreferitoDiUnComandoSalvatoComeScritto()
         Ui.Run(Sub()
-                   Dim oApp As AppProva = Nothing
-                   Dim frmMenu As FRMMENU = Mario(oApp)
-                   frmMenu.oMenu.SaveSettingBus("WinStyle", ".", ".", "MenuIcons", "", " ", "SSS", "NNN", "NNN")
-                   frmMenu.CaricaIconePreferitiMenu()
-                   frmMenu.AddIconaDesktopSocial("Guida", "Guida", 0, 0)
-                   Assert.Equal("Guida|0|0|Guida§", frmMenu.oMenu.GetSettingBus("WinStyle", ".", ".", "MenuIcons", "", " ", ""))
-                   frmMenu.CaricaIconePreferitiMenu()
-                   Assert.Equal("Guida", frmMenu.trMenu.Controls.Cast(Of Control).Single(Function(c) c.Name = "CHILD_GUIDA").Tag)
-                   frmMenu.oMenu.SaveSettingBus("WinStyle", ".", ".", "MenuIcons", "", " ", "SSS", "NNN", "NNN")
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing
+                       Dim frmMenu As FRMMENU = Mario(oApp)
+                       frmMenu.oMenu.SaveSettingBus("WinStyle", ".", ".", "MenuIcons", "", " ", "SSS", "NNN", "NNN")
+                       frmMenu.CaricaIconePreferitiMenu()
+                       frmMenu.AddIconaDesktopSocial("Guida", "Guida", 0, 0)
+                       Assert.Equal("Guida|0|0|Guida§", frmMenu.oMenu.GetSettingBus("WinStyle", ".", ".", "MenuIcons", "", " ", ""))
+                       frmMenu.CaricaIconePreferitiMenu()
+                       Assert.Equal("Guida", frmMenu.trMenu.Controls.Cast(Of Control).Single(Function(c) c.Name = "CHILD_GUIDA").Tag)
+                       frmMenu.oMenu.SaveSettingBus("WinStyle", ".", ".", "MenuIcons", "", " ", "SSS", "NNN", "NNN")
+                   End Using
                End Sub)
     End Sub
 
     <Fact>
     Public Sub RicercaInterrottaNonMostraErrori()
         Ui.Run(Sub()
-                   Dim oApp As AppProva = Nothing
-                   Dim frmMenu As FRMMENU = Mario(oApp)
-                   Dim oThread As New Threading.Thread(Sub()
-                                                           Try
-                                                               Threading.Thread.CurrentThread.Abort()
-                                                           Catch ex As Exception
-                                                               GestError(ex, frmMenu, , oApp.InfoError, oApp.ErrorLogFile)
-                                                           End Try
-                                                       End Sub)
-                   oThread.Start()
-                   oThread.Join()
-                   Assert.Empty(oApp.lMessaggi)
-                   GestError(New InvalidOperationException("Errore vero"), frmMenu, , oApp.InfoError, oApp.ErrorLogFile)
-                   Assert.Equal({"Errore vero"}, oApp.lMessaggi)
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing
+                       Dim frmMenu As FRMMENU = Mario(oApp)
+                       Dim oThread As New Threading.Thread(Sub()
+                                                               Try
+                                                                   Threading.Thread.CurrentThread.Abort()
+                                                               Catch ex As Exception
+                                                                   GestError(ex, frmMenu, , oApp.InfoError, oApp.ErrorLogFile)
+                                                               End Try
+                                                           End Sub)
+                       oThread.Start()
+                       oThread.Join()
+                       Assert.Empty(oApp.lMessaggi)
+                       GestError(New InvalidOperationException("Errore vero"), frmMenu, , oApp.InfoError, oApp.ErrorLogFile)
+                       Assert.Equal({"Errore vero"}, oApp.lMessaggi)
+                   End Using
                End Sub)
     End Sub
 
     <Fact>
     Public Sub ImmagineUtenteScelta()
         Ui.Run(Sub()
-                   Dim strFile As String = IO.Path.Combine(IO.Path.GetTempPath, "immagine prova.png")
-                   Using bmp As New Bitmap(8, 8)
-                       bmp.Save(strFile, Drawing.Imaging.ImageFormat.Png)
+                   Using oDialoghi As New Dialoghi
+                       Dim strFile As String = IO.Path.Combine(IO.Path.GetTempPath, "immagine prova.png")
+                       Using bmp As New Bitmap(8, 8)
+                           bmp.Save(strFile, Drawing.Imaging.ImageFormat.Png)
+                       End Using
+                       Dim oApp As AppProva = Nothing
+                       Dim frmMenu As FRMMENU = Mario(oApp)
+                       Dim strCopia As String = IO.Path.Combine(Ui.ProgramDir, "Images", "immagine_prova.png")
+                       IO.File.Delete(strCopia)
+                       Using tmFile As New Timer With {.Interval = 100}
+                           AddHandler tmFile.Tick, Sub()
+                                                       Dim frm As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Selezione immagine" And f.Visible)
+                                                       If frm Is Nothing Then Return
+                                                       tmFile.Stop()
+                                                       Dim lCombo As New List(Of ComboBox)
+                                                       Dim oCerca As Action(Of Control) = Nothing
+                                                       oCerca = Sub(c)
+                                                                    If TypeOf c Is ComboBox Then lCombo.Add(CType(c, ComboBox))
+                                                                    For Each f As Control In c.Controls
+                                                                        oCerca(f)
+                                                                    Next
+                                                                End Sub
+                                                       oCerca(frm)
+                                                       lCombo.First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFile
+                                                       CType(frm.AcceptButton, Button).PerformClick()
+                                                   End Sub
+                           tmFile.Start()
+                           frmMenu.tlbUserCambiaImg_ItemClick(Nothing, Nothing)
+                       End Using
+                       Assert.True(IO.File.Exists(strCopia))
+                       Assert.Equal("immagine_prova.png", Dati("SELECT opsuimage FROM operat WHERE opnome = 'mario'").Rows(0)(0))
+                       Assert.Equal(8, frmMenu.imgUser.Image.Width)
+                       Assert.Empty(oApp.lMessaggi)
                    End Using
-                   Dim oApp As AppProva = Nothing
-                   Dim frmMenu As FRMMENU = Mario(oApp)
-                   Dim strCopia As String = IO.Path.Combine(Ui.ProgramDir, "Images", "immagine_prova.png")
-                   IO.File.Delete(strCopia)
-                   Using tmFile As New Timer With {.Interval = 100}
-                       AddHandler tmFile.Tick, Sub()
-                                                   Dim frm As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Selezione immagine" And f.Visible)
-                                                   If frm Is Nothing Then Return
-                                                   tmFile.Stop()
-                                                   Dim lCombo As New List(Of ComboBox)
-                                                   Dim oCerca As Action(Of Control) = Nothing
-                                                   oCerca = Sub(c)
-                                                                If TypeOf c Is ComboBox Then lCombo.Add(CType(c, ComboBox))
-                                                                For Each f As Control In c.Controls
-                                                                    oCerca(f)
-                                                                Next
-                                                            End Sub
-                                                   oCerca(frm)
-                                                   lCombo.First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFile
-                                                   CType(frm.AcceptButton, Button).PerformClick()
-                                               End Sub
-                       tmFile.Start()
-                       frmMenu.tlbUserCambiaImg_ItemClick(Nothing, Nothing)
-                   End Using
-                   Assert.True(IO.File.Exists(strCopia))
-                   Assert.Equal("immagine_prova.png", Dati("SELECT opsuimage FROM operat WHERE opnome = 'mario'").Rows(0)(0))
-                   Assert.Equal(8, frmMenu.imgUser.Image.Width)
-                   Assert.Empty(oApp.lMessaggi)
                End Sub)
     End Sub
 
@@ -179,7 +187,7 @@ Public Class FRMMENUSocialTest
         Ui.Run(Sub()
                    Using oDialoghi As New Dialoghi
                        Dim oApp As AppProva = Nothing
-                       Dim frmMenu As FRMMENU = Mario(oApp, oDialoghi)
+                       Dim frmMenu As FRMMENU = Mario(oApp)
                        Clicca(frmMenu.cmdAmministra)
                        Assert.Equal("giulia", frmMenu.grvUser.NTSGetCurrentDataRow()("opNome"))
                        Assert.Equal({"mario"}, frmMenu.dttRelaz.Rows.Cast(Of DataRow).Select(Function(r) r("op2Nome")))
@@ -196,72 +204,78 @@ Public Class FRMMENUSocialTest
     <Fact>
     Public Sub RelazioniCercateEListeRinominateECancellate()
         Ui.Run(Sub()
-                   Dim oApp As AppProva = Nothing
-                   Dim frmMenu As FRMMENU = Mario(oApp)
-                   Clicca(frmMenu.cmdRelazioni)
-                   Assert.Equal({"giulia", "ospite"}, frmMenu.pnRelazioniFill.Controls.OfType(Of NTSXXUSER).Select(Function(u) u.strUser).OrderBy(Function(u) u))
-                   frmMenu.edCercaUtenti.Text = "Giulia"
-                   frmMenu.RicercaUtenti()
-                   Assert.Equal({"giulia"}, frmMenu.pnRelazioniFill.Controls.OfType(Of NTSXXUSER).Select(Function(u) u.strUser))
-                   Clicca(frmMenu.cmdRelazNext)
-                   Assert.Equal(1, frmMenu.nCurrentPageUser)
-                   Assert.Empty(frmMenu.pnRelazioniFill.Controls.OfType(Of NTSXXUSER))
-                   Assert.Contains("Colleghi", frmMenu.pnRelazioniBottom.Controls.OfType(Of NTSXXLISR).Select(Function(l) l.lbLista.Text))
-                   Clicca(frmMenu.cmdAddLista)
-                   Dim oLista As NTSXXLISR = frmMenu.pnRelazioniBottom.Controls.OfType(Of NTSXXLISR).OrderBy(Function(l) l.lLista).Last
-                   Assert.Equal("Nuova lista", oLista.edNomeLista.Text)
-                   oLista.edNomeLista.Text = "Fornitori"
-                   oLista.edNomeLista_Validated(Nothing, Nothing)
-                   Assert.Equal("Fornitori", Dati("SELECT tb_dessuli FROM tabsuli WHERE tb_codsuli = @p0", oLista.lLista).Rows(0)(0))
-                   frmMenu.lLista = oLista.lLista
-                   Clicca(frmMenu.cmdTrash)
-                   Assert.Empty(Dati("SELECT 1 FROM tabsuli WHERE tb_codsuli = @p0", oLista.lLista).Rows)
-                   Assert.DoesNotContain("Fornitori", frmMenu.pnRelazioniBottom.Controls.OfType(Of NTSXXLISR).Select(Function(l) l.lbLista.Text))
-                   Assert.Empty(oApp.lMessaggi)
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing
+                       Dim frmMenu As FRMMENU = Mario(oApp)
+                       Clicca(frmMenu.cmdRelazioni)
+                       Assert.Equal({"giulia", "ospite"}, frmMenu.pnRelazioniFill.Controls.OfType(Of NTSXXUSER).Select(Function(u) u.strUser).OrderBy(Function(u) u))
+                       frmMenu.edCercaUtenti.Text = "Giulia"
+                       frmMenu.RicercaUtenti()
+                       Assert.Equal({"giulia"}, frmMenu.pnRelazioniFill.Controls.OfType(Of NTSXXUSER).Select(Function(u) u.strUser))
+                       Clicca(frmMenu.cmdRelazNext)
+                       Assert.Equal(1, frmMenu.nCurrentPageUser)
+                       Assert.Empty(frmMenu.pnRelazioniFill.Controls.OfType(Of NTSXXUSER))
+                       Assert.Contains("Colleghi", frmMenu.pnRelazioniBottom.Controls.OfType(Of NTSXXLISR).Select(Function(l) l.lbLista.Text))
+                       Clicca(frmMenu.cmdAddLista)
+                       Dim oLista As NTSXXLISR = frmMenu.pnRelazioniBottom.Controls.OfType(Of NTSXXLISR).OrderBy(Function(l) l.lLista).Last
+                       Assert.Equal("Nuova lista", oLista.edNomeLista.Text)
+                       oLista.edNomeLista.Text = "Fornitori"
+                       oLista.edNomeLista_Validated(Nothing, Nothing)
+                       Assert.Equal("Fornitori", Dati("SELECT tb_dessuli FROM tabsuli WHERE tb_codsuli = @p0", oLista.lLista).Rows(0)(0))
+                       frmMenu.lLista = oLista.lLista
+                       Clicca(frmMenu.cmdTrash)
+                       Assert.Empty(Dati("SELECT 1 FROM tabsuli WHERE tb_codsuli = @p0", oLista.lLista).Rows)
+                       Assert.DoesNotContain("Fornitori", frmMenu.pnRelazioniBottom.Controls.OfType(Of NTSXXLISR).Select(Function(l) l.lbLista.Text))
+                       Assert.Empty(oApp.lMessaggi)
+                   End Using
                End Sub)
     End Sub
 
     <Fact>
     Public Sub AppuntamentoSpostatoInAgendaESalvato()
         Ui.Run(Sub()
-                   Dim oApp As AppProva = Nothing
-                   Dim frmMenu As FRMMENU = Mario(oApp)
-                   Clicca(frmMenu.cmdEventi)
-                   Dim grPlan As DataGridView = frmMenu.cePlan.grPlan
-                   If Not grPlan.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("KEY").Value) = "DITTA1;1;0") Then
-                       GetType(NTSXXPLA2).GetMethod("Sposta", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMenu.cePlan, New Object() {7})
-                   End If
-                   Dim oRiga As DataGridViewRow = grPlan.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("KEY").Value) = "DITTA1;1;0")
-                   Dim dtInizio As Date = CDate(oRiga.Cells("DATAORASTART").Value), dtFine As Date = CDate(oRiga.Cells("DATAORASTOP").Value)
-                   Dim oDb As CLA__DBAS = frmMenu.oApp.Db
-                   Dim drPrima As DataRow = oDb.OpenRecordset("SELECT ca_dataprev, ca_oraprev, ca_temppr FROM cracti WHERE codditt = 'DITTA1' AND ca_codcrac = 1").Rows(0)
-                   oRiga.Cells("DATAORASTART").Value = dtInizio.AddDays(1).AddHours(1)
-                   Dim drDopo As DataRow = oDb.OpenRecordset("SELECT ca_dataprev, ca_oraprev, ca_temppr FROM cracti WHERE codditt = 'DITTA1' AND ca_codcrac = 1").Rows(0)
-                   Assert.Equal(CDate(drPrima(0)).AddDays(1), CDate(drDopo(0)))
-                   Assert.Equal(CDec(drPrima(1)) + 1D, CDec(drDopo(1)))
-                   Assert.Equal(CDec(drPrima(2)), CDec(drDopo(2)))
-                   Assert.Equal(dtFine.AddDays(1).AddHours(1), CDate(frmMenu.cePlan.PlaningTable.Select("KEY = 'DITTA1;1;0'")(0)("DATAORASTOP")))
-                   oRiga = grPlan.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("KEY").Value) = "DITTA1;1;0")
-                   oRiga.Cells("DATAORASTOP").Value = dtInizio.AddDays(1).AddHours(-1)
-                   Assert.Equal(CDec(drPrima(2)), CDec(oDb.OpenRecordset("SELECT ca_temppr FROM cracti WHERE codditt = 'DITTA1' AND ca_codcrac = 1").Rows(0)(0)))
-                   oRiga.Cells("DATAORASTART").Value = dtInizio
-                   Assert.Equal(CDec(drPrima(1)), CDec(oDb.OpenRecordset("SELECT ca_oraprev FROM cracti WHERE codditt = 'DITTA1' AND ca_codcrac = 1").Rows(0)(0)))
-                   Assert.Empty(oApp.lMessaggi)
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing
+                       Dim frmMenu As FRMMENU = Mario(oApp)
+                       Clicca(frmMenu.cmdEventi)
+                       Dim grPlan As DataGridView = frmMenu.cePlan.grPlan
+                       If Not grPlan.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("KEY").Value) = "DITTA1;1;0") Then
+                           GetType(NTSXXPLA2).GetMethod("Sposta", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMenu.cePlan, New Object() {7})
+                       End If
+                       Dim oRiga As DataGridViewRow = grPlan.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("KEY").Value) = "DITTA1;1;0")
+                       Dim dtInizio As Date = CDate(oRiga.Cells("DATAORASTART").Value), dtFine As Date = CDate(oRiga.Cells("DATAORASTOP").Value)
+                       Dim oDb As CLA__DBAS = frmMenu.oApp.Db
+                       Dim drPrima As DataRow = oDb.OpenRecordset("SELECT ca_dataprev, ca_oraprev, ca_temppr FROM cracti WHERE codditt = 'DITTA1' AND ca_codcrac = 1").Rows(0)
+                       oRiga.Cells("DATAORASTART").Value = dtInizio.AddDays(1).AddHours(1)
+                       Dim drDopo As DataRow = oDb.OpenRecordset("SELECT ca_dataprev, ca_oraprev, ca_temppr FROM cracti WHERE codditt = 'DITTA1' AND ca_codcrac = 1").Rows(0)
+                       Assert.Equal(CDate(drPrima(0)).AddDays(1), CDate(drDopo(0)))
+                       Assert.Equal(CDec(drPrima(1)) + 1D, CDec(drDopo(1)))
+                       Assert.Equal(CDec(drPrima(2)), CDec(drDopo(2)))
+                       Assert.Equal(dtFine.AddDays(1).AddHours(1), CDate(frmMenu.cePlan.PlaningTable.Select("KEY = 'DITTA1;1;0'")(0)("DATAORASTOP")))
+                       oRiga = grPlan.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("KEY").Value) = "DITTA1;1;0")
+                       oRiga.Cells("DATAORASTOP").Value = dtInizio.AddDays(1).AddHours(-1)
+                       Assert.Equal(CDec(drPrima(2)), CDec(oDb.OpenRecordset("SELECT ca_temppr FROM cracti WHERE codditt = 'DITTA1' AND ca_codcrac = 1").Rows(0)(0)))
+                       oRiga.Cells("DATAORASTART").Value = dtInizio
+                       Assert.Equal(CDec(drPrima(1)), CDec(oDb.OpenRecordset("SELECT ca_oraprev FROM cracti WHERE codditt = 'DITTA1' AND ca_codcrac = 1").Rows(0)(0)))
+                       Assert.Empty(oApp.lMessaggi)
+                   End Using
                End Sub)
     End Sub
 
     <Fact>
     Public Sub RicercaMostraLeSchedeDiArticoliEClienti()
         Ui.Run(Sub()
-                   Dim oApp As AppProva = Nothing
-                   Dim frmMenu As FRMMENU = Mario(oApp)
-                   frmMenu.edCerca.Text = "Bull"
-                   Clicca(frmMenu.cmdCerca)
-                   Clicca(frmMenu.cmdCerca)
-                   Attendi(1500)
-                   Assert.Equal({"BULL10 - Bullone 10 mm (DITTA1)"}, frmMenu.fmRicercaArticoli.Controls.OfType(Of NTSXXGEST).Select(Function(g) g.Controls(0).Text))
-                   Assert.Equal({"11010002 - Bulloneria Bianchi (DITTA1)"}, frmMenu.fmRicercaClienti.Controls.OfType(Of NTSXXGEST).Select(Function(g) g.Controls(0).Text))
-                   Assert.Empty(oApp.lMessaggi)
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing
+                       Dim frmMenu As FRMMENU = Mario(oApp)
+                       frmMenu.edCerca.Text = "Bull"
+                       Clicca(frmMenu.cmdCerca)
+                       Clicca(frmMenu.cmdCerca)
+                       Attendi(1500)
+                       Assert.Equal({"BULL10 - Bullone 10 mm (DITTA1)"}, frmMenu.fmRicercaArticoli.Controls.OfType(Of NTSXXGEST).Select(Function(g) g.Controls(0).Text))
+                       Assert.Equal({"11010002 - Bulloneria Bianchi (DITTA1)"}, frmMenu.fmRicercaClienti.Controls.OfType(Of NTSXXGEST).Select(Function(g) g.Controls(0).Text))
+                       Assert.Empty(oApp.lMessaggi)
+                   End Using
                End Sub)
     End Sub
 End Class
