@@ -1,4 +1,4 @@
-﻿Imports SytaVan.CLN__STD
+Imports SytaVan.CLN__STD
 Imports SytaVan.CLN__APP
 Imports System.Data.OleDb
 Imports DevExpress.XtraEditors
