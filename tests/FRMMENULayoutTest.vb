@@ -18,9 +18,12 @@ Public Class FRMMENULayoutTest
         Return New Threading.Thread(Sub()
                                         Dim hDisplay As IntPtr = XOpenDisplay(IntPtr.Zero)
                                         Threading.Thread.Sleep(500)
-                                        XWarpPointer(hDisplay, IntPtr.Zero, XDefaultRootWindow(hDisplay), 0, 0, 0, 0, p.X, p.Y)
-                                        XFlush(hDisplay)
-                                        Threading.Thread.Sleep(1500)
+                                        ' Moves again near the end, so a drag that started late still sees the pointer over p.
+                                        For Each nDx As Integer In {0, 1, 0}
+                                            XWarpPointer(hDisplay, IntPtr.Zero, XDefaultRootWindow(hDisplay), 0, 0, 0, 0, p.X + nDx, p.Y)
+                                            XFlush(hDisplay)
+                                            Threading.Thread.Sleep(700)
+                                        Next
                                         Dim pEvento As IntPtr = Runtime.InteropServices.Marshal.AllocHGlobal(192)
                                         For i As Integer = 0 To 191 : Runtime.InteropServices.Marshal.WriteByte(pEvento, i, 0) : Next
                                         For Each aCampo As Long() In {New Long() {0, 5}, New Long() {16, 1}, New Long() {72, p.X}, New Long() {76, p.Y}, New Long() {80, 256}, New Long() {84, 1}, New Long() {88, 1}}
