@@ -10,7 +10,8 @@ Module BN__MENU
         Dim frmMenu As New FRMMENU
         If frmMenu.InitMenu(Command(), Application.StartupPath, fmBusExe, Nothing, Application.StartupPath) Then
             frmMenu.Show()
-            Application.Run(fmBusExe)
+            ' An exit while the menu opens (a guest without the module) has already closed the host.
+            If Not fmBusExe.IsDisposed Then Application.Run(fmBusExe)
         End If
     End Sub
 End Module
