@@ -1,6 +1,6 @@
 # Sourced by the test and start scripts: Debian packages, a display, the database.
 need=""
-for p in mono-devel libmono-system-windows-forms4.0-cil xvfb xauth postgresql; do
+for p in mono-devel libmono-system-windows-forms4.0-cil xvfb xauth postgresql fonts-wine; do
     dpkg -s "$p" >/dev/null 2>&1 || need="$need $p"
 done
 if [ -n "$need" ]; then
@@ -11,5 +11,6 @@ if [ -z "$DISPLAY" ]; then
     pgrep -f "Xvfb $DISPLAY" >/dev/null || { Xvfb $DISPLAY -screen 0 1280x1024x24 >/dev/null 2>&1 & sleep 2; }
 fi
 export MONO_IOMAP=all
+export FONTCONFIG_FILE="$PWD/scripts/fonts.conf"
 [ -f scripts/dbsetup.sh ] && bash scripts/dbsetup.sh
 true

@@ -101,7 +101,7 @@ Partial Public Class FRMMENU
         Try
             '*** 23/02/2010 aggiunto controllo su restrizioni di avvio **
             If (Me.nMenuOld = -2 OrElse (Me.nMenuOld = -3 AndAlso Not Me.pnCenter.Visible)) Then
-                CType(sender, ToolStripMenuItem).Owner.DoDragDrop(CType(sender, ToolStripMenuItem).Name & "|" & CType(sender, ToolStripMenuItem).Text & "|" & MousePosition.X.ToString & "|" & MousePosition.Y.ToString, DragDropEffects.All)
+                CType(sender, ToolStripMenuItem).DoDragDrop(CType(sender, ToolStripMenuItem).Name & "|" & CType(sender, ToolStripMenuItem).Text & "|" & MousePosition.X.ToString & "|" & MousePosition.Y.ToString, DragDropEffects.All)
                 If Me.bAddIconDesktop Then Exit Sub
             End If
             Me.Refresh()

@@ -443,6 +443,18 @@ Partial Public Class FRMMENU
 
     End Sub
 
+    Private Sub AllineaVociDock()
+        ' Mono's LinkLabel clips right-aligned text and its click area: each name is drawn
+        ' from the top left, after the blanks that bring it against the right edge of its link.
+        For Each lnkDock As LinkLabel In New LinkLabel() {cmdMenuDock, cmdMenuDock1, cmdMenuDock2, cmdPrgDock1, cmdPrgDock2, cmdDockPassaa, cmdDockEsci}
+            lnkDock.TextAlign = ContentAlignment.TopLeft
+            lnkDock.Text = lnkDock.Text.Trim
+            Do While TextRenderer.MeasureText(" " & lnkDock.Text, lnkDock.Font).Width < lnkDock.ClientSize.Width
+                lnkDock.Text = " " & lnkDock.Text
+            Loop
+        Next
+    End Sub
+
     Public Overridable Sub CaricaVociMenuDock()
 
         Dim tb As New DataTable
@@ -484,6 +496,7 @@ Partial Public Class FRMMENU
                 End Select
             Next
             tb.Clear()
+            AllineaVociDock()
 
             Dim toolTip01 As New System.Windows.Forms.ToolTip()
             Dim toolTip02 As New System.Windows.Forms.ToolTip()
@@ -622,7 +635,7 @@ Partial Public Class FRMMENU
                         valore = cmdPrgDock2.Text
                 End Select
 
-                valore = oApp.InputBoxNew(oApp.Tr(Me, 129001598151591797L, "Impostare il nuovo nome da associare " & vbCrLf & "alla voce di menu (max 13 caratter):"), valore)
+                valore = oApp.InputBoxNew(oApp.Tr(Me, 129001598151591797L, "Impostare il nuovo nome da associare " & vbCrLf & "alla voce di menu (max 13 caratter):"), valore.Trim)
                 If valore = "" Then Exit Sub
                 If Len(valore) <= 13 Then Exit While
 

@@ -78,7 +78,7 @@ Partial Public Class FRMMENU
                     frmMend = Nothing
                     Exit Sub
                 End If
-                frmMend.Height = frmMend.liPrg.PreferredHeight
+                frmMend.Height = frmMend.liPrg.ItemHeight * frmMend.liPrg.Items.Count + frmMend.liPrg.Height - frmMend.liPrg.ClientSize.Height
                 frmMend.liPrg.Height = frmMend.Height
                 ' nCurPos 1 opens the list below this form. Any other value opens it above.
                 If nCurPos = 1 Then
@@ -211,7 +211,7 @@ Partial Public Class FRMMENU
                 lbEsegui.AutoSize = True
                 ' Aligned with lbEsci's height so both labels sit on the same baseline.
                 lbEsegui.Top = Me.Height - lbEsci.Height - 10
-                lbEsegui.Left = lbEsci.Width + 5
+                lbEsegui.Left = lbEsci.PreferredWidth + 5
                 lbEsegui.BackColor = Color.Transparent
                 lbEsegui.ForeColor = Color.LightYellow
                 lbEsegui.Font = New Font("Tahoma", 14.0!, FontStyle.Italic, GraphicsUnit.Point, CType(0, Byte))

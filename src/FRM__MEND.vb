@@ -49,9 +49,8 @@ Public Class FRM__MEND
         Dim Altezza As Integer = 0
         Dim Elemento As Integer = 0
         If Me.liPrg.Items.Count = 0 Then Exit Sub
-        ' Row height is estimated from PreferredHeight, e.g. 120 \ 8 = 15; Y = 31 gives 2, rounded
-        ' up to 3, so index 2.
-        Altezza = Me.liPrg.PreferredHeight \ Me.liPrg.Items.Count
+        ' Row height 15: Y = 31 gives 2, rounded up to 3, so index 2.
+        Altezza = Me.liPrg.ItemHeight
         Elemento = e.Y \ Altezza
         If (Elemento * Altezza) < e.Y Then
             Elemento = Elemento + 1

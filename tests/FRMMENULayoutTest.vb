@@ -1,7 +1,10 @@
 Public Class FRMMENULayoutTest
+    ''' <summary>The button pressed and let go on the end of the link's name, against its right edge.</summary>
     Private Sub ClickLink(ByVal lnk As LinkLabel, Optional ByVal bShift As Boolean = False)
         FRM__MENDTest.Shift(bShift)
-        GetType(LinkLabel).GetMethod("OnLinkClicked", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lnk, New Object() {New LinkLabelLinkClickedEventArgs(lnk.Links(0))})
+        For Each strEvento As String In {"OnMouseDown", "OnMouseUp"}
+            GetType(LinkLabel).GetMethod(strEvento, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(lnk, New Object() {New MouseEventArgs(MouseButtons.Left, 1, lnk.ClientSize.Width - 15, 6, 0)})
+        Next
         FRM__MENDTest.Shift(False)
     End Sub
 
@@ -64,7 +67,7 @@ Public Class FRMMENULayoutTest
                        Dim frmMenu As FRMMENU = AvviaMenu("/U:anna /P:anna", oApp, fmBusExe)
                        Assert.Equal(2, frmMenu.nMenuOld)
                        Assert.Empty(oApp.lMessaggi)
-                       Assert.Equal({"Sistema", "CRM", "Messaggi", "Menu X"}, {frmMenu.cmdMenuDock1.Text, frmMenu.cmdMenuDock2.Text, frmMenu.cmdPrgDock1.Text, frmMenu.cmdPrgDock2.Text})
+                       Assert.Equal({"Sistema", "CRM", "Messaggi", "Menu X"}, {frmMenu.cmdMenuDock1.Text.Trim, frmMenu.cmdMenuDock2.Text.Trim, frmMenu.cmdPrgDock1.Text.Trim, frmMenu.cmdPrgDock2.Text.Trim})
                        Assert.Same(frmMenu, frmMenu.oMenu.frmBnMenu)
                        ClickLink(frmMenu.cmdMenuDock)
                        Assert.True(frmMenu.mnuPop.Items.Count > 10)
@@ -103,7 +106,7 @@ Public Class FRMMENULayoutTest
                            ClickLink(frmMenu.cmdMenuDock2, True)
                            Assert.Equal("Il testo selezionato supera i 13 caratteri: riperete", oApp.lMessaggi(1))
                            Assert.Equal(3, oApp.lMessaggi.Count)
-                           Assert.Equal("Clienti", frmMenu.cmdMenuDock2.Text)
+                           Assert.Equal("Clienti", frmMenu.cmdMenuDock2.Text.Trim)
                        Finally
                            oApp.DbAp.Execute("INSERT INTO menuoper (mnoopnome, mnolivellopr, mnoliv1pr, mnoliv2pr, mnodescr, mnolivello, mnoliv1, mnoliv2) VALUES (@p0, 2, 1, 1, @p1, 2, 1, 1) ON CONFLICT DO NOTHING", "anna", "Proprieta' e stile")
                            oApp.DbAp.Execute("UPDATE menuoper SET mnodescr = @p0 WHERE mnoopnome = @p1 AND mnolivellopr = 2 AND mnoliv1pr = 2 AND mnoliv2pr = 0", "CRM", "anna")
@@ -197,6 +200,29 @@ Public Class FRMMENULayoutTest
                        Finally
                            frmMenu.oMenu.SaveSettingBus("WinStyle", ".", ".", "DesktopIcons", "BNXXSOCI.FRMXXNEWU|100|100|Nuovo utente social§BNSUMESS|100|200|Nuovo messaggio§", " ", "SSS", "NNN", "NNN")
                        End Try
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DesktopEsciAccantoAMenuEDalMenuChiedeDiUscireSenzaIcona()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                       Dim frmMenu As FRMMENU = AvviaMenu("/U:luigi /P:luigi", oApp, fmBusExe)
+                       oApp.nRisposta = DialogResult.Cancel
+                       Dim lbMenu As Control = frmMenu.lbMenu.Controls("lbDesktopMenu"), lbEsci As Control = frmMenu.lbMenu.Controls("lbDesktopEsci")
+                       Assert.True(lbEsci.Left > lbMenu.Right, lbEsci.Left & " <= " & lbMenu.Right)
+                       Clicca(lbEsci)
+                       Clicca(lbMenu)
+                       ' A drag left pending by the click would drop where this hand lets the button go.
+                       Dim oMano As Threading.Thread = Mano(New Point(640, 370), frmMenu.mnuPop.Handle)
+                       oMano.Start()
+                       frmMenu.mnuPop.Items("Esci").PerformClick()
+                       oMano.Join()
+                       Application.DoEvents()
+                       Assert.Equal({"Confermi l'uscita da SytaVan", "Confermi l'uscita da SytaVan"}, oApp.lMessaggi)
+                       Assert.Equal(2, frmMenu.lbMenu.Controls.Cast(Of Control).Count(Function(c) c.Name.StartsWith("CHILD_")))
                    End Using
                End Sub)
     End Sub

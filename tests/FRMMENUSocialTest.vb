@@ -278,4 +278,26 @@ Public Class FRMMENUSocialTest
                    End Using
                End Sub)
     End Sub
+
+    <Fact>
+    Public Sub CalcolatriceMostraIlRisultatoDisegnato()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing
+                       Dim frmMenu As FRMMENU = Mario(oApp)
+                       frmMenu.edCerca.Text = "12*3+"
+                       Assert.Equal("Risultato: 36", frmMenu.lbCerca.Text)
+                       Using bmp As New Bitmap(frmMenu.lbCerca.Width, frmMenu.lbCerca.Height)
+                           frmMenu.lbCerca.DrawToBitmap(bmp, New Rectangle(Point.Empty, bmp.Size))
+                           Dim nTesto As Integer = 0
+                           For x As Integer = 0 To bmp.Width - 1
+                               For y As Integer = 0 To bmp.Height - 1
+                                   If bmp.GetPixel(x, y).GetBrightness < 0.7 Then nTesto += 1
+                               Next
+                           Next
+                           Assert.True(nTesto > 30, "il risultato non si vede: " & nTesto.ToString)
+                       End Using
+                   End Using
+               End Sub)
+    End Sub
 End Class
