@@ -1,6 +1,6 @@
 # Sourced by the test and start scripts: Debian packages, a display, the database.
 need=""
-for p in mono-devel libmono-system-windows-forms4.0-cil xvfb xauth postgresql fonts-wine; do
+for p in mono-devel libmono-system-windows-forms4.0-cil xvfb xauth postgresql fonts-wine openbox; do
     dpkg -s "$p" >/dev/null 2>&1 || need="$need $p"
 done
 if [ -n "$need" ]; then

@@ -57,6 +57,7 @@ Public Class CLE__MENU
                                If(hPar.TryGetValue("RP", strVal), strVal, ""), hPar.ContainsKey("BATCH"))
 
             oApp.Dir = CLN__STD.dir
+            oApp.NetDir = CLN__STD.dir
             oApp.ChildImageDir = System.IO.Path.Combine(CLN__STD.dir, "Images")
             oApp.AscDir = System.IO.Path.Combine(System.IO.Path.GetTempPath(), "SytaVan")
             System.IO.Directory.CreateDirectory(oApp.AscDir)
@@ -428,9 +429,10 @@ Public Class CLE__MENU
         Return True
     End Function
 
-    ''' <summary>The last nVisibili messages sent or received by the operator, latest first.</summary>
+    ''' <summary>The last nVisibili messages sent or received by the operator, latest first, with their recipients.</summary>
     Public Function SocialGetMessaggi(ByRef dttMsg As DataTable, ByVal nVisibili As Integer, ByRef dttButtons As DataTable, ByRef bBtnRed As Boolean) As Boolean
-        dttMsg = oApp.DbAp.OpenRecordset("SELECT m.id AS ""ID"", m.last_update AS ""LAST_UPDATE"", m.em_opnome, m.em_dtorsent, m.em_testomsg FROM sumess m " & _
+        dttMsg = oApp.DbAp.OpenRecordset("SELECT m.id AS ""ID"", m.last_update AS ""LAST_UPDATE"", m.em_opnome, m.em_dtorsent, m.em_testomsg, " & _
+                                         "(SELECT string_agg(d.em_opdest, ', ' ORDER BY d.em_opdest) FROM sumessd d WHERE d.id = m.id) AS xx_msgdestin FROM sumess m " & _
                                          "WHERE m.em_opnome = @p0 OR EXISTS (SELECT 1 FROM sumessd d WHERE d.id = m.id AND d.em_opdest = @p0) " & _
                                          "ORDER BY m.last_update DESC, m.id DESC LIMIT @p1", oApp.User.Nome, nVisibili)
         Return True
@@ -486,9 +488,9 @@ Public Class CLE__MENU
                                Math.Round(CDec(dtInizio.TimeOfDay.TotalHours), 2), Math.Round(CDec((dtFine - dtInizio).TotalHours), 2), strDitta, lCodcrac) > 0
     End Function
 
-    ''' <summary>The operator's next three activities to do in the current firm.</summary>
+    ''' <summary>The operator's next three activities to do in the current firm, the time read as hours in hundredths.</summary>
     Public Function GetProssimeAttivit(ByRef dtt As DataTable) As Boolean
-        dtt = oApp.Db.OpenRecordset("SELECT c.codditt, c.ca_codcrac, to_char(c.ca_dataprev, 'DD/MM/YYYY') || ' ' || replace(to_char(c.ca_oraprev, 'FM00.00'), '.', ':') AS xx_riga1, " & _
+        dtt = oApp.Db.OpenRecordset("SELECT c.codditt, c.ca_codcrac, to_char(c.ca_dataprev + round(c.ca_oraprev * 60) * interval '1 minute', 'DD/MM/YYYY HH24:MI') AS xx_riga1, " & _
             "c.ca_oggetto AS xx_riga2, c.ca_note AS xx_descr FROM cracti c LEFT JOIN cractp p ON p.codditt = c.codditt AND p.cap_codcrac = c.ca_codcrac " & _
             "WHERE c.codditt = @p0 AND lower(c.ca_opnomeinc) = lower(@p1) AND COALESCE(p.cap_status, 'D') = 'D' AND c.ca_dataprev >= CURRENT_DATE " & _
             "ORDER BY c.ca_dataprev, c.ca_oraprev, c.ca_codcrac LIMIT 3", oApp.Ditta, oApp.User.Nome)

@@ -102,6 +102,9 @@ Public Class NTSXXPLA2
             c.Visible = c.DataPropertyName = "DATAORASTART" OrElse c.DataPropertyName = "DATAORASTOP" OrElse c.DataPropertyName = "OGGETTO" OrElse c.DataPropertyName = "LUOGO" OrElse c.DataPropertyName = "UTENTE"
             c.ReadOnly = c.DataPropertyName <> "DATAORASTART" AndAlso c.DataPropertyName <> "DATAORASTOP"
         Next
+        ' The subject takes the width that is left, so that its long texts cannot push start and stop out of view.
+        grPlan.Columns("OGGETTO").AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
+        grPlan.AutoResizeColumns()
     End Sub
 
     Private Sub cmdNuovo_Click(ByVal sender As Object, ByVal ea As EventArgs)

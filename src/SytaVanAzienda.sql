@@ -51,7 +51,7 @@ CREATE TABLE tabtpac (
   PRIMARY KEY (codditt, tb_codtpac)
 );
 
--- Attivita' (agenda). Ore in formato ore.minuti (9.30), durate in ore.
+-- Attivita' (agenda). Ore e durate in ore e centesimi (9.50 = 09:30, 0.50 = mezz'ora).
 CREATE TABLE cracti (
   codditt      varchar(12)  NOT NULL REFERENCES tabanaz (codditt) ON DELETE CASCADE,
   ca_codcrac   integer      NOT NULL,
@@ -123,15 +123,15 @@ INSERT INTO tabtpac (codditt, tb_codtpac, tb_destpac, tb_color) VALUES
   ('DITTA2', 1, 'Appuntamento', 16744448);
 
 INSERT INTO cracti (codditt, ca_codcrac, ca_oggetto, ca_codlead, ca_opnomeinc, ca_codtpac, ca_note, ca_luogo, ca_dataprev, ca_oraprev, ca_temppr) VALUES
-  ('DITTA1', 1, 'Visita cliente',          1, 'mario', 1, 'Presentare il nuovo listino', 'Milano',  CURRENT_DATE + 1, 9.30,  1.00),
-  ('DITTA1', 2, 'Richiamare per offerta',  2, 'mario', 2, '',                            '',        CURRENT_DATE + 2, 15.00, 0.30),
+  ('DITTA1', 1, 'Visita cliente',          1, 'mario', 1, 'Presentare il nuovo listino', 'Milano',  CURRENT_DATE + 1, 9.50,  1.00),
+  ('DITTA1', 2, 'Richiamare per offerta',  2, 'mario', 2, '',                            '',        CURRENT_DATE + 2, 15.00, 0.50),
   ('DITTA1', 3, 'Riunione commerciale',    0, 'mario', 1, 'Budget trimestrale',          'Sede',    CURRENT_DATE - 1, 11.00, 2.00),
-  ('DITTA2', 1, 'Visita fornitore',        1, 'mario', 1, '',                            'Roma',    CURRENT_DATE + 3, 10.00, 1.30);
+  ('DITTA2', 1, 'Visita fornitore',        1, 'mario', 1, '',                            'Roma',    CURRENT_DATE + 3, 10.00, 1.50);
 
 INSERT INTO cractp (codditt, cap_codcrac, cap_status, cap_dataes, cap_oraes, cap_tempes) VALUES
   ('DITTA1', 1, 'D', NULL,             0,     0),
   ('DITTA1', 2, 'D', NULL,             0,     0),
-  ('DITTA1', 3, 'E', CURRENT_DATE - 1, 11.15, 1.45),
+  ('DITTA1', 3, 'E', CURRENT_DATE - 1, 11.25, 1.75),
   ('DITTA2', 1, 'D', NULL,             0,     0);
 
 INSERT INTO chiamate (codditt, op_codchia, op_codcrac) VALUES

@@ -15,6 +15,7 @@ Public Class CLE__MENUTest
         Assert.True(oMenuOk.InitEx(strErr, Nothing))
         Assert.Equal({"..2bianchi", "sytavanaz1", "DITTA1", "BNXXSOCI", "a b"}, {oAppOk.User.Nome, oAppOk.Db.Nome, oAppOk.Ditta, oAppOk.AvvioProgramma, oAppOk.AvvioProgrammaParametri})
         Assert.True(oAppOk.AvvioRestrict And oAppOk.Batch)
+        Assert.True(IO.File.Exists(oAppOk.NetDir & "\" & oAppOk.Profilo & ".cfg"), "profilo per gli aggiornamenti")
         oMenuOk.Fine(False)
         oMenuOk.Fine(False)
     End Sub

@@ -53,12 +53,15 @@ Public Class FRMMENUSocialTest
                        Assert.Equal(1, Dati("SELECT 1 FROM supost WHERE spt_opnome = 'mario' AND spt_testo = @p0", strTesto).Rows.Count)
                        Assert.False(frmMenu.pnNuovoMessaggio.Visible)
                        Assert.Contains(frmMenu.pnNotizieScroll.Controls.OfType(Of NTSXXMESS), Function(p) p.Controls.Cast(Of Control).Any(Function(c) c.Text = strTesto))
-                       oDialoghi.Su(Of FRMXXFILT)(Sub(f) f.Close())
-                       frmMenu.dttFiltri = New DataTable
-                       frmMenu.dttFiltri.Columns.Add("spt_opnome")
-                       frmMenu.dttFiltri.Rows.Add("giulia")
-                       Clicca(frmMenu.cmdFiltri)
-                       Assert.Equal({"giulia"}, frmMenu.pnNotizieScroll.Controls.OfType(Of NTSXXMESS).Select(Function(p) p.Controls(2).Text.Split(" "c)(0)).Distinct)
+                       For Each aAutori As String() In {New String() {"giulia"}, New String() {"mario", "giulia"}}
+                           oDialoghi.Su(Of FRMXXFILT)(Sub(f)
+                                                          f.liAutori.SetItemChecked(f.liAutori.Items.IndexOf("giulia"), aAutori.Length = 1)
+                                                          f.cmdApplica.PerformClick()
+                                                      End Sub)
+                           Clicca(frmMenu.cmdFiltri)
+                           Assert.Equal(aAutori.Length = 1, frmMenu.dttFiltri IsNot Nothing)
+                           Assert.Equal(aAutori, frmMenu.pnNotizieScroll.Controls.OfType(Of NTSXXMESS).Select(Function(p) p.Controls(2).Text.Split(" "c)(0)).Distinct)
+                       Next
                        Assert.Empty(oApp.lMessaggi)
                        frmMenu.oApp.DbAp.Execute("DELETE FROM supost WHERE spt_testo = @p0", strTesto)
                    End Using
@@ -239,11 +242,22 @@ Public Class FRMMENUSocialTest
                        Dim frmMenu As FRMMENU = Mario(oApp)
                        Clicca(frmMenu.cmdEventi)
                        Dim grPlan As DataGridView = frmMenu.cePlan.grPlan
+                       Dim Leggibili As Action = Sub()
+                                                     Application.DoEvents()
+                                                     For Each oColonna As DataGridViewColumn In {grPlan.Columns("DATAORASTART"), grPlan.Columns("DATAORASTOP")}
+                                                         For Each oRigaPlan As DataGridViewRow In grPlan.Rows
+                                                             Assert.True(TextRenderer.MeasureText(CStr(oRigaPlan.Cells(oColonna.Index).FormattedValue), grPlan.Font).Width <= oColonna.Width, oColonna.Name & " tagliata")
+                                                         Next
+                                                         Dim nIndice As Integer = oColonna.DisplayIndex
+                                                         Assert.True(grPlan.Columns.Cast(Of DataGridViewColumn).Where(Function(c) c.Visible And c.DisplayIndex <= nIndice).Sum(Function(c) c.Width) <= grPlan.ClientSize.Width, oColonna.Name & " fuori vista")
+                                                     Next
+                                                 End Sub
                        If Not grPlan.Rows.Cast(Of DataGridViewRow).Any(Function(r) CStr(r.Cells("KEY").Value) = "DITTA1;1;0") Then
                            GetType(NTSXXPLA2).GetMethod("Sposta", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(frmMenu.cePlan, New Object() {7})
                        End If
                        Dim oRiga As DataGridViewRow = grPlan.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("KEY").Value) = "DITTA1;1;0")
                        Dim dtInizio As Date = CDate(oRiga.Cells("DATAORASTART").Value), dtFine As Date = CDate(oRiga.Cells("DATAORASTOP").Value)
+                       Leggibili()
                        Dim oDb As CLA__DBAS = frmMenu.oApp.Db
                        Dim drPrima As DataRow = oDb.OpenRecordset("SELECT ca_dataprev, ca_oraprev, ca_temppr FROM cracti WHERE codditt = 'DITTA1' AND ca_codcrac = 1").Rows(0)
                        oRiga.Cells("DATAORASTART").Value = dtInizio.AddDays(1).AddHours(1)
@@ -252,6 +266,9 @@ Public Class FRMMENUSocialTest
                        Assert.Equal(CDec(drPrima(1)) + 1D, CDec(drDopo(1)))
                        Assert.Equal(CDec(drPrima(2)), CDec(drDopo(2)))
                        Assert.Equal(dtFine.AddDays(1).AddHours(1), CDate(frmMenu.cePlan.PlaningTable.Select("KEY = 'DITTA1;1;0'")(0)("DATAORASTOP")))
+                       Leggibili()
+                       Dim strOra As String = dtInizio.AddDays(1).AddHours(1).ToString("dd/MM/yyyy HH:mm")
+                       Assert.Contains(frmMenu.pnLeftFill.Controls.OfType(Of NTSXXAGEN), Function(a) a.Visible And a.Controls.Cast(Of Control).Any(Function(c) c.Text = strOra))
                        oRiga = grPlan.Rows.Cast(Of DataGridViewRow).Single(Function(r) CStr(r.Cells("KEY").Value) = "DITTA1;1;0")
                        oRiga.Cells("DATAORASTOP").Value = dtInizio.AddDays(1).AddHours(-1)
                        Assert.Equal(CDec(drPrima(2)), CDec(oDb.OpenRecordset("SELECT ca_temppr FROM cracti WHERE codditt = 'DITTA1' AND ca_codcrac = 1").Rows(0)(0)))

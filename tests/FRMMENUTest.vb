@@ -373,21 +373,36 @@ Public Class FRMMENUTest
     <Fact>
     Public Sub ProgrammaAvviatoMostraIlMenuMandaUnMessaggioEStampa()
         Ui.Run(Sub()
-                   Using oDialoghi As New Dialoghi
-                       Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
-                       Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
-                       frmMenu.RunProgr("BNCSGCHI")
-                       Dim frmFiglio As Object = Application.OpenForms.OfType(Of FRM__CHIL).Last
-                       frmMenu.WindowState = FormWindowState.Minimized
-                       frmFiglio.cmdMenu.PerformClick()
-                       Assert.Equal(FormWindowState.Normal, frmMenu.WindowState)
-                       frmFiglio.cmdMessaggio.PerformClick()
-                       Assert.Equal("Elaborazione di BNCSGCHI.FRMCSGCHI terminata", oApp.lMessaggi.Last)
-                       frmFiglio.cmdStampa.PerformClick()
-                       Dim frmCrpe As FRMCRPE = Application.OpenForms.OfType(Of FRMCRPE).Last
-                       Assert.Equal("DITTA1", frmCrpe.DittaCorrente)
-                       Assert.Contains("Programma: BNCSGCHI.FRMCSGCHI", PrintJobs.Item(frmCrpe.nPjob).Righe)
-                       frmCrpe.Close()
+                   ' A window manager of its own, so that minimising is real.
+                   Using oDialoghi As New Dialoghi, oGestore As Process = Process.Start("openbox")
+                       Threading.Thread.Sleep(1000)
+                       Try
+                           Dim oApp As AppProva = Nothing, fmBusExe As Form = Nothing
+                           Dim frmMenu As FRMMENU = AvviaMenu("/U:admin /P:admin", oApp, fmBusExe)
+                           frmMenu.RunProgr("BNCSGCHI")
+                           Dim frmFiglio As Object = Application.OpenForms.OfType(Of FRM__CHIL).Last
+                           ' The window manager answers in its own time.
+                           Dim Stato As Func(Of FormWindowState, FormWindowState) = Function(nAtteso)
+                                                                                       Dim dtFine As Date = Now.AddSeconds(5)
+                                                                                       Do While frmMenu.WindowState <> nAtteso And Now < dtFine
+                                                                                           Application.DoEvents()
+                                                                                       Loop
+                                                                                       Return frmMenu.WindowState
+                                                                                   End Function
+                           frmMenu.WindowState = FormWindowState.Minimized
+                           Assert.Equal(FormWindowState.Minimized, Stato(FormWindowState.Minimized))
+                           frmFiglio.cmdMenu.PerformClick()
+                           Assert.Equal(FormWindowState.Normal, Stato(FormWindowState.Normal))
+                           frmFiglio.cmdMessaggio.PerformClick()
+                           Assert.Equal("Elaborazione di BNCSGCHI.FRMCSGCHI terminata", oApp.lMessaggi.Last)
+                           frmFiglio.cmdStampa.PerformClick()
+                           Dim frmCrpe As FRMCRPE = Application.OpenForms.OfType(Of FRMCRPE).Last
+                           Assert.Equal("DITTA1", frmCrpe.DittaCorrente)
+                           Assert.Contains("Programma: BNCSGCHI.FRMCSGCHI", PrintJobs.Item(frmCrpe.nPjob).Righe)
+                           frmCrpe.Close()
+                       Finally
+                           oGestore.Kill()
+                       End Try
                    End Using
                End Sub)
     End Sub
