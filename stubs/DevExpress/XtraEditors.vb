@@ -115,6 +115,15 @@ Namespace DevExpress.XtraEditors
                 SetStyle(ControlStyles.Selectable, value)
             End Set
         End Property
+
+        ' The caption uses the whole button, as the suite's buttons draw it: WinForms keeps 4 px on each side,
+        ' where a low button's line does not fit and Mono draws none.
+        Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            If Image Is Nothing AndAlso ClientSize.Height - 8 < Font.Height Then
+                TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+            End If
+        End Sub
     End Class
 
     Public Class TextEdit
