@@ -447,11 +447,12 @@ Partial Public Class FRMMENU
         ' Mono's LinkLabel clips right-aligned text and its click area: each name is drawn
         ' from the top left, after the blanks that bring it against the right edge of its link.
         For Each lnkDock As LinkLabel In New LinkLabel() {cmdMenuDock, cmdMenuDock1, cmdMenuDock2, cmdPrgDock1, cmdPrgDock2, cmdDockPassaa, cmdDockEsci}
-            lnkDock.TextAlign = ContentAlignment.TopLeft
-            lnkDock.Text = lnkDock.Text.Trim
-            Do While TextRenderer.MeasureText(" " & lnkDock.Text, lnkDock.Font).Width < lnkDock.ClientSize.Width
-                lnkDock.Text = " " & lnkDock.Text
+            Dim strTesto As String = lnkDock.Text.Trim
+            Do While TextRenderer.MeasureText(" " & strTesto, lnkDock.Font).Width < lnkDock.ClientSize.Width
+                strTesto = " " & strTesto
             Loop
+            lnkDock.TextAlign = ContentAlignment.TopLeft
+            lnkDock.Text = strTesto
         Next
     End Sub
 
