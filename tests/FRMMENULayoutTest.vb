@@ -14,6 +14,7 @@ Public Class FRMMENULayoutTest
     Private Declare Function XCloseDisplay Lib "libX11.so.6" (ByVal hDisplay As IntPtr) As Integer
     Private Declare Function XWarpPointer Lib "libX11.so.6" (ByVal hDisplay As IntPtr, ByVal hDa As IntPtr, ByVal hA As IntPtr, ByVal nXDa As Integer, ByVal nYDa As Integer, ByVal nL As UInteger, ByVal nA As UInteger, ByVal nX As Integer, ByVal nY As Integer) As Integer
     Private Declare Function XSendEvent Lib "libX11.so.6" (ByVal hDisplay As IntPtr, ByVal hFinestra As IntPtr, ByVal bPropaga As Integer, ByVal nMaschera As IntPtr, ByVal pEvento As IntPtr) As Integer
+    Private Declare Function XSynchronize Lib "libX11.so.6" (ByVal hDisplay As IntPtr, ByVal bSincrono As Integer) As IntPtr
     Private Declare Function XFlush Lib "libX11.so.6" (ByVal hDisplay As IntPtr) As Integer
 
     ''' <summary>A hand on its own X connection: while the drag runs, it moves the pointer to p and lets the left button go (an XButtonEvent to hFinestra).</summary>
@@ -178,7 +179,12 @@ Public Class FRMMENULayoutTest
                            Dim oVoce As ToolStripItem = oSistema.DropDownItems(0)
                            Cursor.Position = oVoce.Owner.PointToScreen(New Point(oVoce.Bounds.X + 5, oVoce.Bounds.Y + 5))
                            Mano(New Point(640, 370), oVoce.Owner.Handle).Start()
+                           ' Mono drops onto its own window through the X server after DoDragDrop has returned,
+                           ' unless each X request waits for the server, as a quick X server does.
+                           Dim hDisplay As IntPtr = CType(Type.GetType("System.Windows.Forms.XplatUIX11, System.Windows.Forms").GetField("DisplayHandle", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), IntPtr)
+                           XSynchronize(hDisplay, 1)
                            frmMenu.mnuClick(oVoce, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                           XSynchronize(hDisplay, 0)
                            Application.DoEvents()
                            frmMenu.mnuPop.Close()
                            Assert.Empty(oDialoghi.lAperti.OfType(Of FRMSTYLE))
