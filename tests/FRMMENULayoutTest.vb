@@ -181,7 +181,7 @@ Public Class FRMMENULayoutTest
                            Mano(New Point(640, 370), oVoce.Owner.Handle).Start()
                            ' Mono drops onto its own window through the X server after DoDragDrop has returned,
                            ' unless each X request waits for the server, as a quick X server does.
-                           Dim hDisplay As IntPtr = CType(Type.GetType("System.Windows.Forms.XplatUIX11, System.Windows.Forms").GetField("DisplayHandle", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), IntPtr)
+                           Dim hDisplay As IntPtr = CType(GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11").GetField("DisplayHandle", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing), IntPtr)
                            XSynchronize(hDisplay, 1)
                            frmMenu.mnuClick(oVoce, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                            XSynchronize(hDisplay, 0)

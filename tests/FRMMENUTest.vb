@@ -1,11 +1,4 @@
 Public Class FRMMENUTest
-    ' Shift held down or released, as Mono's X11 keyboard state records it.
-    Private Sub Maiuscolo(ByVal bGiu As Boolean)
-        Dim tX11 As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")
-        Dim oTastiera As Object = tX11.GetField("Keyboard", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static Or Reflection.BindingFlags.Instance).GetValue(tX11.GetField("Instance", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)?.GetValue(Nothing))
-        CType(oTastiera.GetType.GetField("key_state_table", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(oTastiera), Byte())(Keys.ShiftKey) = CByte(IIf(bGiu, &H80, 0))
-    End Sub
-
     Private Sub Evento(ByVal ctrl As Control, ByVal strMetodo As String, ByVal e As EventArgs)
         GetType(Control).GetMethod(strMetodo, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(ctrl, New Object() {e})
     End Sub
@@ -326,9 +319,9 @@ Public Class FRMMENUTest
                        frmMenu.liMnucustom.SelectedIndex = nVoci
                        Evento(frmMenu.liMnucustom, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                        Assert.Equal("FRMDKKONS", Application.OpenForms.OfType(Of FRM__CHIL).Last.GetType.Name)
-                       Maiuscolo(True)
+                       FRM__MENDTest.Shift(True)
                        Evento(frmMenu.liMnucustom, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
-                       Maiuscolo(False)
+                       FRM__MENDTest.Shift(False)
                        Assert.Equal(nVoci, AvviaMenu("/U:admin /P:admin", oApp, fmBusExe).liMnucustom.Items.Count)
                    End Using
                End Sub)
