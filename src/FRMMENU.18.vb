@@ -78,7 +78,9 @@ Partial Public Class FRMMENU
                     frmMend = Nothing
                     Exit Sub
                 End If
-                frmMend.Height = frmMend.liPrg.ItemHeight * frmMend.liPrg.Items.Count + frmMend.liPrg.Height - frmMend.liPrg.ClientSize.Height
+                ' The rows fill the client area, which keeps its height when the form loads.
+                frmMend.AutoScaleMode = AutoScaleMode.None
+                frmMend.ClientSize = New Size(frmMend.ClientSize.Width, frmMend.liPrg.ItemHeight * frmMend.liPrg.Items.Count + frmMend.liPrg.Height - frmMend.liPrg.ClientSize.Height)
                 frmMend.liPrg.Height = frmMend.Height
                 ' nCurPos 1 opens the list below this form. Any other value opens it above.
                 If nCurPos = 1 Then

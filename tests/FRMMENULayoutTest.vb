@@ -96,6 +96,7 @@ Public Class FRMMENULayoutTest
                        Try
                            ClickLink(frmMenu.cmdMenuDock1)
                            Assert.Equal(2, Tendina(frmMenu).liPrg.Items.Count)
+                           Assert.InRange(Tendina(frmMenu).liPrg.ClientSize.Height, Tendina(frmMenu).liPrg.ItemHeight * 2, Integer.MaxValue)
                            FRM__MENDTest.Clicca(Tendina(frmMenu), 1, False)
                            Assert.IsType(Of FRMINFO)(oDialoghi.lAperti.Last)
                            ClickLink(frmMenu.cmdMenuDock1)
