@@ -117,11 +117,11 @@ Namespace DevExpress.XtraEditors
         End Property
 
         ' The caption uses the whole button, as the suite's buttons draw it: WinForms keeps 4 px on each side,
-        ' where a low button's line does not fit and Mono draws none.
+        ' where a low button's line does not fit and Mono draws none. A disabled button's caption is grey.
         Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
             MyBase.OnPaint(e)
             If Image Is Nothing AndAlso ClientSize.Height - 8 < Font.Height Then
-                TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+                TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, If(Enabled, ForeColor, SystemColors.GrayText), TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
             End If
         End Sub
     End Class
