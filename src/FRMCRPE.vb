@@ -33,7 +33,7 @@ Partial Public Class FRMCRPE
     Public nPjob As Integer = 0
     '
     ' From project Disabling a Button in Form
-    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal nPosition As Integer, ByVal wFlags As Long) As IntPtr
+    Private Declare Function RemoveMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal nPosition As Integer, ByVal wFlags As Integer) As IntPtr
     Private Declare Function GetSystemMenu Lib "user32" (ByVal hWnd As IntPtr, ByVal bRevert As Boolean) As IntPtr
     Private Declare Function GetMenuItemCount Lib "user32" (ByVal hMenu As IntPtr) As Integer
     Private Declare Function DrawMenuBar Lib "user32" (ByVal hwnd As IntPtr) As Boolean
@@ -56,7 +56,7 @@ Partial Public Class FRMCRPE
         Else
             DittaCorrente = oApp.Ditta
         End If
-        InitializeComponent()
+        If cmdPubblica Is Nothing Then InitializeComponent()
         Me.MinimumSize = Me.Size
         Return True
     End Function
