@@ -62,9 +62,10 @@ Partial Public Class FRMMENU
                 ' means test.
                 If Not CBool(oMenu.GetSettingBus("OPZIONI", ".", ".", "SocialIgnoraTestConnessione", "0", ".", "0")) Then
                     Try
-                        ' Only an exception from Ping sets bSocialNoInternet; the returned Boolean
-                        ' is not read.
-                        My.Computer.Network.Ping("www.vendor-site.example")
+                        ' An exception from Ping, or a False result, sets bSocialNoInternet.
+                        If Not My.Computer.Network.Ping("www.vendor-site.example") Then
+                            Throw New Exception("Ping")
+                        End If
                     Catch Ex As Exception
                         oApp.MsgBoxErr(oApp.Tr(Me, 129921047597369341, "Connettività assente, impossibile avviare il menù Social di business." & vbCrLf & _
                             "Al suo posto verrà avviato un menù Social ridotto."))
@@ -212,7 +213,9 @@ Partial Public Class FRMMENU
         Dim oCtl As Control
         Dim sErr As String
         Try
-            For Each oCtl In oCtlStart.Controls
+            Dim aCtl(oCtlStart.Controls.Count - 1) As Control
+            oCtlStart.Controls.CopyTo(aCtl, 0)
+            For Each oCtl In aCtl
                 If oCtl.Controls.Count > 0 Then
                     DistruggiControlli(oCtl)
                 End If
