@@ -166,8 +166,8 @@ Partial Public Class FRMMENU
             Me.Left = 0
 
 
-            ' Failures in here are not reported. A missing image file, for example, stops the rest
-            ' of the desktop being built without a message.
+            ' Failures in here are reported. A missing image file, for example, stops the rest
+            ' of the desktop being built.
             Try
                 bMinimizza = False
                 Me.cmdMenu.Visible = False
@@ -280,6 +280,7 @@ Partial Public Class FRMMENU
                 CaricaIconeDesktop()
 
             Catch exx As Exception
+                Dim strRes As String = GestError(exx, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
             End Try
 
         Catch ex As Exception
@@ -408,12 +409,11 @@ Ricomincia:
                 strInput = strRet.Split("|")
                 nX = Control.MousePosition.X
                 nY = Control.MousePosition.Y
-                ' Negating the pointer when it is right of or below the start turns the difference
-                ' into a sum. Only a drop 0-19 px left of and 0-19 px above the start is ignored.
-                ' For example, start (500,300) and drop (490,295) is ignored, but drop (510,305)
-                ' gives 1010 and is accepted.
-                If nX > NTSCInt(strInput(2)) Then nX = nX * -1
-                If nY > NTSCInt(strInput(3)) Then nY = nY * -1
+                ' Mirroring the pointer across the start when it is right of or below it makes the
+                ' difference the distance moved. A drop within 19 px of the start on both axes is
+                ' ignored. For example, start (500,300) and drop (490,295) or (510,305) is ignored.
+                If nX > NTSCInt(strInput(2)) Then nX = NTSCInt(strInput(2)) * 2 - nX
+                If nY > NTSCInt(strInput(3)) Then nY = NTSCInt(strInput(3)) * 2 - nY
 
                 'evita il drag and drop senza spostamento
                 If NTSCInt(strInput(2)) - nX < 20 And NTSCInt(strInput(3)) - nY < 20 Then Exit Sub
