@@ -103,8 +103,9 @@ Partial Public Class FRMMENU
             If e.Button = System.Windows.Forms.MouseButtons.Left Then
                 ' Subtracting the grab offset recorded in MouseDown keeps the point of the label
                 ' that was pressed under the cursor while dragging.
-                CType(sender, NTSLabel).Left = Me.MousePosition.X - nDesktopMouseDownX
-                CType(sender, NTSLabel).Top = Me.MousePosition.Y - nDesktopMouseDownY
+                Dim ptMouse As Point = CType(sender, NTSLabel).Parent.PointToClient(Me.MousePosition)
+                CType(sender, NTSLabel).Left = ptMouse.X - nDesktopMouseDownX
+                CType(sender, NTSLabel).Top = ptMouse.Y - nDesktopMouseDownY
             End If
         Catch ex As Exception
             Dim nResult As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
