@@ -143,7 +143,7 @@ Partial Public Class FRMMENU
             frmCrpe.nPjob = NTSCInt(nParam(2))
 
             ' The last entry in lReportsForm is replaced by this form's handle.
-            oMenu.lReportsForm.Remove(oMenu.lReportsForm.Count - 1)
+            If oMenu.lReportsForm.Count > 0 Then oMenu.lReportsForm.RemoveAt(oMenu.lReportsForm.Count - 1)
             oMenu.lReportsForm.Add(frmCrpe.Handle.ToInt32)
             frmCrpe.Show()
         End If
