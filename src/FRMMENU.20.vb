@@ -312,11 +312,12 @@ Partial Public Class FRMMENU
     ' Trasforma testo RTF in testo semplice per sommario
     Public Overridable Function TestoDaRTFaSemplice(ByVal strTestoRTF As String, ByRef strTestoSemplice As String) As Boolean
         Try
-            Dim azRich As New RichTextBox()
-            ' Invalid RTF throws here, so the function returns False and strTestoSemplice keeps
-            ' its old value.
-            azRich.SelectedRtf = NTSCStr(strTestoRTF)
-            strTestoSemplice = azRich.Text
+            Using azRich As New RichTextBox()
+                ' Invalid RTF throws here, so the function returns False and strTestoSemplice
+                ' keeps its old value.
+                azRich.SelectedRtf = NTSCStr(strTestoRTF)
+                strTestoSemplice = azRich.Text
+            End Using
             Return True
         Catch ex As Exception
             Dim strErrore As String
