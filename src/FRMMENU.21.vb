@@ -164,12 +164,12 @@ Partial Public Class FRMMENU
                 sResult = sData.Split("|"c)
                 nXOrig = Control.MousePosition.X
                 nYOrig = Control.MousePosition.Y
-                ' The drop is ignored only when it lands up to 20 px left and above the start on
-                ' both axes. From (500,300), a drop at (490,295) gives 10 and 5 and is ignored. A
-                ' drop at (510,300) negates X, giving 1010, so it is kept.
-                If nXOrig > NTSCInt(sResult(2)) Then nXOrig = nXOrig * -1
-                If nYOrig > NTSCInt(sResult(3)) Then nYOrig = nYOrig * -1
-                If NTSCInt(sResult(2)) - nXOrig < 20 And NTSCInt(sResult(3)) - nYOrig < 20 Then Exit Sub
+                ' The drop is ignored when it lands within 20 px of the start on both axes. From
+                ' (500,300), a drop at (490,295) gives 10 and 5 and is ignored. A drop at
+                ' (510,300) gives 10 and 0, so it is ignored as well.
+                nXOrig = Math.Abs(NTSCInt(sResult(2)) - nXOrig)
+                nYOrig = Math.Abs(NTSCInt(sResult(3)) - nYOrig)
+                If nXOrig < 20 And nYOrig < 20 Then Exit Sub
                 ' Entries whose id contains "SUBM" are refused.
                 If sResult(0).IndexOf("SUBM") > -1 Then
                     ' Non è possibile aggiungere il menu di tipo programma.
@@ -179,7 +179,7 @@ Partial Public Class FRMMENU
 
                 ' DragEventArgs X and Y are screen coordinates. The left, top and recent-bar sizes
                 ' are subtracted before the snap in DesktopAllineaIconeSocial.
-                AddIconaDesktopSocial(sResult(0), sResult(1), e.Y - pnMenuTop.Height - pnMenuRecenti.Height, e.X - pnMenuLeft.Width)
+                AddIconaDesktopSocial(sResult(0), sResult(1), Me.PointToClient(New Point(e.X, e.Y)).Y - pnMenuTop.Height - pnMenuRecenti.Height, Me.PointToClient(New Point(e.X, e.Y)).X - pnMenuLeft.Width)
 
                 lbMenuBack.SendToBack()
 
@@ -322,6 +322,7 @@ Partial Public Class FRMMENU
                 RemoveHandler pnMove.MouseUp, AddressOf lbChildDesktopSocial_MouseUp
                 pnMove.Dispose()
                 DesktopSalvaIconeSocial()
+                Exit Try
             End If
 
             ' Esegue icona se non spostata
