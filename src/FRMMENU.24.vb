@@ -101,7 +101,7 @@ Partial Public Class FRMMENU
                 AvviaRicerca(fmRicercaArticoli, oSocialThreadRicercaArticoli, "A")
                 AvviaRicerca(fmRicercaClienti, oSocialThreadRicercaClienti, "C")
             Else
-                lbCerca.Text &= " " & oApp.Tr(Me, 129881062231381534, "Indicare almeno 3 caratteri")
+                lbCerca.Text = oApp.Tr(Me, 129881062231381534, "Indicare almeno 3 caratteri")
                 fmRicercaProgrammi.Visible = False
                 fmRicercaClienti.Visible = False
                 fmRicercaArticoli.Visible = False
@@ -145,14 +145,14 @@ Partial Public Class FRMMENU
                 Case "C"
                     oThread = New System.Threading.Thread(AddressOf ThreadRicercaClienti)
                     For nFor = 0 To fmGroup.Controls.Count - 1
-                        CType(fmGroup.Controls(0), NTSXXGEST).oIstanza.Abort()
+                        CType(fmGroup.Controls(nFor), NTSXXGEST).oIstanza.Abort()
                     Next
                     fmRicercaClienti.SuspendLayout()
                     fmRicercaClienti.Text = oApp.Tr(Me, 129908939370425303, "Clienti e fornitori")
                 Case "A"
                     oThread = New System.Threading.Thread(AddressOf ThreadRicercaArticoli)
                     For nFor = 0 To fmGroup.Controls.Count - 1
-                        CType(fmGroup.Controls(0), NTSXXGEST).oIstanza.Abort()
+                        CType(fmGroup.Controls(nFor), NTSXXGEST).oIstanza.Abort()
                     Next
                     fmRicercaArticoli.SuspendLayout()
                     fmRicercaArticoli.Text = oApp.Tr(Me, 129908939363866373, "Articoli")
@@ -330,7 +330,11 @@ Partial Public Class FRMMENU
             ' The text is read once, so typing during the search does not change this run.
             strCerca = edCerca.Text
             ' With fewer than 3 non-blank characters the thread ends without adding anything.
-            If strCerca.Trim.Length < 3 Then Exit Sub
+            If strCerca.Trim.Length < 3 Then
+                Me.Invoke(oControlResumeLayout, New Object() {Me.fmRicercaProgrammi})
+                FineRicerca()
+                Exit Sub
+            End If
 
             ' This is built once from dttMenupop. It excludes codes containing ")" and keeps
             ' distinct text/name pairs. Set it to Nothing to rebuild it.
