@@ -185,8 +185,8 @@ Partial Public Class FRMMENU
                 dttUser = New DataTable
             End If
 
-            ' Redraws the current page without resetting it. Only ListaSelezionata sets
-            ' nCurrentPageUser back to 0.
+            ' Redraws the current page without resetting it. ListaSelezionata and a change of
+            ' the search text set nCurrentPageUser back to 0.
             GeneraUser(0)
 
             RicercaUtenti = True
@@ -234,6 +234,7 @@ Partial Public Class FRMMENU
             ' Ignores text changes made while the form is still being set up.
             If Not bInitCompleted Then Exit Sub
 
+            nCurrentPageUser = 0
             RicercaUtenti()
         Catch ex As Exception
             Dim strRis As String
