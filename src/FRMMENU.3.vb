@@ -236,6 +236,7 @@ aa:
                     ' An empty operator from the dialog means the login was cancelled, so both
                     ' forms are closed.
                     If fmScop.gstrUtente.Trim = "" Then
+                        fmScop.Dispose()
                         Me.Close()
                         fmBusExe.Close()
                         Return False
