@@ -153,7 +153,7 @@ Partial Public Class FRM__ACQU
         '
         'edPIVA
         '
-        Me.edPIVA.Cursor = System.Windows.Forms.Cursors.SizeNWSE
+        Me.edPIVA.Cursor = System.Windows.Forms.Cursors.Default
         Me.edPIVA.EditValue = ""
         Me.edPIVA.Location = New System.Drawing.Point(547, 74)
         Me.edPIVA.Name = "edPIVA"
