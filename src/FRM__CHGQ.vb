@@ -24,6 +24,7 @@ Partial Public Class FRM__CHGQ
         edPwd.NTSSetParam(oMenu, oApp.Tr(Me, 128958566479221713, "Nuova Password"), 14)
         edPwd2.NTSSetParam(oMenu, oApp.Tr(Me, 128958568402083437, "Conferma Nuova Password"), 14)
 
+        Return True
     End Function
 
     Private Sub cmdCambia_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCambia.Click
