@@ -29,7 +29,7 @@ Partial Public Class FRM__MENU_X
                 File.Delete(e.Message.Substring(7))
 
                 '---- INSERIRE IL MESSAGGIO RICEVUTO NELLA MAIL DELLA CHAT APERTA, SE PRESENTE
-                oMenu.strIS_MsgChat &= vbCrLf & myMsg.Replace("Messaggio da Business NET:", "Messaggio da SBS (" & Date.Now.ToString("dd/MM/yy hh:mm:ss") & "):")
+                oMenu.strIS_MsgChat &= vbCrLf & myMsg.Replace("Messaggio da Business NET:", "Messaggio da SBS (" & Date.Now.ToString("dd/MM/yy HH:mm:ss") & "):")
 
             End If
         Else
