@@ -132,7 +132,7 @@ Partial Public Class FRM__MENU_X
                         ' Field 0 is the "PASSAA:" prefix; fields 1 to 3 go to PassaA, the third
                         ' converted to an integer.
                         narrayParamSplit = strName.Split("|"c)
-                        If narrayParamSplit.Length > 1 Then
+                        If narrayParamSplit.Length > 3 Then
                             oMenu.PassaA(narrayParamSplit(1), narrayParamSplit(2), NTSCInt(narrayParamSplit(3)))
                         End If
 
