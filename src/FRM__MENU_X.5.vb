@@ -42,7 +42,9 @@ Partial Public Class FRM__MENU_X
             Try
                ' The file name is appended as-is to getImagesDir(). A Bitmap built from a file
                ' keeps that file locked while the image is in use.
+               Dim oOldImage As Image = imgUser.Image
                imgUser.Image = New Bitmap(oMenu.getImagesDir() & NTSCStr(oMenu.dsSocial.Tables("OPERAT").Rows(0).Item("opSuImage")))
+               If oOldImage IsNot Nothing Then oOldImage.Dispose()
             Catch ex As Exception
 
             End Try
@@ -209,7 +211,6 @@ Partial Public Class FRM__MENU_X
          ' Reinizializza il controllo usato come template per la Listaizzazione
          oLista = CType(pnRelazioniBottom.Controls("NTSXXLISR_" & "0"), NTSXXLISR)
          ' On pages after the first, the loop's first pass reuses this slot with n = 0.
-         oLista.Visible = True
 
          Dim nMarginLeft As Integer = 5
          Dim nWidth As Integer = 150
@@ -242,6 +243,7 @@ Partial Public Class FRM__MENU_X
             ' Page 0 gives slot 0 to the fixed list (id -1) and fills slots 1-4 from row 0, so it
             ' shows rows 0-3. Later pages start at row 5 × page - 1 with n at its default 0. Page
             ' 1 shows rows 4-8 and page 2 shows rows 9-13.
+            oLista.Visible = True
             oLista.Left = nMarginLeft
             oLista.Top = 3
             oListaProp.dPar1 = -1
