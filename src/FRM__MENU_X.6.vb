@@ -118,13 +118,11 @@ Partial Public Class FRM__MENU_X
                 ' Only fields holding RTF markup are converted. A value such as "{\rtf1 ... Ciao}"
                 ' becomes "Ciao", and plain text is left as it is.
                 If CLN__STD.NTSCStr(dRow("spt_testo")).Contains("{\rtf") Then
-                    TestoDaRTFaSemplice(CLN__STD.NTSCStr(dRow("spt_testo")), cTestoDaRTFNotizia)
-                    dRow("spt_testo") = cTestoDaRTFNotizia
+                    If TestoDaRTFaSemplice(CLN__STD.NTSCStr(dRow("spt_testo")), cTestoDaRTFNotizia) Then dRow("spt_testo") = cTestoDaRTFNotizia
                 End If
 
                 If CLN__STD.NTSCStr(dRow("spc_testo")).Contains("{\rtf") Then
-                    TestoDaRTFaSemplice(CLN__STD.NTSCStr(dRow("spc_testo")), cTestoDaRTFNotizia)
-                    dRow("spc_testo") = cTestoDaRTFNotizia
+                    If TestoDaRTFaSemplice(CLN__STD.NTSCStr(dRow("spc_testo")), cTestoDaRTFNotizia) Then dRow("spc_testo") = cTestoDaRTFNotizia
                 End If
 
 
@@ -148,12 +146,13 @@ Partial Public Class FRM__MENU_X
     Public Function TestoDaRTFaSemplice(strTestoRTF As String, ByRef strTestoSemplice As String) As Boolean
         Dim strErrore As String
         Try
-            Dim RTB As RichTextBox = New RichTextBox()
-            ' Inserting the RTF into an empty box and reading Text gives the plain text. If this
-            ' fails, the function returns False and strTestoSemplice keeps whatever value it had
-            ' before.
-            RTB.SelectedRtf = CLN__STD.NTSCStr(strTestoRTF)
-            strTestoSemplice = RTB.Text
+            Using RTB As RichTextBox = New RichTextBox()
+                ' Inserting the RTF into an empty box and reading Text gives the plain text. If
+                ' this fails, the function returns False and strTestoSemplice keeps whatever value
+                ' it had before.
+                RTB.SelectedRtf = CLN__STD.NTSCStr(strTestoRTF)
+                strTestoSemplice = RTB.Text
+            End Using
 
             Return True
 
