@@ -215,8 +215,12 @@ Public Class FRM__SCOP
       dsAziende.Tables.Remove("AZIENDE")
     End If
     Try
+      Dim imgOld As Image = Me.pcUser.Image
       Me.pcUser.Image = Image.FromFile(oApp.ChildImageDir() & "\user.gif")
+      If imgOld IsNot Nothing Then imgOld.Dispose()
+      imgOld = Me.pcUser.Image
       Me.pcUser.Image = Image.FromFile(oApp.ChildImageDir() & "\user_" & edNome.Text & ".gif")
+      imgOld.Dispose()
     Catch
     End Try
 
