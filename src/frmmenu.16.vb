@@ -306,6 +306,7 @@ SkipBisMenu:
                 ' BIS mode keeps only one branch open at a time.
                 e.Node.TreeView.CollapseAll()
                 e.Node.Expand()
+                e.Node.EnsureVisible()
             End If
         End If
     End Sub
@@ -471,7 +472,7 @@ SkipFurtherLooking:
                         ' Text in the "description|program" form keeps only the part after "|" and
                         ' drops its last character.
                         strNomePrgClass = Me.edEsegui.Text.Substring(Col + 1).Trim
-                        strNomePrgClass = strNomePrgClass.Substring(0, strNomePrgClass.Length - 1)
+                        If strNomePrgClass.Length > 0 Then strNomePrgClass = strNomePrgClass.Substring(0, strNomePrgClass.Length - 1)
                     Else
                         strNomePrgClass = Me.edEsegui.Text
                     End If
