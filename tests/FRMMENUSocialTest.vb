@@ -118,6 +118,14 @@ Public Class FRMMENUSocialTest
                        Assert.Equal("Guida|0|0|Guida§", frmMenu.oMenu.GetSettingBus("WinStyle", ".", ".", "MenuIcons", "", " ", ""))
                        frmMenu.CaricaIconePreferitiMenu()
                        Assert.Equal("Guida", frmMenu.trMenu.Controls.Cast(Of Control).Single(Function(c) c.Name = "CHILD_GUIDA").Tag)
+                       Dim lbGuida As Control = frmMenu.trMenu.Controls("CHILD_GUIDA").Controls(1)
+                       Dim Aiuti As Func(Of Integer) = Function() Application.OpenForms.OfType(Of FRM__CHIL).Count(Function(f) f.GetType.Name = "FRM__HELP")
+                       Dim nAiuti As Integer = Aiuti()
+                       ' A right click, confirmed, removes the icon without starting its program.
+                       frmMenu.lbChildDesktopSocial_MouseDown(lbGuida, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+                       frmMenu.lbChildDesktopSocial_MouseUp(lbGuida, New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+                       Assert.Equal("", frmMenu.oMenu.GetSettingBus("WinStyle", ".", ".", "MenuIcons", "", " ", ""))
+                       Assert.Equal(nAiuti, Aiuti())
                        frmMenu.oMenu.SaveSettingBus("WinStyle", ".", ".", "MenuIcons", "", " ", "SSS", "NNN", "NNN")
                    End Using
                End Sub)
@@ -218,6 +226,8 @@ Public Class FRMMENUSocialTest
                        Clicca(frmMenu.cmdRelazNext)
                        Assert.Equal(1, frmMenu.nCurrentPageUser)
                        Assert.Empty(frmMenu.pnRelazioniFill.Controls.OfType(Of NTSXXUSER))
+                       frmMenu.edCercaUtenti.Text = "Giuli"
+                       Assert.Equal({"giulia"}, frmMenu.pnRelazioniFill.Controls.OfType(Of NTSXXUSER).Select(Function(u) u.strUser))
                        Assert.Contains("Colleghi", frmMenu.pnRelazioniBottom.Controls.OfType(Of NTSXXLISR).Select(Function(l) l.lbLista.Text))
                        Clicca(frmMenu.cmdAddLista)
                        Dim oLista As NTSXXLISR = frmMenu.pnRelazioniBottom.Controls.OfType(Of NTSXXLISR).OrderBy(Function(l) l.lLista).Last

@@ -354,6 +354,7 @@ Public Class FRMMENUTest
                        Invio(frmMenu, "SZ")
                        Invio(frmMenu, "BNCSGCH")
                        Invio(frmMenu, "QWERTY")
+                       Invio(frmMenu, "Guida rapida|")
                        Assert.Equal(3, oApp.lMessaggi.Count)
                        Assert.StartsWith("Scelta di menu 'SZ' inesistente", oApp.lMessaggi(0))
                        Assert.StartsWith("Nome di programma non valido", oApp.lMessaggi(1))
