@@ -52,9 +52,7 @@ Partial Public Class FRMMENU
             If liRam.Count > 50 Then
                 liRam.RemoveAt(0)
             End If
-            ' "hh" is a 12-hour clock with no AM/PM marker, so 15:30 and 03:30 are recorded the
-            ' same way.
-            liRam.Add(Now.ToString("dd/MM/yy hh:mm:ss") & "    -    " & CMA)
+            liRam.Add(Now.ToString("dd/MM/yy HH:mm:ss") & "    -    " & CMA)
 
             Me.Refresh()
 
@@ -489,7 +487,7 @@ Partial Public Class FRMMENU
                 ' Field 0 holds the "PASSAA:" prefix. Fields 1 to 3 go to PassaA, with the third
                 ' converted by NTSCInt.
                 Dim myArray() As String = strName.Split("|"c)
-                If myArray.Length > 1 Then
+                If myArray.Length > 3 Then
                     oMenu.PassaA(myArray(1), myArray(2), NTSCInt(myArray(3)))
                 End If
                 Exit Sub
