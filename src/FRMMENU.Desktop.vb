@@ -193,40 +193,40 @@ Partial Public Class FRMMENU
                 lbTitoloDesktop.Font = New Font("Tahoma", 10.0!, FontStyle.Italic, GraphicsUnit.Point, CType(0, Byte))
                 lbTitoloDesktop.Text = ""
 
-                Dim lbEsci As New NTSLabel
+                Dim lbDesktopMenu As New NTSLabel
                 ' CaricaIconeDesktop finds this label by the name lbDesktopMenu to show or hide
                 ' it.
-                lbEsci.Name = "lbDesktopMenu"
-                lbEsci.AutoSize = True
-                lbEsci.Top = Me.Height - lbEsci.Height - 10
-                lbEsci.Left = 0
-                lbEsci.BackColor = Color.Transparent
-                lbEsci.ForeColor = Color.LightYellow
-                lbEsci.Font = New Font("Tahoma", 14.0!, FontStyle.Italic, GraphicsUnit.Point, CType(0, Byte))
-                lbEsci.Text = "Menu"
-                AddHandler lbEsci.Click, AddressOf cmdMenu_Click
-                AddHandler lbEsci.MouseEnter, AddressOf lbDesktopMenu_MouseEnter
-                AddHandler lbEsci.MouseLeave, AddressOf lbDesktopMenu_MouseLeave
+                lbDesktopMenu.Name = "lbDesktopMenu"
+                lbDesktopMenu.AutoSize = True
+                lbDesktopMenu.Top = Me.Height - lbDesktopMenu.Height - 10
+                lbDesktopMenu.Left = 0
+                lbDesktopMenu.BackColor = Color.Transparent
+                lbDesktopMenu.ForeColor = Color.LightYellow
+                lbDesktopMenu.Font = New Font("Tahoma", 14.0!, FontStyle.Italic, GraphicsUnit.Point, CType(0, Byte))
+                lbDesktopMenu.Text = "Menu"
+                AddHandler lbDesktopMenu.Click, AddressOf cmdMenu_Click
+                AddHandler lbDesktopMenu.MouseEnter, AddressOf lbDesktopMenu_MouseEnter
+                AddHandler lbDesktopMenu.MouseLeave, AddressOf lbDesktopMenu_MouseLeave
 
-                Dim lbEsegui As New NTSLabel
-                lbEsegui.Name = "lbDesktopEsci"
-                lbEsegui.AutoSize = True
-                ' Aligned with lbEsci's height so both labels sit on the same baseline.
-                lbEsegui.Top = Me.Height - lbEsci.Height - 10
-                lbEsegui.Left = lbEsci.PreferredWidth + 5
-                lbEsegui.BackColor = Color.Transparent
-                lbEsegui.ForeColor = Color.LightYellow
-                lbEsegui.Font = New Font("Tahoma", 14.0!, FontStyle.Italic, GraphicsUnit.Point, CType(0, Byte))
-                lbEsegui.Text = "Esci"
-                AddHandler lbEsegui.Click, AddressOf lbDesktopEsci_Click
-                AddHandler lbEsegui.MouseEnter, AddressOf lbDesktopMenu_MouseEnter
-                AddHandler lbEsegui.MouseLeave, AddressOf lbDesktopMenu_MouseLeave
+                Dim lbDesktopEsci As New NTSLabel
+                lbDesktopEsci.Name = "lbDesktopEsci"
+                lbDesktopEsci.AutoSize = True
+                ' Aligned with lbDesktopMenu's height so both labels sit on the same baseline.
+                lbDesktopEsci.Top = Me.Height - lbDesktopMenu.Height - 10
+                lbDesktopEsci.Left = lbDesktopMenu.PreferredWidth + 5
+                lbDesktopEsci.BackColor = Color.Transparent
+                lbDesktopEsci.ForeColor = Color.LightYellow
+                lbDesktopEsci.Font = New Font("Tahoma", 14.0!, FontStyle.Italic, GraphicsUnit.Point, CType(0, Byte))
+                lbDesktopEsci.Text = "Esci"
+                AddHandler lbDesktopEsci.Click, AddressOf lbDesktopEsci_Click
+                AddHandler lbDesktopEsci.MouseEnter, AddressOf lbDesktopMenu_MouseEnter
+                AddHandler lbDesktopEsci.MouseLeave, AddressOf lbDesktopMenu_MouseLeave
 
                 Dim liPassaa As New DevExpress.XtraEditors.ListBoxControl
                 ' liDesktopPassaa_Click looks the list up by this name.
                 liPassaa.Name = "liDesktopPassaa"
                 liPassaa.Width = 300
-                liPassaa.Top = Me.Height - lbEsci.Height - 10
+                liPassaa.Top = Me.Height - lbDesktopMenu.Height - 10
                 liPassaa.Left = Me.Width - liPassaa.Width - 5
                 liPassaa.BackColor = Color.Black
                 liPassaa.BorderStyle = DevExpress.XtraEditors.Controls.BorderStyles.Simple
@@ -238,8 +238,8 @@ Partial Public Class FRMMENU
 
                 'aggiungi controlli
                 lbMenu.Controls.Add(lbTitoloDesktop)
-                lbMenu.Controls.Add(lbEsci)
-                lbMenu.Controls.Add(lbEsegui)
+                lbMenu.Controls.Add(lbDesktopMenu)
+                lbMenu.Controls.Add(lbDesktopEsci)
                 lbMenu.Controls.Add(liPassaa)
 
                 AddHandler lbMenu.DragEnter, AddressOf pcMenu_DragEnter
