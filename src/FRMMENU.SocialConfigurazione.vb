@@ -19,39 +19,38 @@ Partial Public Class FRMMENU
                 bInLoadResize = True
                 Dim strSocialSize As String = oMenu.GetSettingBus("RECENT", ".", ".", "SocialSize", "0|0|0|0", ".", "0|0|0|0")
                 Dim arSocialSize As String() = strSocialSize.Split(CChar("|"))
-                ' The four fields are applied as Height, Width, Top and Left, in that order,
-                ' whatever the variable names say. Fewer than four fields throws, and the error is
-                ' logged.
-                Dim nTopRet As Integer = CLN__STD.NTSCInt(arSocialSize(0))
-                Dim nLeftRet As Integer = CLN__STD.NTSCInt(arSocialSize(1))
-                Dim nHeightRet As Integer = CLN__STD.NTSCInt(arSocialSize(2))
-                Dim nWidthRet As Integer = CLN__STD.NTSCInt(arSocialSize(3))
+                ' The four fields are Height, Width, Top and Left, in that order. Fewer than four
+                ' fields throws, and the error is logged.
+                Dim nHeight As Integer = CLN__STD.NTSCInt(arSocialSize(0))
+                Dim nWidth As Integer = CLN__STD.NTSCInt(arSocialSize(1))
+                Dim nTop As Integer = CLN__STD.NTSCInt(arSocialSize(2))
+                Dim nLeft As Integer = CLN__STD.NTSCInt(arSocialSize(3))
 
                 ' Gestione piu monitor --> se la form dovrebbe andare off screen, la centro
-                Dim Fuori As Boolean = False
+                Dim bDentro As Boolean = False
                 For Each s As Screen In Screen.AllScreens
                     ' The stored Top must fall inside the vertical range and the stored Left
                     ' inside the horizontal range of some screen's working area. The first match
                     ' stops the search.
-                    If nHeightRet >= s.WorkingArea.Y AndAlso nHeightRet <= (s.WorkingArea.Y + s.WorkingArea.Height) AndAlso nWidthRet >= s.WorkingArea.X AndAlso nWidthRet <= (s.WorkingArea.X + s.WorkingArea.Width) Then
-                        Fuori = True
+                    If nTop >= s.WorkingArea.Y AndAlso nTop <= (s.WorkingArea.Y + s.WorkingArea.Height) AndAlso nLeft >= s.WorkingArea.X AndAlso nLeft <= (s.WorkingArea.X + s.WorkingArea.Width) Then
+                        bDentro = True
                         Exit For
                     End If
                 Next
                 ' If no screen contains the stored point, the form is placed at 0,0, but the
                 ' stored height and width are still applied.
-                If Fuori = False Then
-                    nWidthRet = 0 'Non lo posiziono
-                    nHeightRet = 0
+                If bDentro = False Then
+                    nLeft = 0 'Non lo posiziono
+                    nTop = 0
                 End If
 
                 Me.SuspendLayout()
                 ' Piazzo la form
                 Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.Sizable
-                Me.Height = nTopRet
-                Me.Width = nLeftRet
-                Me.Left = nWidthRet
-                Me.Top = nHeightRet
+                Me.Height = nHeight
+                Me.Width = nWidth
+                Me.Left = nLeft
+                Me.Top = nTop
                 Me.ResumeLayout()
 
                 bInLoadResize = False
