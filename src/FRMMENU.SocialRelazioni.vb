@@ -11,10 +11,10 @@ Partial Public Class FRMMENU
         Dim nRow As Integer
         Dim nPos As Integer
         Dim nLogicPos As Integer
-        Dim lDate As Integer
+        Dim lMaxUserBis As Integer
         Dim strRis As String
 
-        lDate = 20
+        lMaxUserBis = 20
 
         nLogicPos = 0
 
@@ -71,17 +71,17 @@ Partial Public Class FRMMENU
 
                 'in start e BIS abbiamo dei limiti di visualizzazione utenti
 
-                Dim SessoCorrente As CLEXXSOCI
+                Dim oCleSoci As CLEXXSOCI
                 ' One business entity is shared by every tile built on this page. When creation or
                 ' Init fails it is Nothing, and the tiles receive Nothing.
-                SessoCorrente = IstanziaBEXXSOCI()
+                oCleSoci = IstanziaBEXXSOCI()
                 nLogicPos = -1
                 For I As Integer = nPos To dttUser.Rows.Count - 1
                     nLogicPos += 1
                     ' Stops when every row of the page is filled, or, when CLN__STD.IsBis, after
-                    ' lDate tiles. Next is shown only on this exit, so it appears only when at
+                    ' lMaxUserBis tiles. Next is shown only on this exit, so it appears only when at
                     ' least one more row is still undisplayed.
-                    If nMinUsXCol = nRow OrElse (CLN__STD.IsBis AndAlso nLogicPos >= lDate) Then
+                    If nMinUsXCol = nRow OrElse (CLN__STD.IsBis AndAlso nLogicPos >= lMaxUserBis) Then
                         cmdRelazNext.Visible = True
                         Exit For
                     End If
@@ -100,7 +100,7 @@ Partial Public Class FRMMENU
                     Dim Par As New CLE__CLDP
                     Par.strPar1 = CLN__STD.NTSCStr(dttUser.Rows(I).Item("opNome"))
                     Par.bPar5 = True
-                    Par.ctlPar1 = SessoCorrente
+                    Par.ctlPar1 = oCleSoci
                     oUser.NTSSetParam(oMenu, "", "BN__MENU", Par)
 
                     ' Marks the tile of the current strUser again after the rebuild.
@@ -136,7 +136,7 @@ Partial Public Class FRMMENU
         Dim oBE As Object
         Dim strMessErr As String
         Dim strRis As String
-        Dim SessoCorrente As CLEXXSOCI
+        Dim oCleSoci As CLEXXSOCI
         IstanziaBEXXSOCI = Nothing
         Try
 
@@ -149,18 +149,18 @@ Partial Public Class FRMMENU
                 Return Nothing
             End If
 
-            SessoCorrente = oBE
+            oCleSoci = oBE
             ' The remoting settings read here are passed to Init on the next line, so this call
             ' must come first.
             bRemoting = oMenu.Remoting("BNXXSOCI", strRemoteServer, strRemotePort)
 
             ' A failed Init returns Nothing without a message. Any exception also returns Nothing,
             ' because the result was set to Nothing at the start.
-            If Not SessoCorrente.Init(oApp, NTSScript, oMenu.oCleComm, "Social", bRemoting, strRemoteServer, strRemotePort) Then
+            If Not oCleSoci.Init(oApp, NTSScript, oMenu.oCleComm, "Social", bRemoting, strRemoteServer, strRemotePort) Then
                 Return Nothing
             End If
 
-            Return SessoCorrente
+            Return oCleSoci
 
         Catch ex As Exception
             strRis = CLN__STD.GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
