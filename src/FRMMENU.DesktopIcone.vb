@@ -21,7 +21,7 @@ Partial Public Class FRMMENU
 
             lstMem = Nothing
         Catch ex As Exception
-            Dim nResult As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strRes As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -65,7 +65,7 @@ Partial Public Class FRMMENU
             End If
             lstMem = Nothing
         Catch ex As Exception
-            Dim nResult As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strRes As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -73,7 +73,7 @@ Partial Public Class FRMMENU
         Try
             RunProgr("Esci")
         Catch ex As Exception
-            Dim nResult As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strRes As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -81,7 +81,7 @@ Partial Public Class FRMMENU
         Dim mColor As Color = CType(sender, NTSLabel).BackColor
         Try
         Catch ex As Exception
-            Dim nResult As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strRes As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             CType(sender, NTSLabel).BackColor = mColor
         End Try
@@ -95,7 +95,7 @@ Partial Public Class FRMMENU
             nDesktopMouseDownXOrig = Cursor.Position.X
             nDesktopMouseDownYOrig = Cursor.Position.Y
         Catch ex As Exception
-            Dim nResult As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strRes As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Private Sub lbChildDesktop_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
@@ -108,7 +108,7 @@ Partial Public Class FRMMENU
                 CType(sender, NTSLabel).Top = ptMouse.Y - nDesktopMouseDownY
             End If
         Catch ex As Exception
-            Dim nResult As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strRes As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     Private Sub lbChildDesktop_MouseUp(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
@@ -148,7 +148,7 @@ Partial Public Class FRMMENU
                 DesktopAllineaIcone(lbCtrl)
             End If
         Catch ex As Exception
-            Dim nResult As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strRes As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         Finally
             ' Only the LightGreen launch highlight is undone, so a colour changed by the launched
             ' program is left alone. This also runs after the Exit Sub in the right-click branch,
@@ -170,7 +170,7 @@ Partial Public Class FRMMENU
             DesktopSalvaIcone()
 
         Catch ex As Exception
-            Dim nResult As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strRes As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -196,7 +196,7 @@ Partial Public Class FRMMENU
 
             oMenu.SaveSettingBus("WinStyle", ".", ".", "DesktopIcons", sVal, " ", "SSS", "NNN", "NNN")
         Catch ex As Exception
-            Dim nResult As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strRes As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
     ''' <summary>
