@@ -331,7 +331,7 @@ Partial Public Class FRMMENU
                               ByVal nLeft As Integer, _
                               ByVal oBackColor As Drawing.Color, _
                               ByRef pnCtrl As NTSPanel) As Boolean
-        Dim lbIconameTmp As String = strChild
+        Dim strFileName As String = strChild
         Try
             Dim bt As NTSButton
             pnCtrl = New NTSPanel
@@ -339,15 +339,15 @@ Partial Public Class FRMMENU
             Dim lbIcon As New NTSLabel
             ' The name is cut only when a dot is at index 1 or later, so "ABCDEF.x" becomes
             ' "ABCDEF". A leading dot or no dot leaves it whole.
-            If lbIconameTmp.IndexOf(".") > 0.1 Then
-                lbIconameTmp = lbIconameTmp.Substring(0, lbIconameTmp.IndexOf("."))
+            If strFileName.IndexOf(".") > 0.1 Then
+                strFileName = strFileName.Substring(0, strFileName.IndexOf("."))
             End If
-            If System.IO.File.Exists(oApp.ChildImageDir & "\" & lbIconameTmp & ".gif") Then
-                lbIcon.Image = Image.FromFile(oApp.ChildImageDir & "\" & lbIconameTmp & ".gif")
-            ElseIf System.IO.File.Exists(oApp.ChildImageDir & "\BS" & lbIconameTmp.Substring(2) & ".gif") Then
-                lbIcon.Image = Image.FromFile(oApp.ChildImageDir & "\BS" & lbIconameTmp.Substring(2) & ".gif")
-            ElseIf System.IO.File.Exists(oApp.ChildImageDir & "\BS" & lbIconameTmp.Substring(2, 2) & ".gif") Then
-                lbIcon.Image = Image.FromFile(oApp.ChildImageDir & "\BS" & lbIconameTmp.Substring(2, 2) & ".gif")
+            If System.IO.File.Exists(oApp.ChildImageDir & "\" & strFileName & ".gif") Then
+                lbIcon.Image = Image.FromFile(oApp.ChildImageDir & "\" & strFileName & ".gif")
+            ElseIf System.IO.File.Exists(oApp.ChildImageDir & "\BS" & strFileName.Substring(2) & ".gif") Then
+                lbIcon.Image = Image.FromFile(oApp.ChildImageDir & "\BS" & strFileName.Substring(2) & ".gif")
+            ElseIf System.IO.File.Exists(oApp.ChildImageDir & "\BS" & strFileName.Substring(2, 2) & ".gif") Then
+                lbIcon.Image = Image.FromFile(oApp.ChildImageDir & "\BS" & strFileName.Substring(2, 2) & ".gif")
             Else
                 lbIcon.Image = Image.FromFile(oApp.ChildImageDir & "/child.gif")
             End If
