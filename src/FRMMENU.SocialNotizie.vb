@@ -164,7 +164,7 @@ Partial Public Class FRMMENU
             'Ho creato la collezione di controlli del pannello, ora se ci sono righe che avanzano dalla select (vecchie) 
             'le elimino dalla collezione.
 
-            Dim dMessageCheck As Boolean = False
+            Dim bMessageCheck As Boolean = False
 
             ' Walks the result in order and brings each shown post to the front, so the last row
             ' ends at index 0. Existing controls are reloaded with AggiornaPost; controls just
@@ -195,16 +195,16 @@ Partial Public Class FRMMENU
             For T = 0 To pnNotizieScroll.Controls.Count - 2
 
 
-                dMessageCheck = False
+                bMessageCheck = False
 
                 For I = 0 To dttNotizie.Rows.Count - 1
 
                     If NTSCInt(dttNotizie.Rows(I)("spt_postid")) = CType(pnNotizieScroll.Controls(T), NTSXXMESS).lPostId Then
-                        dMessageCheck = True
+                        bMessageCheck = True
                     End If
                 Next
 
-                If dMessageCheck = False Then
+                If bMessageCheck = False Then
                     pnNotizieScroll.Controls(T).BringToFront()
                 End If
 
