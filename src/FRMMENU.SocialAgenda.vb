@@ -27,7 +27,7 @@ Partial Public Class FRMMENU
         Dim bChiamate As Boolean = True
         Dim bAttivita As Boolean = True
         ' The default is the current user. The sixth message field replaces it.
-        Dim oOperat As String = oApp.User.Nome
+        Dim sOperat As String = oApp.User.Nome
 
         Try
 
@@ -44,7 +44,7 @@ Partial Public Class FRMMENU
             bAppuntamenti = CBool(e.Message.Split(";"c)(2))
             bChiamate = CBool(e.Message.Split(";"c)(3))
             bAttivita = CBool(e.Message.Split(";"c)(4))
-            oOperat = e.Message.Split(";"c)(5)
+            sOperat = e.Message.Split(";"c)(5)
 
             ' The query range is widened by one month on each side of the requested range. For
             ' example, 10/03 to 20/03 becomes 10/02 to 20/04.
@@ -52,7 +52,7 @@ Partial Public Class FRMMENU
             sMaxDate = NTSCDate(sMaxDate).AddMonths(1).ToShortDateString
 
             ' If the read fails, the calendar table is left as it was.
-            If Not oMenu.SocialGetDataAgenda(DittaCorrente, sMinDate, sMaxDate, oOperat, bAppuntamenti, bChiamate, bAttivita, oTable) Then
+            If Not oMenu.SocialGetDataAgenda(DittaCorrente, sMinDate, sMaxDate, sOperat, bAppuntamenti, bChiamate, bAttivita, oTable) Then
                 Exit Sub
             End If
 
@@ -78,7 +78,7 @@ Partial Public Class FRMMENU
 
                     ' Address and phone details are added only when the requested operator is the
                     ' assignee, compared without regard to case.
-                    If oOperat.ToUpper = NTSCStr(oRow("ca_opnomeinc")).ToUpper Then
+                    If sOperat.ToUpper = NTSCStr(oRow("ca_opnomeinc")).ToUpper Then
 
                         If NTSCStr(oRow("le_indir")).Trim <> "" Then sOggetto &= " - " & NTSCStr(oRow("le_indir"))
                         If NTSCStr(oRow("le_citta")).Trim <> "" Then sOggetto &= " - " & NTSCStr(oRow("le_citta"))
