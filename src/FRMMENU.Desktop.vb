@@ -52,7 +52,6 @@ Partial Public Class FRMMENU
                         ' empty submenu from being indexed at 0.
                         If DirectCast(mnuPop.Items(lMenuPassaA), ToolStripDropDownItem).DropDownItems.Count > 0 Then
                             Do
-                                Dim nChild As Integer = DirectCast(mnuPop.Items(lMenuPassaA), ToolStripDropDownItem).DropDownItems.Count
                                 strTipoMenu = DirectCast(mnuPop.Items(lMenuPassaA), ToolStripDropDownItem).DropDownItems.Item(nDel).Tag.ToString.Split("|")
                                 If Not oMenu.oCld.ChildIsOpen(strTipoMenu(0), strTipoMenu(1), NTSCInt(strTipoMenu(2))) Then
                                     ' Disposing the item removes it from DropDownItems and shifts
@@ -447,15 +446,15 @@ Ricomincia:
     End Sub
 
     Private Sub liDesktopPassaa_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim macro As DevExpress.XtraEditors.ListBoxControl
+        Dim liPassaa As DevExpress.XtraEditors.ListBoxControl
         Try
-            macro = lbMenu.Controls("liDesktopPassaa")
+            liPassaa = lbMenu.Controls("liDesktopPassaa")
             ' With an empty list, nothing is run and the selection is still reset.
-            If macro.Items.Count <> 0 Then
-                RunProgr("passaa:" & macro.Text)
+            If liPassaa.Items.Count <> 0 Then
+                RunProgr("passaa:" & liPassaa.Text)
             End If
-            macro.SelectedIndex = -1
-            macro = Nothing
+            liPassaa.SelectedIndex = -1
+            liPassaa = Nothing
         Catch ex As Exception
             Dim strRes As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
