@@ -206,9 +206,8 @@ Partial Public Class FRMMENU
     Public Overridable Function InizializzaMenuSocial() As Boolean
         Dim dt As DataTable = Nothing
         Try
-            Dim oResolution As Rectangle = Screen.PrimaryScreen.Bounds
             ' Screens less than 700 px tall hide the top panel.
-            If oResolution.Height < 700 Then
+            If Screen.PrimaryScreen.Bounds.Height < 700 Then
                 pnTop.Visible = False
             End If
             ' A guest ("G") user needs bit 262144 in the company module mask. Without it, the

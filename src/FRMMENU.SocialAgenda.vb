@@ -414,10 +414,10 @@ Partial Public Class FRMMENU
             ' Bindings are cleared before the NTSDbField names are set. The fields are bound to
             ' dcOperat only after that.
             NTSFormClearDataBinding(Me)
-            CType(edOpDescont, NTSTextBox).NTSDbField = "OPERAT.OpDescont"
-            CType(edOpDescont2, NTSTextBox).NTSDbField = "OPERAT.OpDescont2"
-            CType(edOpSumail, NTSTextBox).NTSDbField = "OPERAT.OpSumail"
-            CType(edOpPasswd, NTSTextBox).NTSDbField = "OPERAT.OpPasswd"
+            edOpDescont.NTSDbField = "OPERAT.OpDescont"
+            edOpDescont2.NTSDbField = "OPERAT.OpDescont2"
+            edOpSumail.NTSDbField = "OPERAT.OpSumail"
+            edOpPasswd.NTSDbField = "OPERAT.OpPasswd"
 
             NTSFormAddDataBinding(dcOperat, Me)
             LockAmmi()

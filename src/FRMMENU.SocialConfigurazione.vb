@@ -247,7 +247,7 @@ Partial Public Class FRMMENU
                         ' New items are numbered from tlbDitta11, so this relies on tlbDitta1 to
                         ' tlbDitta10 already being in NtsBarManager1. With 13 companies, i runs 0
                         ' to 2 and creates tlbDitta11 to tlbDitta13.
-                        For i As Integer = 0 To CInt(dtDitte.Rows.Count - 11)
+                        For i As Integer = 0 To dtDitte.Rows.Count - 11
                             tBMI = New NTSBarMenuItem
                             tBMI.Caption = "Ditta 1"
                             tBMI.Id = 4
@@ -270,7 +270,7 @@ Partial Public Class FRMMENU
 
                     ' Row i is shown on item tlbDitta(i+1), and only the row whose codditt equals
                     ' DittaCorrente is checked and shown in lbDitta.
-                    For i As Integer = 0 To CInt(dtDitte.Rows.Count - 1)
+                    For i As Integer = 0 To dtDitte.Rows.Count - 1
                         CType(NtsBarManager1.Items("tlbDitta" & (i + 1)), NTSBarMenuItem).Caption = NTSCStr(dtDitte.Rows(i).Item("codditt"))
                         CType(NtsBarManager1.Items("tlbDitta" & (i + 1)), NTSBarMenuItem).Visible = True
                         If NTSCStr(dtDitte.Rows(i).Item("codditt")) = DittaCorrente Then

@@ -452,7 +452,7 @@ Partial Public Class FRMMENU
                     aIcoPrgOpen = NTSCStr(arPrgOpenSocial(nIdx2)).Split("|"c)
                     ' Field 1 of the recent entry is compared, ignoring case, with open fields 1
                     ' and 2 joined by a dot.
-                    If aIcoChild(1).ToUpper = CStr(aIcoPrgOpen(1) & "." & aIcoPrgOpen(2)).ToUpper Then
+                    If aIcoChild(1).ToUpper = (aIcoPrgOpen(1) & "." & aIcoPrgOpen(2)).ToUpper Then
                         bSkip = True
                         ' Each skipped entry pulls later icons one slot left. If entry 1 of 0,1,2
                         ' is open, entry 2 goes to slot 1 at Left 80.

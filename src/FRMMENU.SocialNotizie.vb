@@ -281,7 +281,7 @@ Partial Public Class FRMMENU
                     Dim c As NTSXXAGEN = CType(pnLeftFill.Controls("ceEvent" & (I + 1)), NTSXXAGEN)
                     c.InizializzaEvento(NTSCStr(dttProssimeAttivit.Rows(2 - I)("xx_riga1")), NTSCStr(dttProssimeAttivit.Rows(2 - I)("xx_riga2")), NTSCStr(dttProssimeAttivit.Rows(2 - I)("xx_descr")), NTSCStr(dttProssimeAttivit.Rows(2 - I)("codditt")), NTSCInt(dttProssimeAttivit.Rows(2 - I)("ca_codcrac")))
 
-                    CType(c, NTSUserControl).Visible = True
+                    c.Visible = True
 
                 Else
 

@@ -31,7 +31,7 @@ Partial Public Class FRMMENU
         DelegateControlResumeLayout = New DelegateControlResumeLayout(AddressOf ControlResumeLayout)
 
         Try
-            oMenu.SocialRicercaArticoli(CType(edCerca, TextEdit).Text, oTmpTable)
+            oMenu.SocialRicercaArticoli(edCerca.Text, oTmpTable)
             If oTmpTable.Rows.Count > 0 Then
                 ' Tiles are 150 wide in slots of 160. A 1000-pixel panel gives 6 per row with a
                 ' gap of (1000 - 900) / 7, about 14. Rows are 40 high from top 24; with height 500
@@ -114,7 +114,7 @@ Partial Public Class FRMMENU
 
         Try
             ' Same layout as the article search; only the tile parameters and caption differ.
-            oMenu.SocialRicercaConti(CType(edCerca, TextEdit).Text, oTmpTable)
+            oMenu.SocialRicercaConti(edCerca.Text, oTmpTable)
             If oTmpTable.Rows.Count > 0 Then
                 nNumControls = NTSCInt(Int(pnRicerca.Width / 160))
                 nLeftInterval = NTSCInt((pnRicerca.Width - (nNumControls * 150)) / (nNumControls + 1))
