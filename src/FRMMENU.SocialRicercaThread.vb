@@ -14,7 +14,7 @@ Partial Public Class FRMMENU
         Dim nIndexControl As Integer
         Dim nNumControls As Integer
         Dim nLeftInterval As Integer
-        Dim nTopInterval As Integer
+        Dim nRisultati As Integer
         Dim nTop As Integer
 
         Dim DelegateAddItemToControl As New DelegateAddItemToControl(AddressOf AddItemToControl)
@@ -39,7 +39,7 @@ Partial Public Class FRMMENU
                 nNumControls = NTSCInt(Int(pnRicerca.Width / 160))
                 nLeftInterval = NTSCInt((pnRicerca.Width - (nNumControls * 150)) / (nNumControls + 1))
                 nIndexControl = 0
-                nTopInterval = NTSCInt(Int((pnRicerca.Height - pnRicercaNoRes.Height - 24) / 40))
+                nRisultati = NTSCInt(Int((pnRicerca.Height - pnRicercaNoRes.Height - 24) / 40))
                 nIndex = 0
                 nTop = 24
                 For i = 0 To oTmpTable.Rows.Count - 1
@@ -47,8 +47,8 @@ Partial Public Class FRMMENU
                         nIndexControl = 0
                         nIndex = nIndex + 1
                         ' Stops once every row is full and states the cap in the caption.
-                        If nIndex >= nTopInterval Then
-                            Invoke(DelegateSetControlText, fmRicercaArticoli, oApp.Tr(Me, 130397207597606358, "Articoli (sono mostrati i primi |" & nTopInterval * nNumControls & "| risultati)"))
+                        If nIndex >= nRisultati Then
+                            Invoke(DelegateSetControlText, fmRicercaArticoli, oApp.Tr(Me, 130397207597606358, "Articoli (sono mostrati i primi |" & nRisultati * nNumControls & "| risultati)"))
                             Exit For
                         End If
                         nTop = 24 + (nIndex * 40)
@@ -96,7 +96,7 @@ Partial Public Class FRMMENU
         Dim nIndexControl As Integer
         Dim nNumControls As Integer
         Dim nLeftInterval As Integer
-        Dim nTopInterval As Integer
+        Dim nRisultati As Integer
         Dim nTop As Integer
 
         Dim DelegateAddItemToControl As New DelegateAddItemToControl(AddressOf AddItemToControl)
@@ -118,7 +118,7 @@ Partial Public Class FRMMENU
             If oTmpTable.Rows.Count > 0 Then
                 nNumControls = NTSCInt(Int(pnRicerca.Width / 160))
                 nLeftInterval = NTSCInt((pnRicerca.Width - (nNumControls * 150)) / (nNumControls + 1))
-                nTopInterval = NTSCInt(Int((pnRicerca.Height - pnRicercaNoRes.Height - 24) / 40))
+                nRisultati = NTSCInt(Int((pnRicerca.Height - pnRicercaNoRes.Height - 24) / 40))
                 nIndexControl = 0
                 nIndex = 0
                 nTop = 24
@@ -126,8 +126,8 @@ Partial Public Class FRMMENU
                     If nIndexControl = nNumControls Then
                         nIndexControl = 0
                         nIndex = nIndex + 1
-                        If nIndex >= nTopInterval Then
-                            Invoke(DelegateSetControlText, fmRicercaClienti, oApp.Tr(Me, 129908934499951283, "Clienti e fornitori (sono mostrati i primi |" & nTopInterval * nNumControls & "| risultati)"))
+                        If nIndex >= nRisultati Then
+                            Invoke(DelegateSetControlText, fmRicercaClienti, oApp.Tr(Me, 129908934499951283, "Clienti e fornitori (sono mostrati i primi |" & nRisultati * nNumControls & "| risultati)"))
                             Exit For
                         End If
                         nTop = 24 + (nIndex * 40)
@@ -359,7 +359,6 @@ Partial Public Class FRMMENU
             Dim nTopSpace As Integer
             Dim nNumControls As Integer
             Dim nLeftInterval As Integer
-            Dim nTopInterval As Integer
             Dim nIndexControl As Integer
             Dim nIndex As Integer
             Dim nTop As Integer
