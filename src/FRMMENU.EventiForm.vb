@@ -358,10 +358,10 @@ Partial Public Class FRMMENU : Inherits FRM__CHIL
 
                 ' Alpha 100 makes the title text partly transparent.
                 Me.lbTitolo.ForeColor = Color.FromArgb(100, 0, 90, 154)
-                Me.trMenu.BackColor = CType(Me, DevExpress.XtraEditors.XtraForm).BackColor
-                Me.liRecent.BackColor = CType(Me, DevExpress.XtraEditors.XtraForm).BackColor
-                Me.liPassaa.BackColor = CType(Me, DevExpress.XtraEditors.XtraForm).BackColor
-                Me.liMnucustom.BackColor = CType(Me, DevExpress.XtraEditors.XtraForm).BackColor
+                Me.trMenu.BackColor = Me.BackColor
+                Me.liRecent.BackColor = Me.BackColor
+                Me.liPassaa.BackColor = Me.BackColor
+                Me.liMnucustom.BackColor = Me.BackColor
             End If
             If nMenuOld = -3 Then
                 If CLN__STD.IsBis Then
@@ -413,7 +413,7 @@ Partial Public Class FRMMENU : Inherits FRM__CHIL
             If oMenu.oChildModal.Count > 0 Then
                 ' The last entry in oChildModal gets the focus, so a pending modal child is not
                 ' left hidden behind the menu.
-                CType(CType(oMenu.oChildModal(oMenu.oChildModal.Count - 1), FRM__CHIL), Form).Focus()
+                oMenu.oChildModal(oMenu.oChildModal.Count - 1).Focus()
             End If
         End If
         If nMenuOld = -2 Or nMenuOld = -3 Then

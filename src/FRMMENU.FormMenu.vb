@@ -108,11 +108,11 @@ Partial Public Class FRMMENU
             Me.CreaGuiMenu()
             Me.FRMMENU_Load(Me, Nothing)
             Me.AggRecent()
-            Me.Text = oApp.NomeProcedura & " - " & CType(oApp.Db, CLA__DBAS).Nome & "/" & oApp.Ditta & " [" & oApp.User.Nome & "]"
+            Me.Text = oApp.NomeProcedura & " - " & oApp.Db.Nome & "/" & oApp.Ditta & " [" & oApp.User.Nome & "]"
             If nMenuOld = 0 Then
                 ' The title is indented by 70 spaces scaled to the interface. For example, a
                 ' multiplier of 1.5 gives 105 spaces.
-                Me.lbTitolo.Text = "".PadLeft(NTSCInt(70 * dMoltiplicatoreInterfaccia)) & CType(oApp.Db, CLA__DBAS).Nome & "/" & oApp.Ditta & " [" & oApp.User.Nome & "]"
+                Me.lbTitolo.Text = "".PadLeft(NTSCInt(70 * dMoltiplicatoreInterfaccia)) & oApp.Db.Nome & "/" & oApp.Ditta & " [" & oApp.User.Nome & "]"
             End If
             If Not Me.NotifyIcon1 Is Nothing Then
                 Me.NotifyIcon1.Text = Me.Text

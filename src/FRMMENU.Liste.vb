@@ -187,9 +187,9 @@ Partial Public Class FRMMENU
             ' Left 1620.
             If (Cursor.Position.X - lXpointMouse) > 0 Then
                 If (Cursor.Position.X - lXpointMouse) < (Screen.PrimaryScreen.WorkingArea.Width - Width) Then
-                    Left = CInt(Cursor.Position.X - lXpointMouse)
+                    Left = Cursor.Position.X - lXpointMouse
                 Else
-                    Left = CInt(Screen.PrimaryScreen.WorkingArea.Width - Width)
+                    Left = Screen.PrimaryScreen.WorkingArea.Width - Width
                 End If
             Else
                 Left = 0
@@ -203,59 +203,59 @@ Partial Public Class FRMMENU
     Private Sub lbProp_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbProp.MouseEnter
         ' The image is read from disk on every hover. If the file is missing, the call throws
         ' inside the event handler.
-        CType(lbProp, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase_sel.gif")
+        lbProp.BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase_sel.gif")
     End Sub
 
     Private Sub lbProp_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbProp.MouseLeave
-        CType(lbProp, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase.gif")
+        lbProp.BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase.gif")
     End Sub
 
     Private Sub lbCambioDb_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbCambioDB.MouseEnter
-        CType(lbCambioDB, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase_sel.gif")
+        lbCambioDB.BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase_sel.gif")
     End Sub
 
     Private Sub lbCambioDb_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbCambioDB.MouseLeave
-        CType(lbCambioDB, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase.gif")
+        lbCambioDB.BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase.gif")
     End Sub
 
     Private Sub lbCambioDitta_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbCambioDitta.MouseEnter
-        CType(lbCambioDitta, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase_sel.gif")
+        lbCambioDitta.BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase_sel.gif")
     End Sub
 
     Private Sub lbCambioDitta_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbCambioDitta.MouseLeave
-        CType(lbCambioDitta, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase.gif")
+        lbCambioDitta.BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase.gif")
     End Sub
 
     Private Sub lbHelp_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbHelp.MouseEnter
-        CType(lbHelp, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase_sel.gif")
+        lbHelp.BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase_sel.gif")
     End Sub
 
     Private Sub lbHelp_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbHelp.MouseLeave
-        CType(lbHelp, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase.gif")
+        lbHelp.BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/cmdbase.gif")
     End Sub
 
     Private Sub lbProdotto_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbProdotto.MouseEnter
-        CType(lbProdotto, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir & "/cmdbase_sel.gif")
+        lbProdotto.BackgroundImage = Image.FromFile(oApp.ChildImageDir & "/cmdbase_sel.gif")
     End Sub
 
     Private Sub lbProdotto_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbProdotto.MouseLeave
-        CType(lbProdotto, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir & "/cmdbase.gif")
+        lbProdotto.BackgroundImage = Image.FromFile(oApp.ChildImageDir & "/cmdbase.gif")
     End Sub
 
     Private Sub lbChiudiMenu_MouseEnter(sender As Object, e As System.EventArgs) Handles lbChiudiMenu.MouseEnter
-        CType(lbChiudiMenu, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir & "/closemenu_sel.gif")
+        lbChiudiMenu.BackgroundImage = Image.FromFile(oApp.ChildImageDir & "/closemenu_sel.gif")
     End Sub
 
     Private Sub lbChiudiMenu_MouseLeave(sender As Object, e As System.EventArgs) Handles lbChiudiMenu.MouseLeave
-        CType(lbChiudiMenu, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir & "/closemenu.gif")
+        lbChiudiMenu.BackgroundImage = Image.FromFile(oApp.ChildImageDir & "/closemenu.gif")
     End Sub
 
     Private Sub lbEsci_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbEsci.MouseEnter
-        CType(lbEsci, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/close_sel.gif")
+        lbEsci.BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/close_sel.gif")
     End Sub
 
     Private Sub lbEsci_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles lbEsci.MouseLeave
-        CType(lbEsci, Label).BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/close.gif")
+        lbEsci.BackgroundImage = Image.FromFile(oApp.ChildImageDir + "/close.gif")
     End Sub
 
     'Modifica per dock

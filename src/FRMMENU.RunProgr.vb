@@ -579,8 +579,8 @@ Partial Public Class FRMMENU
                     ' when Ctrl applies.
                     Me.Cursor = Cursors.WaitCursor
                     If strPrg.IndexOf(".") > -1 Then
-                        strMod = CStr(IIf(TastoControl, "§", "")).ToString & strPrg.Substring(0, strPrg.IndexOf(".")).ToString
-                        strPrg = strPrg.Substring(strPrg.IndexOf(".") + 1).ToString
+                        strMod = CStr(IIf(TastoControl, "§", "")) & strPrg.Substring(0, strPrg.IndexOf("."))
+                        strPrg = strPrg.Substring(strPrg.IndexOf(".") + 1)
                         strPathChild = ""
                         If strPrg.IndexOf(":") > -1 Then
                             strPathChild_Old = strPrg.Substring(strPrg.IndexOf(":") + 1)
@@ -589,7 +589,7 @@ Partial Public Class FRMMENU
                         oMenu.RunChild(strMod, strPrg, strType, oApp.Ditta, "", strPathChild, Nothing, strPathChild_Old, False, False, y)
                         AggRecent()
                     Else
-                        strMod = CStr(IIf(TastoControl, "§", "")).ToString & strPrg
+                        strMod = CStr(IIf(TastoControl, "§", "")) & strPrg
                         strPrg = "CLS" & strPrg.Substring(2)
                         strPathChild = ""
                         If strPrg.IndexOf(":") > -1 Then
@@ -620,13 +620,13 @@ Partial Public Class FRMMENU
                         ' is the class, with an optional ":" suffix split off into
                         ' strPathChild_Old. The upper-cased text before the dot is the path
                         ' argument.
-                        strClasse = strPrg.Substring(strPrg.IndexOf(".") + 1).ToString.ToUpper
+                        strClasse = strPrg.Substring(strPrg.IndexOf(".") + 1).ToUpper
                         If strClasse.IndexOf(":") > -1 Then
                             strPathChild_Old = strClasse.Substring(strClasse.IndexOf(":") + 1)
                             strClasse = strClasse.Substring(0, strClasse.IndexOf(":"))
                         End If
 
-                        oMenu.RunChild(strMod, strClasse, strType, oApp.Ditta, "", strPrg.Substring(0, strPrg.IndexOf(".")).ToString.ToUpper, Nothing, strPathChild_Old, False, False, y)
+                        oMenu.RunChild(strMod, strClasse, strType, oApp.Ditta, "", strPrg.Substring(0, strPrg.IndexOf(".")).ToUpper, Nothing, strPathChild_Old, False, False, y)
                     Else
                         ' Other "B" names map to a form class. For example, "BNXYZ" gives class
                         ' "FRMXYZ" and path "BNXYZ".
