@@ -163,15 +163,15 @@ Partial Public Class FRMMENU
                 End If
 
                 Try
-                    Dim sTimeSeperator As String
+                    Dim sTimeSeparator As String
                     ' The separator comes from the same culture that parses, so the time part
                     ' matches whatever that culture expects.
-                    sTimeSeperator = New System.Globalization.CultureInfo("it-IT").DateTimeFormat.TimeSeparator
+                    sTimeSeparator = New System.Globalization.CultureInfo("it-IT").DateTimeFormat.TimeSeparator
 
                     ' Any parse failure aborts startup and closes both forms. The it-IT
                     ' culture takes the user's Windows overrides when it is the current
                     ' culture, so a changed short date pattern can make this fail.
-                    Dim Dom As DateTime = DateTime.Parse("31/12/3000 12" + sTimeSeperator + "00" + sTimeSeperator + "00", New CultureInfo("it-IT"))
+                    Dim Dom As DateTime = DateTime.Parse("31/12/3000 12" + sTimeSeparator + "00" + sTimeSeparator + "00", New CultureInfo("it-IT"))
                 Catch ex As Exception
                     oApp.MsgBoxErr(oApp.Tr(Me, 128544517478082000, "ATTENZIONE: nelle impostazioni internazionali di Windows il formato data breve " & vbCrLf & " non è corretto/coerente con le impostazioni del 'formato attuale': verificare e correggere " & vbCrLf & "(l'impostazione standard dovrebbe essere: formato 'Italiano (Italia)', formato data gg/MM/AA o gg/MM/aaaa)"))
                     Me.Close()
@@ -383,8 +383,8 @@ aa:
                     ' setting says otherwise.
                     oApp.bSuonoMsgBox = CBool(oMenu.GetSettingBus("OPZIONI", ".", ".", "BeepSuMessaggio", "-1", ".", "-1"))
 
-                    Dim nNoOracle As Decimal = 0
-                    sTmp = oMenu.CheckDbFreeSpace(True, nNoOracle)
+                    Dim dFree As Decimal = 0
+                    sTmp = oMenu.CheckDbFreeSpace(True, dFree)
 
                     If sTmp.Trim <> "" Then
                         oApp.MsgBoxInfo(sTmp)
