@@ -493,7 +493,7 @@ Partial Public Class FRMMENU
     End Sub
 
     Private Sub VisRam()
-        Dim ldFreeMb As Decimal = 0
+        Dim ldFree As Decimal = 0
         Try
             If (lbRam Is Nothing) Then Exit Sub
             ' Layout -1 has no RAM label to update.
@@ -510,10 +510,10 @@ Partial Public Class FRMMENU
                 System.GC.WaitForPendingFinalizers()
                 System.GC.Collect()
 
-                oMenu.CheckDbFreeSpace(False, ldFreeMb)
+                oMenu.CheckDbFreeSpace(False, ldFree)
                 ' Free space is in bytes divided by 1,000,000, so 2,500,000,000 shows as "2,500".
                 ' RAM is bytes divided by 1024.
-                lbRam.Text = "Db Mb:" & (ldFreeMb / 1000000).ToString("#,##0") & _
+                lbRam.Text = "Db Mb:" & (ldFree / 1000000).ToString("#,##0") & _
                              " Ram Kb: " & (Process.GetCurrentProcess.PrivateMemorySize64 / 1024).ToString("#,##0")
             End If
         Catch ex As Exception
