@@ -24,7 +24,7 @@ Partial Public Class FRMMENU
         Dim strType As String = ""
         Dim strMod As String = ""
         Dim intMod As Integer = 0
-        Dim y As Integer = 0
+        Dim nProcess As Integer = 0
         '
         Dim aLis As New ArrayList
         '
@@ -32,7 +32,7 @@ Partial Public Class FRMMENU
         Dim strMessaggio As String = ""
         Dim TastoControl As Boolean
         Dim strPathChild As String = ""
-        Dim strPathChild_Old As String = ""
+        Dim strParamChild As String = ""
         '
         Try
 
@@ -476,7 +476,7 @@ Partial Public Class FRMMENU
             'GUIDA
             '
             If strName = "Guida" Then
-                oMenu.RunChild("SytaVan", "FRM__HELP", "Help", oApp.Ditta, "", "BN__HELP", Nothing, strPathChild_Old, False, True, y)
+                oMenu.RunChild("SytaVan", "FRM__HELP", "Help", oApp.Ditta, "", "BN__HELP", Nothing, strParamChild, False, True, nProcess)
                 Exit Sub
             End If
 
@@ -583,20 +583,20 @@ Partial Public Class FRMMENU
                         strPrg = strPrg.Substring(strPrg.IndexOf(".") + 1)
                         strPathChild = ""
                         If strPrg.IndexOf(":") > -1 Then
-                            strPathChild_Old = strPrg.Substring(strPrg.IndexOf(":") + 1)
+                            strParamChild = strPrg.Substring(strPrg.IndexOf(":") + 1)
                             strPrg = strPrg.Substring(0, strPrg.IndexOf(":"))
                         End If
-                        oMenu.RunChild(strMod, strPrg, strType, oApp.Ditta, "", strPathChild, Nothing, strPathChild_Old, False, False, y)
+                        oMenu.RunChild(strMod, strPrg, strType, oApp.Ditta, "", strPathChild, Nothing, strParamChild, False, False, nProcess)
                         AggRecent()
                     Else
                         strMod = CStr(IIf(TastoControl, "§", "")) & strPrg
                         strPrg = "CLS" & strPrg.Substring(2)
                         strPathChild = ""
                         If strPrg.IndexOf(":") > -1 Then
-                            strPathChild_Old = strPrg.Substring(strPrg.IndexOf(":") + 1)
+                            strParamChild = strPrg.Substring(strPrg.IndexOf(":") + 1)
                             strPrg = strPrg.Substring(0, strPrg.IndexOf(":"))
                         End If
-                        oMenu.RunChild(strMod, strPrg, strType, oApp.Ditta, "", strPathChild, Nothing, strPathChild_Old, False, False, y)
+                        oMenu.RunChild(strMod, strPrg, strType, oApp.Ditta, "", strPathChild, Nothing, strParamChild, False, False, nProcess)
                         AggRecent()
                     End If
                 Else
@@ -608,7 +608,7 @@ Partial Public Class FRMMENU
                         'Programma Esterno
                         '
                         If Not strPrg.Trim = "" Then
-                            oMenu.RunChild(strPrg, "", strType, oApp.Ditta, "", strPrg.ToUpper, Nothing, "", False, False, y)
+                            oMenu.RunChild(strPrg, "", strType, oApp.Ditta, "", strPrg.ToUpper, Nothing, "", False, False, nProcess)
                         End If
 
                     ElseIf strPrg.IndexOf(".") > -1 Then
@@ -618,26 +618,26 @@ Partial Public Class FRMMENU
                         strMod = "SytaVan"
                         ' Here the module is always "SytaVan". The upper-cased text after the dot
                         ' is the class, with an optional ":" suffix split off into
-                        ' strPathChild_Old. The upper-cased text before the dot is the path
+                        ' strParamChild. The upper-cased text before the dot is the path
                         ' argument.
                         strClasse = strPrg.Substring(strPrg.IndexOf(".") + 1).ToUpper
                         If strClasse.IndexOf(":") > -1 Then
-                            strPathChild_Old = strClasse.Substring(strClasse.IndexOf(":") + 1)
+                            strParamChild = strClasse.Substring(strClasse.IndexOf(":") + 1)
                             strClasse = strClasse.Substring(0, strClasse.IndexOf(":"))
                         End If
 
-                        oMenu.RunChild(strMod, strClasse, strType, oApp.Ditta, "", strPrg.Substring(0, strPrg.IndexOf(".")).ToUpper, Nothing, strPathChild_Old, False, False, y)
+                        oMenu.RunChild(strMod, strClasse, strType, oApp.Ditta, "", strPrg.Substring(0, strPrg.IndexOf(".")).ToUpper, Nothing, strParamChild, False, False, nProcess)
                     Else
                         ' Other "B" names map to a form class. For example, "BNXYZ" gives class
                         ' "FRMXYZ" and path "BNXYZ".
                         strMod = "SytaVan"
                         strClasse = "FRM" & strPrg.Substring(2).ToUpper
                         If strClasse.IndexOf(":") > -1 Then
-                            strPathChild_Old = strClasse.Substring(strClasse.IndexOf(":") + 1)
+                            strParamChild = strClasse.Substring(strClasse.IndexOf(":") + 1)
                             strClasse = strClasse.Substring(0, strClasse.IndexOf(":"))
                         End If
                         '
-                        oMenu.RunChild(strMod, strClasse, strType, oApp.Ditta, "", strPrg.ToUpper, Nothing, strPathChild_Old, False, False, y)
+                        oMenu.RunChild(strMod, strClasse, strType, oApp.Ditta, "", strPrg.ToUpper, Nothing, strParamChild, False, False, nProcess)
                     End If
                     AggRecent()
                 End If
