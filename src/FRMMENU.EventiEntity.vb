@@ -136,11 +136,11 @@ Partial Public Class FRMMENU
             Dim frmCrpe As New FRMCRPE()
             ' Fields separated by "§" are, in order, the value passed to Init, the preview handle
             ' and the print job number.
-            Dim nParam() As String = e.Message.Split("§"c)
+            Dim sParam() As String = e.Message.Split("§"c)
             frmCrpe.Opacity = 0.0
-            frmCrpe.Init(oMenu, Nothing, nParam(0), Nothing)
-            frmCrpe.lHprev = CType(NTSCInt(nParam(1)), IntPtr)
-            frmCrpe.nPjob = NTSCInt(nParam(2))
+            frmCrpe.Init(oMenu, Nothing, sParam(0), Nothing)
+            frmCrpe.lHprev = CType(NTSCInt(sParam(1)), IntPtr)
+            frmCrpe.nPjob = NTSCInt(sParam(2))
 
             ' The last entry in lReportsForm is replaced by this form's handle.
             If oMenu.lReportsForm.Count > 0 Then oMenu.lReportsForm.RemoveAt(oMenu.lReportsForm.Count - 1)
