@@ -177,11 +177,11 @@ Partial Public Class FRM__MENU_X
     End Sub
 
     Public Overridable Sub cePlan_NTSEditAppointmentFormShow(ByVal sender As System.Object, ByRef e As NTSEventArgs)
-        Dim strKey As String = "", lCodChia As Integer = 0, lAttivita As Integer = 0, strValue As String, strParam As String()
+        Dim strDitta As String = "", lCodCract As Integer = 0, lCodChia As Integer = 0, strValue As String, strParam As String()
         Dim strOpNome As String = "", strTemp As String()
         Try
             ' NEW messages are split on "|" as date|duration|optional operator. All other messages
-            ' are split on ";" as key;code;activity.
+            ' are split on ";" as company;activity;call, the calendar row's KEY.
             If e.TipoEvento = "NEW" Then
                 strTemp = e.Message.Split("|")
                 If strTemp.Length > 2 Then
@@ -192,17 +192,16 @@ Partial Public Class FRM__MENU_X
                 VisCract(0, 0, 0, DittaCorrente, NTSCDate(strTemp(0)), NTSCDec(strTemp(1)), strOpNome)
             Else
                 strParam = e.Message.Split(";")
-                strKey = strParam(0)
-                lCodChia = NTSCInt(strParam(1))
-                lAttivita = NTSCInt(strParam(2))
-                ' An activity value of 0 opens the activity editor. Any other value opens the
+                strDitta = strParam(0)
+                lCodCract = NTSCInt(strParam(1))
+                lCodChia = NTSCInt(strParam(2))
+                ' A call code of 0 opens the activity editor. Any other value opens the
                 ' service-call screen.
-                If lAttivita = 0 Then
-                    ' The key is passed as the company code. If it is empty, VisCract falls back
-                    ' to the current company.
-                    VisCract(lCodChia, 0, 0, strKey)
+                If lCodChia = 0 Then
+                    ' If the company is empty, VisCract falls back to the current company.
+                    VisCract(lCodCract, 0, 0, strDitta)
                 Else
-                    VisChiamata(strKey, 0, lCodChia, lAttivita)
+                    VisChiamata(strDitta, 0, lCodCract, lCodChia)
                 End If
 
             End If
