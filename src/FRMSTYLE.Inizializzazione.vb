@@ -151,10 +151,10 @@ Partial Public Class FRMSTYLE
         Dim ris() As String = Nothing
         Dim i As Integer = 0
 
-        Dim lNew As Boolean
+        Dim bHKLM As Boolean
         Dim vRigbreg() As String
         Dim cStyle As String = ""
-        lNew = True
+        bHKLM = True
         Dim Skin As DevExpress.Skins.SkinContainer
 
         Dim ex As Exception
@@ -186,7 +186,7 @@ Partial Public Class FRMSTYLE
 
             ' If the installation type cannot be read, the form closes before any value is shown
             ' or any control is disabled.
-            If GetBusTipoInstall(lNew) = False Then
+            If GetBusTipoInstall(bHKLM) = False Then
                 Me.Close()
                 Exit Sub
             End If
@@ -367,13 +367,13 @@ Partial Public Class FRMSTYLE
             Else
 
                 ' Without administrator rights, the installation mode cannot be switched. Update
-                ' options are also locked when lNew is set, which the message ties to per-machine
+                ' options are also locked when bHKLM is set, which the message ties to per-machine
                 ' installation.
                 If IsWindowsUser() Then
                     Me.oApp.MsgBoxInfo(oApp.Tr(Me, 129120767814033203, "La modifica del tipo di installazione (per utente/per macchina) non è ammessa in quanto l'applicazione non è eseguita con i requisiti di amministratore."))
                     Me.cmdInstMacchina.Enabled = False
                     Me.cmdInstUtente.Enabled = False
-                    If lNew Then
+                    If bHKLM Then
                         Me.oApp.MsgBoxInfo(oApp.Tr(Me, 129120764401240235, "La modifica delle modalità di installazione aggiornamenti non è ammessa in quanto l'applicazione non è eseguita con i requisiti di amministratore e il tipo di installazione è per 'Macchina'."))
                         Me.fmAggiornamenti.Enabled = False
                     End If
