@@ -42,13 +42,13 @@ Partial Public Class FRM__MENU_X
 					fInfo = Nothing
 
 				Case "Stile"
-					Dim fInfo2 As New FRMSTYLE
-                    fInfo2.Init(oApp, Nothing, "", Nothing)
-					fInfo2.oMenu = oMenu
-					fInfo2.DittaCorrente = "*"
-					fInfo2.ShowDialog()
-					fInfo2.Dispose()
-					fInfo2 = Nothing
+					Dim fStyle As New FRMSTYLE
+                    fStyle.Init(oApp, Nothing, "", Nothing)
+					fStyle.oMenu = oMenu
+					fStyle.DittaCorrente = "*"
+					fStyle.ShowDialog()
+					fStyle.Dispose()
+					fStyle = Nothing
 
 				Case "Cambio_Azienda"
                     ' The switch is refused while more than one child is open.
