@@ -83,8 +83,8 @@ Partial Public Class FRMCRPE
 
     Public Overridable Sub FRMCRPE_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Const GWL_STYLE As Integer = (-16) 'The style 
-        Dim LngLinha As Integer
-        Const sbTitle As Integer = &HC00000
+        Dim nStyle As Integer
+        Const WS_CAPTION As Integer = &HC00000
         Dim strErr As String
         Try
             Dim sb As New System.Text.StringBuilder("", 255)
@@ -96,15 +96,14 @@ Partial Public Class FRMCRPE
             Me.Text = "CR " & oMenu.CrpeVersion & " - " & sb.ToString.Trim
             ' Clearing the title and frame bits before reparenting and showing makes the preview
             ' appear as a borderless child of this form.
-            LngLinha = GetWindowLong(lHprev, GWL_STYLE)
+            nStyle = GetWindowLong(lHprev, GWL_STYLE)
             Dim WS_BORDER As Integer = &H800000
             Dim WS_DLGFRAME As Integer = &H400000
             Dim WS_THICKFRAME As Integer = &H40000
-            Dim lngNoTitle As Integer = Not sbTitle
-            LngLinha = LngLinha And lngNoTitle
+            nStyle = nStyle And Not WS_CAPTION
             ' eliminate Titlebar and borders
-            LngLinha = LngLinha And Not WS_BORDER And Not WS_THICKFRAME And Not WS_DLGFRAME
-            SetWindowLong(lHprev, GWL_STYLE, LngLinha)
+            nStyle = nStyle And Not WS_BORDER And Not WS_THICKFRAME And Not WS_DLGFRAME
+            SetWindowLong(lHprev, GWL_STYLE, nStyle)
 
             SetParent(lHprev, Me.Handle.ToInt32)
             ShowWindow(lHprev, 1)
