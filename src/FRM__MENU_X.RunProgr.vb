@@ -412,7 +412,7 @@ Partial Public Class FRM__MENU_X
 
             ' Users other than "I" lose the business menu and personal menu panels; guests also
             ' lose relations and events. The news view is then opened.
-            If CType(oApp, CLE__APP).User.SocialUser <> "I" Then
+            If oApp.User.SocialUser <> "I" Then
                 Me.cmdRelazioniTipo.Visible = False
                 Me.cmdTrashRelaz.Visible = False
                 Me.cmdBusMenu.Visible = False
@@ -420,7 +420,7 @@ Partial Public Class FRM__MENU_X
                 Me.pnMenuPers.Visible = False
 
 
-                If CType(oApp, CLE__APP).User.SocialUser = "G" Then
+                If oApp.User.SocialUser = "G" Then
                     Me.cmdRelazioni.Visible = False
                     Me.cmdEventi.Visible = False
                 End If
@@ -460,12 +460,11 @@ Partial Public Class FRM__MENU_X
 
             Me.oMenu.oSocialColorTitle = System.Drawing.Color.FromArgb(255, 221, 221, 221)
 
-            ' Appearance.BackColor is reached through BaseStyleControl.
-            CType(Me.cmdNotizie, DevExpress.XtraEditors.BaseStyleControl).Appearance.BackColor = Me.oMenu.oSocialColorButton
-            CType(Me.cmdEventi, DevExpress.XtraEditors.BaseStyleControl).Appearance.BackColor = Me.oMenu.oSocialColorButton
-            CType(Me.cmdRelazioni, DevExpress.XtraEditors.BaseStyleControl).Appearance.BackColor = Me.oMenu.oSocialColorButton
-            CType(Me.cmdMessaggi, DevExpress.XtraEditors.BaseStyleControl).Appearance.BackColor = Me.oMenu.oSocialColorButton
-            CType(Me.cmdBusMenu, DevExpress.XtraEditors.BaseStyleControl).Appearance.BackColor = Me.oMenu.oSocialColorButton
+            Me.cmdNotizie.Appearance.BackColor = Me.oMenu.oSocialColorButton
+            Me.cmdEventi.Appearance.BackColor = Me.oMenu.oSocialColorButton
+            Me.cmdRelazioni.Appearance.BackColor = Me.oMenu.oSocialColorButton
+            Me.cmdMessaggi.Appearance.BackColor = Me.oMenu.oSocialColorButton
+            Me.cmdBusMenu.Appearance.BackColor = Me.oMenu.oSocialColorButton
 
             lbBackRelaz1.BackColor = Me.oMenu.oSocialColorBack
             lbBackRelaz2.BackColor = Me.oMenu.oSocialColorBack
@@ -479,17 +478,17 @@ Partial Public Class FRM__MENU_X
             lbRelazioniDesc.BackColor = Me.oMenu.oSocialColorTitle
             lbMsgInfo.BackColor = Me.oMenu.oSocialColorTitle
 
-            CType(cmdNuovoMessaggio, DevExpress.XtraEditors.BaseStyleControl).Appearance.BackColor = Me.oMenu.oSocialColorTitle
-            CType(cmdMsgNuovo, DevExpress.XtraEditors.BaseStyleControl).Appearance.BackColor = Me.oMenu.oSocialColorTitle
-            CType(cmdRelazioniTipo, DevExpress.XtraEditors.BaseStyleControl).Appearance.BackColor = Me.oMenu.oSocialColorTitle
-            CType(cmdTrashRelaz, DevExpress.XtraEditors.BaseStyleControl).Appearance.BackColor = Me.oMenu.oSocialColorTitle
-            CType(cmdTrash, DevExpress.XtraEditors.BaseStyleControl).Appearance.BackColor = Me.oMenu.oSocialColorTitle
-            CType(cmdAddLista, DevExpress.XtraEditors.BaseStyleControl).Appearance.BackColor = Me.oMenu.oSocialColorTitle
-            CType(cmdRenameLista, DevExpress.XtraEditors.BaseStyleControl).Appearance.BackColor = Me.oMenu.oSocialColorTitle
-            CType(cmdRelazPrec, DevExpress.XtraEditors.BaseStyleControl).Appearance.BackColor = Me.oMenu.oSocialColorTitle
-            CType(cmdRelazNext, DevExpress.XtraEditors.BaseStyleControl).Appearance.BackColor = Me.oMenu.oSocialColorTitle
-            CType(cmdListeNext, DevExpress.XtraEditors.BaseStyleControl).Appearance.BackColor = Me.oMenu.oSocialColorTitle
-            CType(cmdListePrec, DevExpress.XtraEditors.BaseStyleControl).Appearance.BackColor = Me.oMenu.oSocialColorTitle
+            cmdNuovoMessaggio.Appearance.BackColor = Me.oMenu.oSocialColorTitle
+            cmdMsgNuovo.Appearance.BackColor = Me.oMenu.oSocialColorTitle
+            cmdRelazioniTipo.Appearance.BackColor = Me.oMenu.oSocialColorTitle
+            cmdTrashRelaz.Appearance.BackColor = Me.oMenu.oSocialColorTitle
+            cmdTrash.Appearance.BackColor = Me.oMenu.oSocialColorTitle
+            cmdAddLista.Appearance.BackColor = Me.oMenu.oSocialColorTitle
+            cmdRenameLista.Appearance.BackColor = Me.oMenu.oSocialColorTitle
+            cmdRelazPrec.Appearance.BackColor = Me.oMenu.oSocialColorTitle
+            cmdRelazNext.Appearance.BackColor = Me.oMenu.oSocialColorTitle
+            cmdListeNext.Appearance.BackColor = Me.oMenu.oSocialColorTitle
+            cmdListePrec.Appearance.BackColor = Me.oMenu.oSocialColorTitle
 
         Catch ex As Exception
             Dim strRit As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)

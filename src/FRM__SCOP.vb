@@ -321,7 +321,7 @@ Public Class FRM__SCOP
         For intRow = 0 To dsAziende.Tables("AZIENDE").Rows.Count - 1
           ' RIAFFIORARE L'AZIENDA DI DEFAULT DELL'OPERATORE
           If edNome.Enabled = False Then
-            strDefault = CType(oApp.DB, CLA__DBAS).Nome.ToUpper
+            strDefault = oApp.Db.Nome.ToUpper
           Else
             strDefault = dsAziende.Tables("AZIENDE").Rows(intRow).Item("AzDefault").ToString.ToUpper
           End If
