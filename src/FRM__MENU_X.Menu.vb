@@ -88,8 +88,7 @@ Partial Public Class FRM__MENU_X
 
 
         Catch ex As Exception
-            Dim objError As Object = Me
-            Dim strIdProc As String = GestError(ex, objError, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strIdProc As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -105,8 +104,7 @@ Partial Public Class FRM__MENU_X
 
 
         Catch ex As Exception
-            Dim objError As Object = Me
-            Dim strIdProc As String = GestError(ex, objError, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strIdProc As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -116,8 +114,7 @@ Partial Public Class FRM__MENU_X
         Try
 
         Catch ex As Exception
-            Dim objError As Object = Me
-            Dim strIdProc As String = GestError(ex, objError, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strIdProc As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -246,8 +243,7 @@ Partial Public Class FRM__MENU_X
             End If
 
         Catch ex As Exception
-            Dim objError As Object = Me
-            Dim strIdProc As String = GestError(ex, objError, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strIdProc As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         Finally
 
@@ -291,8 +287,7 @@ Partial Public Class FRM__MENU_X
             End If
 
         Catch ex As Exception
-            Dim objError As Object = Me
-            Dim strIdProc As String = GestError(ex, objError, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strIdProc As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
 
         End Try
 
@@ -407,8 +402,7 @@ Partial Public Class FRM__MENU_X
             cbRecentPrg.SelectedValue = ""
 
         Catch ex As Exception
-            Dim objError As Object = Me
-            Dim strIdProc As String = GestError(ex, objError, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strIdProc As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Sub
 
@@ -462,9 +456,7 @@ Partial Public Class FRM__MENU_X
 
                 ' Entries are separated by "§" and fields by "|". Field 0 is the program and field
                 ' 3 is the label, so each entry needs at least four fields.
-                Dim tmpx As String = oMenu.GetSettingBus("WinStyle", ".", ".", "MenuIcons", "", " ", "")
-
-                For Each str In tmpx.Split(New String() {"§"}, StringSplitOptions.RemoveEmptyEntries)
+                For Each str In oMenu.GetSettingBus("WinStyle", ".", ".", "MenuIcons", "", " ", "").Split(New String() {"§"}, StringSplitOptions.RemoveEmptyEntries)
                     If i > nmaxIcon Then Exit For
                     iconToks = str.Split("|")
                     ' Duplicates are skipped without taking a button slot; i counts only the
@@ -489,8 +481,7 @@ Partial Public Class FRM__MENU_X
             End If
 
         Catch ex As Exception
-            Dim objError As Object = Me
-            Dim strIdProc As String = GestError(ex, objError, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strIdProc As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
 
     End Sub
@@ -516,8 +507,7 @@ Partial Public Class FRM__MENU_X
             NTSGetDataAutocompletamento = True
 
         Catch ex As Exception
-            Dim objError As Object = Me
-            Dim strIdProc As String = GestError(ex, objError, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            Dim strIdProc As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Function
 
@@ -551,8 +541,7 @@ Partial Public Class FRM__MENU_X
             Return True
 
         Catch ex As Exception
-            Dim objError As Object = Me
-            strIdProc = GestError(ex, objError, "", oApp.InfoError, oApp.ErrorLogFile, True)
+            strIdProc = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
         End Try
     End Function
 
