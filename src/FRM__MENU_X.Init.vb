@@ -112,10 +112,10 @@ Partial Public Class FRM__MENU_X
             trMenu.ImageList = ImageList1
             grvNotizie.NTSSetParam(oMenu, "")
             ' Date cells accept only 1900 to 2099.
-            spt_dtorpost.NTSSetParamDATA(oMenu, "", True, "X", NTSCDate(IntSetDate("01/01/1900")), NTSCDate(IntSetDate("31/12/2099")))
+            spt_dtorpost.NTSSetParamDATA(oMenu, "", True, "X", IntSetDate("01/01/1900"), IntSetDate("31/12/2099"))
             spt_opnome.NTSSetParamSTR(oMenu, "", 0, True)
             spt_testo.NTSSetParamSTR(oMenu, "", 0, True, True)
-            spc_dtorcomm.NTSSetParamDATA(oMenu, "", True, "X", NTSCDate(IntSetDate("01/01/1900")), NTSCDate(IntSetDate("31/12/2099")))
+            spc_dtorcomm.NTSSetParamDATA(oMenu, "", True, "X", IntSetDate("01/01/1900"), IntSetDate("31/12/2099"))
             spc_opnome.NTSSetParamSTR(oMenu, "", 0, True)
             spc_testo.NTSSetParamSTR(oMenu, "", 0, True, True)
 

@@ -225,9 +225,9 @@ Partial Public Class FRM__MENU_X
                                 objNodo.ImageIndex = 0
                                 objNodo.SelectedImageIndex = 0
                                 If FRIENDLY Then
-                                    objNodo.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(0, Byte), Integer), CType(CType(157, Byte), Integer), CType(CType(224, Byte), Integer))
+                                    objNodo.ForeColor = System.Drawing.Color.FromArgb(255, 0, 157, 224)
                                 Else
-                                    objNodo.ForeColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(135, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(149, Byte), Integer))
+                                    objNodo.ForeColor = System.Drawing.Color.FromArgb(255, 135, 255, 149)
                                 End If
                             Else
                                 objNodo.ImageIndex = 1
