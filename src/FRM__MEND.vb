@@ -12,7 +12,7 @@ Public Class FRM__MEND
         ToolTip.Active = True
     End Sub
     Private Sub liPrg_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles liPrg.MouseDown
-        Dim Cont As Integer = 0
+        Dim nPos As Integer = 0
         Dim appo As String()
         If Me.liPrg.Items.Count = 0 Then
             Me.Close()
@@ -38,8 +38,8 @@ Public Class FRM__MEND
         End If
         ' Search starts at index 100 (or the end of a shorter text); with no "|" from there,
         ' -1 + 1 returns the whole text.
-        Cont = Me.liPrg.Text.IndexOf("|", Math.Min(100, Me.liPrg.Text.Length))
-        Me.strProgOut = Me.liPrg.Text.Substring(Cont + 1)
+        nPos = Me.liPrg.Text.IndexOf("|", Math.Min(100, Me.liPrg.Text.Length))
+        Me.strProgOut = Me.liPrg.Text.Substring(nPos + 1)
         If Me.strProgOut.EndsWith(".") Then
             Me.strProgOut = Me.strProgOut.Substring(0, Me.strProgOut.Length - 1)
         End If
@@ -60,15 +60,15 @@ Public Class FRM__MEND
         End If
     End Sub
     Private Sub liPrg_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles liPrg.MouseLeave
-        Dim Cont As Boolean = True
+        Dim bChiudi As Boolean = True
 
         ' Closes only once the cursor is outside the form, edges included.
         If Me.Left <= Cursor.Position.X And Me.Left + Me.Width >= Cursor.Position.X Then
             If Me.Top <= Cursor.Position.Y And Me.Top + Me.Height >= Cursor.Position.Y Then
-                Cont = False
+                bChiudi = False
             End If
         End If
-        If Cont = True Then Me.Close()
+        If bChiudi = True Then Me.Close()
     End Sub
 
 End Class
