@@ -132,7 +132,6 @@ Partial Public Class FRMESEGUI
         Dim sMnLiv1 As String
         Dim sMnLiv2 As String
         Dim TempField As String
-        Dim TempLen As Integer
         Dim nLastItemDock As Integer
         Dim nItem As Integer
 
@@ -151,8 +150,7 @@ Partial Public Class FRMESEGUI
             End If
 
             TempField = ""
-            TempLen = Len(sTerm)
-            For TempIndex As Integer = 1 To TempLen
+            For TempIndex As Integer = 1 To Len(sTerm)
                 TempField += IIf(Mid(sTerm, TempIndex, 1) = "-", "_", Mid(sTerm, TempIndex, 1)).ToString
             Next
             ' The last 18 characters are read as an 8-character module, a separator and a
