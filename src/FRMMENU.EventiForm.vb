@@ -326,28 +326,28 @@ Partial Public Class FRMMENU : Inherits FRM__CHIL
 
                 Me.AggRecent()
 
-                Dim nTempATop As Integer
+                Dim nHeightOutsideWorkArea As Integer
                 If Me.bBigMenu Then
-                    ' nTempATop is the part of the primary screen outside the working area, for
+                    ' nHeightOutsideWorkArea is the part of the primary screen outside the working area, for
                     ' example 1080 - 1040 = 40. The lower controls are stacked upward from the
                     ' bottom. lbCambioDitta shares a row with lbCambioDB, and lbProdotto shares
                     ' one with lbHelp.
-                    nTempATop = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height - System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height
+                    nHeightOutsideWorkArea = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height - System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height
                     Me.Top = 0
                     Me.Height = PrimaryScreen.WorkingArea.Height
                     Me.Width = 490
                     Me.lbMenu.Width = Me.Width
                     Me.trMenu.Height = Me.Height - Me.lbTitolo.Height - Me.edEsegui.Height - Me.lbMenu.Height
                     Me.lbTitolo.BackColor = Color.Black
-                    Me.lbProdotto.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - nTempATop + 5
-                    Me.lbHelp.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - nTempATop + 5
-                    Me.lbProp.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - nTempATop + 5
-                    Me.lbCambioDB.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - nTempATop + 5
-                    Me.lbCambioDitta.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - nTempATop + 5
-                    Me.liPassaa.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - Me.liPassaa.Height - nTempATop
-                    Me.lbPassaa.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - Me.liPassaa.Height - Me.lbPassaa.Height - nTempATop
-                    Me.liMnucustom.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - Me.liPassaa.Height - Me.lbPassaa.Height - Me.liMnucustom.Height - nTempATop
-                    Me.lbCustom.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - Me.liPassaa.Height - Me.lbPassaa.Height - Me.liMnucustom.Height - Me.lbCustom.Height - nTempATop
+                    Me.lbProdotto.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - nHeightOutsideWorkArea + 5
+                    Me.lbHelp.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - nHeightOutsideWorkArea + 5
+                    Me.lbProp.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - nHeightOutsideWorkArea + 5
+                    Me.lbCambioDB.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - nHeightOutsideWorkArea + 5
+                    Me.lbCambioDitta.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - nHeightOutsideWorkArea + 5
+                    Me.liPassaa.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - Me.liPassaa.Height - nHeightOutsideWorkArea
+                    Me.lbPassaa.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - Me.liPassaa.Height - Me.lbPassaa.Height - nHeightOutsideWorkArea
+                    Me.liMnucustom.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - Me.liPassaa.Height - Me.lbPassaa.Height - Me.liMnucustom.Height - nHeightOutsideWorkArea
+                    Me.lbCustom.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - Me.liPassaa.Height - Me.lbPassaa.Height - Me.liMnucustom.Height - Me.lbCustom.Height - nHeightOutsideWorkArea
                     ' This must come after lbCustom is placed, because the recent list fills the
                     ' gap above it.
                     Me.liRecent.Height = Me.lbCustom.Top - Me.liRecent.Top

@@ -82,7 +82,7 @@ Partial Public Class FRMMENU
     End Function
 
     Overridable Function RicaricaMenuCambioUtente() As Boolean
-        Dim intOldHeight As Integer
+        Dim nHeightOutsideWorkArea As Integer
         Try
 
             oMenu.ChildCacheDeleteAll()
@@ -133,22 +133,22 @@ Partial Public Class FRMMENU
                     ' This is the screen height not in the working area, such as 1080 - 1040 = 40.
                     ' The labels below are stacked upward from the bottom and are shifted by this
                     ' amount.
-                    intOldHeight = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height - System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height
+                    nHeightOutsideWorkArea = System.Windows.Forms.Screen.PrimaryScreen.Bounds.Height - System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height
                     Me.Top = 0
                     Me.Height = System.Windows.Forms.Screen.PrimaryScreen.WorkingArea.Height
                     Me.Width = 490
                     Me.lbMenu.Width = Me.Width
                     Me.trMenu.Height = Me.Height - Me.lbTitolo.Height - Me.edEsegui.Height - Me.lbMenu.Height
                     Me.lbTitolo.BackColor = Color.Black
-                    Me.lbProdotto.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - intOldHeight + 5
-                    Me.lbHelp.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - intOldHeight + 5
-                    Me.lbProp.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - intOldHeight + 5
-                    Me.lbCambioDB.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - intOldHeight + 5
-                    Me.lbCambioDitta.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - intOldHeight + 5
-                    Me.liPassaa.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - Me.liPassaa.Height - intOldHeight
-                    Me.lbPassaa.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - Me.liPassaa.Height - Me.lbPassaa.Height - intOldHeight
-                    Me.liMnucustom.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - Me.liPassaa.Height - Me.lbPassaa.Height - Me.liMnucustom.Height - intOldHeight
-                    Me.lbCustom.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - Me.liPassaa.Height - Me.lbPassaa.Height - Me.liMnucustom.Height - Me.lbCustom.Height - intOldHeight
+                    Me.lbProdotto.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - nHeightOutsideWorkArea + 5
+                    Me.lbHelp.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - nHeightOutsideWorkArea + 5
+                    Me.lbProp.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - nHeightOutsideWorkArea + 5
+                    Me.lbCambioDB.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - nHeightOutsideWorkArea + 5
+                    Me.lbCambioDitta.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - nHeightOutsideWorkArea + 5
+                    Me.liPassaa.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - Me.liPassaa.Height - nHeightOutsideWorkArea
+                    Me.lbPassaa.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - Me.liPassaa.Height - Me.lbPassaa.Height - nHeightOutsideWorkArea
+                    Me.liMnucustom.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - Me.liPassaa.Height - Me.lbPassaa.Height - Me.liMnucustom.Height - nHeightOutsideWorkArea
+                    Me.lbCustom.Top = Me.Height - Me.lbMenu.Height - Me.lbHelp.Height - Me.lbProp.Height - Me.lbCambioDB.Height - Me.liPassaa.Height - Me.lbPassaa.Height - Me.liMnucustom.Height - Me.lbCustom.Height - nHeightOutsideWorkArea
                     ' The recent list stretches down to the top of the custom-menu label placed
                     ' above it.
                     Me.liRecent.Height = Me.lbCustom.Top - Me.liRecent.Top
