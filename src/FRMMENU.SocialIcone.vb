@@ -177,9 +177,11 @@ Partial Public Class FRMMENU
                     Exit Sub
                 End If
 
-                ' DragEventArgs X and Y are screen coordinates. The left, top and recent-bar sizes
-                ' are subtracted before the snap in DesktopAllineaIconeSocial.
-                AddIconaDesktopSocial(sResult(0), sResult(1), Me.PointToClient(New Point(e.X, e.Y)).Y - pnMenuTop.Height - pnMenuRecenti.Height, Me.PointToClient(New Point(e.X, e.Y)).X - pnMenuLeft.Width)
+                ' DragEventArgs X and Y are screen coordinates, taken into the form's client area.
+                ' The left, top and recent-bar sizes are subtracted before the snap in
+                ' DesktopAllineaIconeSocial.
+                Dim ptDrop As Point = Me.PointToClient(New Point(e.X, e.Y))
+                AddIconaDesktopSocial(sResult(0), sResult(1), ptDrop.Y - pnMenuTop.Height - pnMenuRecenti.Height, ptDrop.X - pnMenuLeft.Width)
 
                 lbMenuBack.SendToBack()
 
