@@ -56,7 +56,6 @@ Partial Public Class FRMCRPE
         Else
             DittaCorrente = oApp.Ditta
         End If
-        If cmdPubblica Is Nothing Then InitializeComponent()
         Me.MinimumSize = Me.Size
         Return True
     End Function
