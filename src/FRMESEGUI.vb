@@ -34,8 +34,10 @@ Partial Public Class FRMESEGUI
         Dim nPos As Integer
         Dim s As String = ""
 
-        ' Six characters or fewer are treated as part of a name: the first DLL in the program
-        ' folder whose name ends with that text is taken, so "ABCDEF" may become "BSABCDEF".
+        ' An empty box runs nothing. Six characters or fewer are treated as part of a name: the
+        ' first DLL in the program folder whose name ends with that text is taken, so "ABCDEF"
+        ' may become "BSABCDEF".
+        If cbEsegui.Text.Trim = "" Then Exit Sub
         If cbEsegui.Text.Length <= 6 Then
             Programmi = System.IO.Directory.GetFiles(oApp.Dir, "*" & Me.cbEsegui.Text & ".dll")
             If Programmi.Length > 0 Then

@@ -404,8 +404,8 @@ Partial Public Class FRMMENU
 		Finally
 			trMenu.ResumeLayout()
 			' dtMenu is disposed but the field still refers to it. The next call clears it before
-			' reloading.
-			dtMenu.Dispose()
+			' reloading. It is Nothing when the load failed.
+			If Not dtMenu Is Nothing Then dtMenu.Dispose()
 			Me.Cursor = System.Windows.Forms.Cursors.Default
 			Me.Visible = True
 		End Try

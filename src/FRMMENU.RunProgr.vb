@@ -573,10 +573,10 @@ Partial Public Class FRMMENU
                 'BusinessSystem
                 '
                 If strPrg.PadRight(2).Substring(0, 2).ToUpper = "BS" Then
-                    ' A "BS" name with a dot is module.class[:path]. Without a dot, the whole name
-                    ' is the module and the class is "CLS" plus the name from its third character.
-                    ' For example, "BSXYZ" gives class "CLSXYZ". The module gets a leading "§"
-                    ' when Ctrl applies.
+                    ' A "BS" name with a dot is module.class[:path]. Without a dot, the name before
+                    ' any ":" is the module and the class is "CLS" plus the name from its third
+                    ' character. For example, "BSXYZ" gives class "CLSXYZ". The module gets a
+                    ' leading "§" when Ctrl applies.
                     Me.Cursor = Cursors.WaitCursor
                     If strPrg.IndexOf(".") > -1 Then
                         strMod = CStr(IIf(TastoControl, "§", "")) & strPrg.Substring(0, strPrg.IndexOf("."))
@@ -589,7 +589,7 @@ Partial Public Class FRMMENU
                         oMenu.RunChild(strMod, strPrg, strType, oApp.Ditta, "", strPathChild, Nothing, strParamChild, False, False, nProcess)
                         AggRecent()
                     Else
-                        strMod = CStr(IIf(TastoControl, "§", "")) & strPrg
+                        strMod = CStr(IIf(TastoControl, "§", "")) & strPrg.Split(":"c)(0)
                         strPrg = "CLS" & strPrg.Substring(2)
                         strPathChild = ""
                         If strPrg.IndexOf(":") > -1 Then

@@ -176,17 +176,17 @@ Partial Public Class FRMMENU
                 End If
             Next
             Dim nInizio As Integer
-            ' On the last page, start from the final row and hide Next. Otherwise cut the page at
-            ' (nPagMess + 1) * nPulTot.
-            If dttMsg.Rows.Count - 1 <= (Me.nPagMess + 1) * nPulTot Then
+            ' On the last page, start from the final row and hide Next. Otherwise the page ends
+            ' just before (nPagMess + 1) * nPulTot, where the next page starts.
+            If dttMsg.Rows.Count <= (Me.nPagMess + 1) * nPulTot Then
                 nInizio = dttMsg.Rows.Count - 1
                 Me.cmdMessaggiNext.Visible = False
             Else
-                nInizio = (Me.nPagMess + 1) * nPulTot
+                nInizio = (Me.nPagMess + 1) * nPulTot - 1
                 Me.cmdMessaggiNext.Visible = True
             End If
-            ' Both ends are inclusive, so a full page shows nPulTot + 1 rows. With nPulTot = 4,
-            ' page 0 shows rows 4 down to 0. With no rows, nInizio is -1 and the loop does not
+            ' Both ends are inclusive, so a full page shows nPulTot rows. With nPulTot = 4,
+            ' page 0 shows rows 3 down to 0. With no rows, nInizio is -1 and the loop does not
             ' run.
             For iii As Integer = nInizio To Me.nPagMess * nPulTot Step -1
                 Dim oMessaggio As New NTSXXMSGI

@@ -377,8 +377,9 @@ Partial Public Class FRMMENU
             If pnNotizie.Visible = True Then
 
                 If vScrollNotizie.Visible = True Then
-                    ' One wheel notch (Delta 120) moves the value by 12 units, i.e. 60 pixels.
-                    vScrollNotizie.Value = vScrollNotizie.Value - NTSCInt(e.Delta / 10)
+                    ' One wheel notch (Delta 120) moves the value by 12 units, i.e. 60 pixels, kept
+                    ' within the range the scrollbar itself can reach.
+                    vScrollNotizie.Value = Math.Max(vScrollNotizie.Minimum, Math.Min(vScrollNotizie.Maximum - vScrollNotizie.LargeChange + 1, vScrollNotizie.Value - NTSCInt(e.Delta / 10)))
                     pnNotizieScroll.Top = NTSCInt(IIf(vScrollNotizie.Value * (-1) > 0, 0, (vScrollNotizie.Value * (-1)))) * 5
                     Me.Refresh()
                 End If

@@ -75,14 +75,14 @@ Partial Public Class FRMMENU
             Next
 
             ' After the loop nStartSoc is an absolute index into arPrgOpenSocial: nLastSoc + 1
-            ' when every entry fit, or the first index that did not fit. It is zero only when
-            ' lPassaACorrente is 0 and nothing was drawn. For example, three entries on the first
-            ' page give a width of 15 + 3 * 80 = 255.
-            If nStartSoc = 0 Then
+            ' when every entry fit, or the first index that did not fit. The icons drawn are
+            ' nStartSoc - lPassaACorrente, none when the page lies past the end. For example,
+            ' three icons drawn give a width of 15 + 3 * 80 = 255.
+            If nStartSoc = lPassaACorrente Then
                 pnMenuAttivi.Width = 0
                 pnMenuBarraSep.Width = 0
             Else
-                pnMenuAttivi.Width = 15 + nStartSoc * 80
+                pnMenuAttivi.Width = 15 + (nStartSoc - lPassaACorrente) * 80
                 pnMenuBarraSep.Width = 1
             End If
 
@@ -378,8 +378,7 @@ Partial Public Class FRMMENU
         Dim strNomeFileOut As String = ""
         Try
             If SelezionaImgUser(oApp.User.Nome, strNomeFileOut) = False Then Return
-            ' The image is loaded from the images folder under the name returned, with spaces
-            ' replaced by underscores.
+            ' The image is loaded from the images folder under the name returned.
             Me.imgUser.Image = New System.Drawing.Bitmap(oMenu.getImagesDir + strNomeFileOut)
         Catch ex As Exception
             Dim strNomeRoutine As String = GestError(ex, Me, "", oApp.InfoError, oApp.ErrorLogFile, True)
@@ -448,12 +447,12 @@ Partial Public Class FRMMENU
                     Else
                         strNomeFile = Me.ofdSelectImage.FileName
                     End If
-                    ' Only the copied file gets underscores. The source is still read from the
-                    ' original path.
-                    strNomeFile = strNomeFile.Replace(" "c, "_"c)
                     ' getImagesDir is joined directly to the file name, so it is expected to end
                     ' with a backslash. The path comparison ignores case.
                     If UCase(strPath) <> UCase(oMenu.getImagesDir) Then
+                        ' Only the copied file gets underscores; a file already in the images
+                        ' folder keeps its name. The source is still read from the original path.
+                        strNomeFile = strNomeFile.Replace(" "c, "_"c)
                         ' An existing file with the same name is not overwritten. That file is
                         ' used for the user instead.
                         If System.IO.File.Exists(oMenu.getImagesDir + strNomeFile) = False Then

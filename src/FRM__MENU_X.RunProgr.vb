@@ -177,8 +177,8 @@ Partial Public Class FRM__MENU_X
 								AggRecent()
 							Else
 								' With no dot the child name is derived: "BSVEBOLL" gives module
-								' BSVEBOLL and child CLSVEBOLL.
-								strModulo = IIf(bDesktop, "§", "").ToString + strProgramma
+								' BSVEBOLL and child CLSVEBOLL. A ":" parameter stays off the module.
+								strModulo = IIf(bDesktop, "§", "").ToString + strProgramma.Split(":"c)(0)
 								strChild = "CLS" + strProgramma.Substring(2)
 								strParam = ""
 								If strChild.IndexOf(":") > -1 Then

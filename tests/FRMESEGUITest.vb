@@ -26,7 +26,8 @@ Public Class FRMESEGUITest
                                                    New String() {"BSABCDEFG", "", "Formato consentito: 'BSxxxxxx.CLSxxxxxx' oppure 'BSxxxxxx'"},
                                                    New String() {"BN1234X", "", "Formato consentito: 'BNxxxxxx'"},
                                                    New String() {"pgsql", "NPGSQL", ""},
-                                                   New String() {"zzzz", Nothing, "nessun programma che nel nome contiene il testo 'zzzz'"}}
+                                                   New String() {"zzzz", Nothing, "nessun programma che nel nome contiene il testo 'zzzz'"},
+                                                   New String() {"", Nothing, ""}}
                        oApp.lMessaggi.Clear()
                        Dim frmEsegui As FRMESEGUI = Apri(oMenu)
                        frmEsegui.cbEsegui.Text = aProva(0)

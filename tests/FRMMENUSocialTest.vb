@@ -80,6 +80,21 @@ Public Class FRMMENUSocialTest
                        Assert.Contains(lTesti, Function(s) s.StartsWith("giulia - ") And s.EndsWith("Ciao Mario, mi mandi il listino?"))
                        Assert.Contains(lTesti, Function(s) s.StartsWith("mario - ") And s.EndsWith("Ciao Giulia, te lo mando oggi"))
                        Assert.Equal("Messaggi", frmMenu.oMenu.GetSettingBus("RECENT", ".", ".", "UltimaSelezioneSocial", "", ".", ""))
+                       ' Paged, every row shows on one page only, and the pages reached are the label's total.
+                       Dim dttMolti As New DataTable
+                       dttMolti.Columns.Add("ID", GetType(Integer))
+                       For n As Integer = 1 To 30
+                           dttMolti.Rows.Add(1 + n Mod 2)
+                       Next
+                       Dim nRighe As Integer = 0
+                       Do
+                           frmMenu.GetMessaggi(dttMolti)
+                           nRighe += frmMenu.pnMessaggiFill.Controls.OfType(Of NTSXXMSGI).Count
+                           frmMenu.nPagMess += 1
+                       Loop While frmMenu.cmdMessaggiNext.Visible
+                       Assert.Equal(30, nRighe)
+                       Assert.EndsWith("di " & frmMenu.nPagMess, frmMenu.lbMessaggiPagina.Text)
+                       frmMenu.nPagMess = 0
                        Clicca(frmMenu.cmdMsgMore)
                        Assert.Equal(20, frmMenu.nMessaggiVisibili)
                        Clicca(frmMenu.cmdMsgNuovo)
@@ -165,30 +180,35 @@ Public Class FRMMENUSocialTest
                        Dim frmMenu As FRMMENU = Mario(oApp)
                        Dim strCopia As String = IO.Path.Combine(Ui.ProgramDir, "Images", "immagine_prova.png")
                        IO.File.Delete(strCopia)
-                       Using tmFile As New Timer With {.Interval = 100}
-                           AddHandler tmFile.Tick, Sub()
-                                                       Dim frm As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Selezione immagine" And f.Visible)
-                                                       If frm Is Nothing Then Return
-                                                       tmFile.Stop()
-                                                       Dim lCombo As New List(Of ComboBox)
-                                                       Dim oCerca As Action(Of Control) = Nothing
-                                                       oCerca = Sub(c)
-                                                                    If TypeOf c Is ComboBox Then lCombo.Add(CType(c, ComboBox))
-                                                                    For Each f As Control In c.Controls
-                                                                        oCerca(f)
-                                                                    Next
-                                                                End Sub
-                                                       oCerca(frm)
-                                                       lCombo.First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strFile
-                                                       CType(frm.AcceptButton, Button).PerformClick()
-                                                   End Sub
-                           tmFile.Start()
-                           frmMenu.tlbUserCambiaImg_ItemClick(Nothing, Nothing)
-                       End Using
-                       Assert.True(IO.File.Exists(strCopia))
-                       Assert.Equal("immagine_prova.png", Dati("SELECT opsuimage FROM operat WHERE opnome = 'mario'").Rows(0)(0))
-                       Assert.Equal(8, frmMenu.imgUser.Image.Width)
-                       Assert.Empty(oApp.lMessaggi)
+                       ' A picture already in the images folder is used under its own name.
+                       Dim strPresente As String = IO.Path.Combine(Ui.ProgramDir, "Images", "gia presente.png")
+                       IO.File.Copy(strFile, strPresente, True)
+                       For Each strScelto As String In {strFile, strPresente}
+                           Using tmFile As New Timer With {.Interval = 100}
+                               AddHandler tmFile.Tick, Sub()
+                                                           Dim frm As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Text = "Selezione immagine" And f.Visible)
+                                                           If frm Is Nothing Then Return
+                                                           tmFile.Stop()
+                                                           Dim lCombo As New List(Of ComboBox)
+                                                           Dim oCerca As Action(Of Control) = Nothing
+                                                           oCerca = Sub(c)
+                                                                        If TypeOf c Is ComboBox Then lCombo.Add(CType(c, ComboBox))
+                                                                        For Each f As Control In c.Controls
+                                                                            oCerca(f)
+                                                                        Next
+                                                                    End Sub
+                                                           oCerca(frm)
+                                                           lCombo.First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = strScelto
+                                                           CType(frm.AcceptButton, Button).PerformClick()
+                                                       End Sub
+                               tmFile.Start()
+                               frmMenu.tlbUserCambiaImg_ItemClick(Nothing, Nothing)
+                           End Using
+                           Assert.True(IO.File.Exists(strCopia))
+                           Assert.Equal(IIf(strScelto = strFile, "immagine_prova.png", "gia presente.png"), Dati("SELECT opsuimage FROM operat WHERE opnome = 'mario'").Rows(0)(0))
+                           Assert.Equal(8, frmMenu.imgUser.Image.Width)
+                           Assert.Empty(oApp.lMessaggi)
+                       Next
                    End Using
                End Sub)
     End Sub
@@ -285,6 +305,54 @@ Public Class FRMMENUSocialTest
                        oRiga.Cells("DATAORASTART").Value = dtInizio
                        Assert.Equal(CDec(drPrima(1)), CDec(oDb.OpenRecordset("SELECT ca_oraprev FROM cracti WHERE codditt = 'DITTA1' AND ca_codcrac = 1").Rows(0)(0)))
                        Assert.Empty(oApp.lMessaggi)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ProgrammiApertiNellaStrisciaAPagine()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing
+                       Dim frmMenu As FRMMENU = Mario(oApp)
+                       Dim nInst As Integer = 0
+                       Do Until frmMenu.cmdPassaANext.Visible Or nInst = 50
+                           nInst += 1
+                           frmMenu.AddMenuPassaASocial("Programma " & nInst, "BNCSGCHI", "FRMCSGCHI", "", nInst)
+                       Loop
+                       Clicca(frmMenu.cmdPassaANext)
+                       Assert.Equal(15 + 80 * frmMenu.pnMenuAttivi.Controls.Cast(Of Control).Count(Function(c) c.Name.StartsWith("CHILD")), frmMenu.pnMenuAttivi.Width)
+                       ' None of them is open, so the second page lies past the end and the strip closes.
+                       frmMenu.RemoveMenuPassaASocial()
+                       Assert.Equal(0, frmMenu.pnMenuAttivi.Width)
+                       Assert.Empty(oApp.lMessaggi)
+                   End Using
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NotizieScorseConLaRotellaFinoAiLimiti()
+        Ui.Run(Sub()
+                   Using oDialoghi As New Dialoghi
+                       Dim oApp As AppProva = Nothing
+                       Dim frmMenu As FRMMENU = Mario(oApp)
+                       frmMenu.oApp.DbAp.Execute("INSERT INTO supost (spt_opnome, spt_testo) SELECT 'giulia', 'Rotella ' || n FROM generate_series(1, 40) n")
+                       Try
+                           Clicca(frmMenu.cmdNotizie)
+                           Do Until frmMenu.vScrollNotizie.Visible Or frmMenu.lNotizie > 50
+                               Clicca(frmMenu.cmdMostraAltreNotizie)
+                           Loop
+                           frmMenu.FRM__SOCI_MouseWheel(frmMenu, New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120))
+                           Assert.Equal(0, frmMenu.pnNotizieScroll.Top)
+                           For n As Integer = 1 To 40
+                               frmMenu.FRM__SOCI_MouseWheel(frmMenu, New MouseEventArgs(MouseButtons.None, 0, 0, 0, -120))
+                           Next
+                           ' One unit is 5 pixels, so the last post ends up to 4 pixels above the bottom.
+                           Assert.InRange(frmMenu.pnNotizieScroll.Bottom, frmMenu.pnNotizieFill.Height - 4, frmMenu.pnNotizieFill.Height)
+                           Assert.Empty(oApp.lMessaggi)
+                       Finally
+                           frmMenu.oApp.DbAp.Execute("DELETE FROM supost WHERE spt_testo LIKE 'Rotella %'")
+                       End Try
                    End Using
                End Sub)
     End Sub

@@ -166,6 +166,15 @@ Public Class FRMMENUTest
                        Clicca(frmMenu.lbCambioDitta)
                        Assert.Equal("SytaVan - sytavanaz2/DITTA2 [admin]", frmMenu.Text)
                        Assert.Equal("DITTA2", oApp.Ditta)
+                       ' A menu that can't be read is reported, and the menu shows again.
+                       oApp.DbAp.Execute("ALTER TABLE menu RENAME TO menu_assente")
+                       Try
+                           frmMenu.CreaMenuNew()
+                       Finally
+                           oApp.DbAp.Execute("ALTER TABLE menu_assente RENAME TO menu")
+                       End Try
+                       Assert.True(frmMenu.Visible)
+                       Assert.Contains("""menu""", oApp.lMessaggi.Last)
                    End Using
                End Sub)
     End Sub
@@ -360,6 +369,9 @@ Public Class FRMMENUTest
                        Assert.StartsWith("Nome di programma non valido", oApp.lMessaggi(1))
                        Assert.StartsWith("Non è stato trovato nessun programma che nel nome del file da eseguire contiene il testo 'QWERTY'", oApp.lMessaggi(2))
                        Assert.Empty(Application.OpenForms.OfType(Of FRM__CHIL).Where(Function(f) f.oMenu Is frmMenu.oMenu AndAlso Not TypeOf f Is FRMMENU))
+                       ' A BS menu entry's caption after ":" stays off the module's name.
+                       frmMenu.RunProgr("BSABCDEF:Prova")
+                       Assert.Equal("Programma non trovato: BSABCDEF.CLSABCDEF", oApp.lMessaggi.Last)
                    End Using
                End Sub)
     End Sub

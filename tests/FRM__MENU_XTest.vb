@@ -71,6 +71,8 @@ Public Class FRM__MENU_XTest
                        Assert.Equal("", frmX.edEseguiProg.Text)
                        Assert.False(frmX.frmAuto.Visible)
                        Assert.Contains("BNSUMESS", frmX.dttRecentPrg.Rows.Cast(Of DataRow).Select(Function(r) r!cod.ToString))
+                       frmX.RunProgr("BSABCDEF:Prova")
+                       Assert.Equal("Programma non trovato: BSABCDEF.CLSABCDEF", oApp.lMessaggi.Last)
                        frmX.cbRecentPrg.SelectedValue = "BNCRCRAC.FRMCRCRA2"
                        Assert.Equal("BNCRCRAC.FRMCRCRA2", frmX.edEseguiProg.Text)
                        frmMess.Close()
